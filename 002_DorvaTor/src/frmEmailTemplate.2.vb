@@ -1,0 +1,4 @@
+Partial Public Class frmEmailTemplate
+    Inherits dlgBaseDialog
+
+End Class

@@ -1,0 +1,60 @@
+Partial Class frmSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tabSettings As Janus.Windows.UI.Tab.UITab
+    Friend WithEvents tabProjectSchedule As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dtmEndTime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtmStartTime As System.Windows.Forms.DateTimePicker
+
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents OK_Button As System.Windows.Forms.Button
+    Friend WithEvents Cancel_Button As System.Windows.Forms.Button
+    Friend WithEvents tabEmailTemplates As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents grpSendMethod As System.Windows.Forms.GroupBox
+    Friend WithEvents optOutlook As System.Windows.Forms.RadioButton
+    Friend WithEvents optSMTP As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtSendAddress As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtSendName As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents tabLocalSettings As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents tabCommission As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtCustomPostCodeMask As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents optPostCodeOther As System.Windows.Forms.RadioButton
+    Friend WithEvents optPostCodeCanada As System.Windows.Forms.RadioButton
+    Friend WithEvents optPostCodeUSA As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtCustomTelMask As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents optTelephoneStyleOther As System.Windows.Forms.RadioButton
+    Friend WithEvents optTelephoneStyleNorthAm As System.Windows.Forms.RadioButton
+    Friend WithEvents UiTabPage1 As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents optSuppressSaveNo As System.Windows.Forms.RadioButton
+    Friend WithEvents optSuppressSaveYes As System.Windows.Forms.RadioButton
+    Friend WithEvents txtSubject As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents optSuppressWelcomeNo As System.Windows.Forms.RadioButton
+    Friend WithEvents optSuppressWelcomeYes As System.Windows.Forms.RadioButton
+    Friend WithEvents CommissionRatesCtl As DorvaTor.CommissionRates
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lblPercent As System.Windows.Forms.Label
+    Friend WithEvents lblCommissionTaxRate As System.Windows.Forms.Label
+    Friend WithEvents txtCommissionTaxRate As System.Windows.Forms.TextBox
+    Friend WithEvents chkIncludeExpenses As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCommissionIsTaxable As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents tabClientsAndProperties As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents cboPayFreq As System.Windows.Forms.ComboBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents cboPropertyType As System.Windows.Forms.ComboBox
+End Class

@@ -1,0 +1,81 @@
+Partial Public Class rptClientDetails
+    Inherits DataDynamics.ActiveReports.ActiveReport3
+
+#Region " Fields"
+    Friend WithEvents Label57 As DataDynamics.ActiveReports.Label
+    Friend WithEvents Label58 As DataDynamics.ActiveReports.Label
+    Friend WithEvents Label59 As DataDynamics.ActiveReports.Label
+    Friend WithEvents chkCurrentlyListed As DataDynamics.ActiveReports.CheckBox
+    Friend WithEvents chkCurrentlySold As DataDynamics.ActiveReports.CheckBox
+    Friend WithEvents Label60 As DataDynamics.ActiveReports.Label
+    Friend WithEvents Label61 As DataDynamics.ActiveReports.Label
+    Friend WithEvents Label62 As DataDynamics.ActiveReports.Label
+    Friend WithEvents Label63 As DataDynamics.ActiveReports.Label
+    Friend WithEvents Label64 As DataDynamics.ActiveReports.Label
+    Friend WithEvents Label65 As DataDynamics.ActiveReports.Label
+    Friend WithEvents Label66 As DataDynamics.ActiveReports.Label
+    Friend WithEvents Label67 As DataDynamics.ActiveReports.Label
+    Friend WithEvents Label68 As DataDynamics.ActiveReports.Label
+    Friend WithEvents txtLenderEmail As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtLenderTelephone As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents Label69 As DataDynamics.ActiveReports.Label
+    Friend WithEvents txtLenderFax As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents Label70 As DataDynamics.ActiveReports.Label
+    Friend WithEvents chkPurchasedCompleted As DataDynamics.ActiveReports.CheckBox
+    Friend WithEvents Label71 As DataDynamics.ActiveReports.Label
+    Friend WithEvents Label72 As DataDynamics.ActiveReports.Label
+    Friend WithEvents Label73 As DataDynamics.ActiveReports.Label
+    Friend WithEvents txtRegion As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtNeighbourhood As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtPropertyType As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtHomeStyle As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtYearBuilt As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtPrimaryResidence As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtDoubleEnded As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtProspectiveBuyerName As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtSquareFootage As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtNumBedrooms As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtNumBathroomsFull As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtNumBathroomsHalf As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtNumFireplaces As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtLotSize As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtPool As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtHeatingType As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtAirConditioning As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtBasementType As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtParkingType As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtGenCond As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtLegalRelationship As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtMovingTo As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtListingPrice As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtListingDate As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtDateOfSale As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtSalePrice As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtSaleNotes As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtPrimaryCity As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtPrimaryProvState As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtSecondaryCity As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtSecondaryProvState As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtBuyerNeighbourhood As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtMinBedrooms As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtMLSNumbers As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtSchoolDistrict As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtPrequalified As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtLenderCompany As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtLenderAddress As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtLenderContactName As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtMinPrice As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtMaxPrice As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtBuyerPropertyType As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtBuyerHomeStyle As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtBuyerLotSize As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtBuyerSquareFootage As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtParking As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtRentOrOwn As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtPlanningToBuy As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtMinBathroomsFull As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtMinBedroomsHalf As DataDynamics.ActiveReports.TextBox
+    Friend WithEvents txtPurchaseDate As DataDynamics.ActiveReports.TextBox
+#End Region
+
+End Class

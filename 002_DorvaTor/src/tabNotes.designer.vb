@@ -1,0 +1,316 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class tabNotes
+    Inherits DorvaTor.tabTabBase
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents tabMain As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents panelTop As CustomPanel.CustomPanel
+    Friend WithEvents panelDetails As CustomPanel.CustomPanel
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents txtGeneral As System.Windows.Forms.TextBox
+    Friend WithEvents txtDetails As System.Windows.Forms.TextBox
+    Friend WithEvents statusBar As System.Windows.Forms.StatusStrip
+    Friend WithEvents statusText As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents toolstripMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents toolSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolExportToExcel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents toolHelp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CustomPanel1 As CustomPanel.CustomPanel
+    Friend WithEvents txtProjectName As System.Windows.Forms.TextBox
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(tabNotes))
+        Me.tabMain = New Janus.Windows.UI.Tab.UITabPage
+        Me.CustomPanel1 = New CustomPanel.CustomPanel
+        Me.txtProjectName = New System.Windows.Forms.TextBox
+        Me.toolstripMain = New System.Windows.Forms.ToolStrip
+        Me.toolSave = New System.Windows.Forms.ToolStripButton
+        Me.toolPrint = New System.Windows.Forms.ToolStripButton
+        Me.toolExportToExcel = New System.Windows.Forms.ToolStripButton
+        Me.toolStripSeparator = New System.Windows.Forms.ToolStripSeparator
+        Me.toolHelp = New System.Windows.Forms.ToolStripButton
+        Me.statusBar = New System.Windows.Forms.StatusStrip
+        Me.statusText = New System.Windows.Forms.ToolStripStatusLabel
+        Me.Panel2 = New System.Windows.Forms.Panel
+        Me.panelTop = New CustomPanel.CustomPanel
+        Me.txtGeneral = New System.Windows.Forms.TextBox
+        Me.panelDetails = New CustomPanel.CustomPanel
+        Me.txtDetails = New System.Windows.Forms.TextBox
+        Me.PictureBox2 = New System.Windows.Forms.PictureBox
+        Me.lblTitle = New System.Windows.Forms.Label
+        Me.PrintDocument1 = New System.Drawing.Printing.PrintDocument
+        Me.tabMain.SuspendLayout()
+        Me.CustomPanel1.SuspendLayout()
+        Me.toolstripMain.SuspendLayout()
+        Me.statusBar.SuspendLayout()
+        Me.panelTop.SuspendLayout()
+        Me.panelDetails.SuspendLayout()
+        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'tabMain
+        '
+        Me.tabMain.Controls.Add(Me.CustomPanel1)
+        Me.tabMain.Controls.Add(Me.toolstripMain)
+        Me.tabMain.Controls.Add(Me.statusBar)
+        Me.tabMain.Controls.Add(Me.Panel2)
+        Me.tabMain.Controls.Add(Me.panelTop)
+        Me.tabMain.Controls.Add(Me.panelDetails)
+        Me.tabMain.Controls.Add(Me.PictureBox2)
+        Me.tabMain.Controls.Add(Me.lblTitle)
+        Me.tabMain.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tabMain.Key = "Notes"
+        Me.tabMain.Location = New System.Drawing.Point(27, 13)
+        Me.tabMain.Name = "tabMain"
+        Me.tabMain.PanelFormatStyle.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.tabMain.Size = New System.Drawing.Size(571, 479)
+        Me.tabMain.TabIndex = 1
+        Me.tabMain.Tag = "Notes"
+        Me.tabMain.Text = "Notes"
+        Me.tabMain.ToolTipText = "Notes"
+        '
+        'CustomPanel1
+        '
+        Me.CustomPanel1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.CustomPanel1.BackColor = System.Drawing.Color.White
+        Me.CustomPanel1.BackColor2 = System.Drawing.Color.White
+        Me.CustomPanel1.BorderColor = System.Drawing.Color.Gainsboro
+        Me.CustomPanel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.CustomPanel1.Controls.Add(Me.txtProjectName)
+        Me.CustomPanel1.Curvature = 15
+        Me.CustomPanel1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CustomPanel1.ForeColor = System.Drawing.Color.Black
+        Me.CustomPanel1.GradientMode = CustomPanel.LinearGradientMode.Vertical
+        Me.CustomPanel1.Location = New System.Drawing.Point(3, 39)
+        Me.CustomPanel1.Name = "CustomPanel1"
+        Me.CustomPanel1.Size = New System.Drawing.Size(225, 31)
+        Me.CustomPanel1.TabIndex = 0
+        '
+        'txtProjectName
+        '
+        Me.txtProjectName.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtProjectName.BackColor = System.Drawing.Color.White
+        Me.txtProjectName.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtProjectName.Location = New System.Drawing.Point(11, 8)
+        Me.txtProjectName.MaxLength = 200
+        Me.txtProjectName.Name = "txtProjectName"
+        Me.txtProjectName.Size = New System.Drawing.Size(204, 14)
+        Me.txtProjectName.TabIndex = 0
+        Me.txtProjectName.Text = "Description"
+        '
+        'toolstripMain
+        '
+        Me.toolstripMain.BackColor = System.Drawing.Color.Transparent
+        Me.toolstripMain.Dock = System.Windows.Forms.DockStyle.None
+        Me.toolstripMain.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.toolstripMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolSave, Me.toolPrint, Me.toolExportToExcel, Me.toolStripSeparator, Me.toolHelp})
+        Me.toolstripMain.Location = New System.Drawing.Point(402, 4)
+        Me.toolstripMain.Name = "toolstripMain"
+        Me.toolstripMain.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.toolstripMain.Size = New System.Drawing.Size(101, 25)
+        Me.toolstripMain.TabIndex = 3
+        Me.toolstripMain.Text = "ToolStrip1"
+        '
+        'toolSave
+        '
+        Me.toolSave.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.toolSave.Image = CType(resources.GetObject("toolSave.Image"), System.Drawing.Image)
+        Me.toolSave.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.toolSave.Name = "toolSave"
+        Me.toolSave.Size = New System.Drawing.Size(23, 22)
+        Me.toolSave.Text = "&Save"
+        '
+        'toolPrint
+        '
+        Me.toolPrint.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.toolPrint.Image = CType(resources.GetObject("toolPrint.Image"), System.Drawing.Image)
+        Me.toolPrint.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.toolPrint.Name = "toolPrint"
+        Me.toolPrint.Size = New System.Drawing.Size(23, 22)
+        Me.toolPrint.Text = "&Print"
+        '
+        'toolExportToExcel
+        '
+        Me.toolExportToExcel.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.toolExportToExcel.Image = CType(resources.GetObject("toolExportToExcel.Image"), System.Drawing.Image)
+        Me.toolExportToExcel.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.toolExportToExcel.Name = "toolExportToExcel"
+        Me.toolExportToExcel.Size = New System.Drawing.Size(23, 22)
+        Me.toolExportToExcel.ToolTipText = "Export list to Microsoft Excel"
+        '
+        'toolStripSeparator
+        '
+        Me.toolStripSeparator.Name = "toolStripSeparator"
+        Me.toolStripSeparator.Size = New System.Drawing.Size(6, 25)
+        '
+        'toolHelp
+        '
+        Me.toolHelp.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.toolHelp.Image = CType(resources.GetObject("toolHelp.Image"), System.Drawing.Image)
+        Me.toolHelp.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.toolHelp.Name = "toolHelp"
+        Me.toolHelp.Size = New System.Drawing.Size(23, 22)
+        Me.toolHelp.Text = "He&lp"
+        '
+        'statusBar
+        '
+        Me.statusBar.BackColor = System.Drawing.Color.Transparent
+        Me.statusBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.statusText})
+        Me.statusBar.Location = New System.Drawing.Point(0, 457)
+        Me.statusBar.Name = "statusBar"
+        Me.statusBar.Size = New System.Drawing.Size(571, 22)
+        Me.statusBar.SizingGrip = False
+        Me.statusBar.TabIndex = 14
+        '
+        'statusText
+        '
+        Me.statusText.ForeColor = System.Drawing.Color.Black
+        Me.statusText.Image = CType(resources.GetObject("statusText.Image"), System.Drawing.Image)
+        Me.statusText.Name = "statusText"
+        Me.statusText.Size = New System.Drawing.Size(16, 17)
+        Me.statusText.ToolTipText = "Status Messages"
+        Me.statusText.Visible = False
+        '
+        'Panel2
+        '
+        Me.Panel2.BackColor = System.Drawing.Color.Black
+        Me.Panel2.Location = New System.Drawing.Point(3, 32)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(500, 1)
+        Me.Panel2.TabIndex = 13
+        '
+        'panelTop
+        '
+        Me.panelTop.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.panelTop.BackColor = System.Drawing.Color.White
+        Me.panelTop.BackColor2 = System.Drawing.Color.White
+        Me.panelTop.BorderColor = System.Drawing.Color.Gainsboro
+        Me.panelTop.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.panelTop.Controls.Add(Me.txtGeneral)
+        Me.panelTop.Curvature = 15
+        Me.panelTop.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.panelTop.ForeColor = System.Drawing.Color.Black
+        Me.panelTop.GradientMode = CustomPanel.LinearGradientMode.Vertical
+        Me.panelTop.Location = New System.Drawing.Point(3, 75)
+        Me.panelTop.Name = "panelTop"
+        Me.panelTop.Size = New System.Drawing.Size(558, 101)
+        Me.panelTop.TabIndex = 1
+        '
+        'txtGeneral
+        '
+        Me.txtGeneral.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtGeneral.BackColor = System.Drawing.Color.White
+        Me.txtGeneral.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtGeneral.Location = New System.Drawing.Point(9, 11)
+        Me.txtGeneral.Multiline = True
+        Me.txtGeneral.Name = "txtGeneral"
+        Me.txtGeneral.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtGeneral.Size = New System.Drawing.Size(538, 77)
+        Me.txtGeneral.TabIndex = 0
+        Me.txtGeneral.Text = "Type some general notes here..."
+        '
+        'panelDetails
+        '
+        Me.panelDetails.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.panelDetails.BackColor = System.Drawing.Color.White
+        Me.panelDetails.BackColor2 = System.Drawing.Color.White
+        Me.panelDetails.BorderColor = System.Drawing.Color.Gainsboro
+        Me.panelDetails.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.panelDetails.Controls.Add(Me.txtDetails)
+        Me.panelDetails.Curvature = 15
+        Me.panelDetails.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.panelDetails.ForeColor = System.Drawing.Color.Black
+        Me.panelDetails.GradientMode = CustomPanel.LinearGradientMode.Vertical
+        Me.panelDetails.Location = New System.Drawing.Point(3, 180)
+        Me.panelDetails.Name = "panelDetails"
+        Me.panelDetails.Size = New System.Drawing.Size(558, 274)
+        Me.panelDetails.TabIndex = 2
+        '
+        'txtDetails
+        '
+        Me.txtDetails.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtDetails.BackColor = System.Drawing.Color.White
+        Me.txtDetails.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtDetails.Location = New System.Drawing.Point(9, 13)
+        Me.txtDetails.Multiline = True
+        Me.txtDetails.Name = "txtDetails"
+        Me.txtDetails.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtDetails.Size = New System.Drawing.Size(538, 224)
+        Me.txtDetails.TabIndex = 0
+        Me.txtDetails.Text = "More detailed notes can go here..."
+        '
+        'PictureBox2
+        '
+        Me.PictureBox2.BackColor = System.Drawing.Color.Transparent
+        Me.PictureBox2.Image = CType(resources.GetObject("PictureBox2.Image"), System.Drawing.Image)
+        Me.PictureBox2.InitialImage = CType(resources.GetObject("PictureBox2.InitialImage"), System.Drawing.Image)
+        Me.PictureBox2.Location = New System.Drawing.Point(3, 10)
+        Me.PictureBox2.Name = "PictureBox2"
+        Me.PictureBox2.Size = New System.Drawing.Size(16, 16)
+        Me.PictureBox2.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.PictureBox2.TabIndex = 12
+        Me.PictureBox2.TabStop = False
+        '
+        'lblTitle
+        '
+        Me.lblTitle.AutoEllipsis = True
+        Me.lblTitle.BackColor = System.Drawing.Color.Transparent
+        Me.lblTitle.Font = New System.Drawing.Font("Tw Cen MT Condensed Extra Bold", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTitle.ForeColor = System.Drawing.Color.Black
+        Me.lblTitle.Location = New System.Drawing.Point(17, 7)
+        Me.lblTitle.Name = "lblTitle"
+        Me.lblTitle.Size = New System.Drawing.Size(307, 19)
+        Me.lblTitle.TabIndex = 11
+        Me.lblTitle.Text = "Notes"
+        '
+        'tabNotes
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.Controls.Add(Me.tabMain)
+        Me.Name = "tabNotes"
+        Me.tabMain.ResumeLayout(False)
+        Me.tabMain.PerformLayout()
+        Me.CustomPanel1.ResumeLayout(False)
+        Me.CustomPanel1.PerformLayout()
+        Me.toolstripMain.ResumeLayout(False)
+        Me.toolstripMain.PerformLayout()
+        Me.statusBar.ResumeLayout(False)
+        Me.statusBar.PerformLayout()
+        Me.panelTop.ResumeLayout(False)
+        Me.panelTop.PerformLayout()
+        Me.panelDetails.ResumeLayout(False)
+        Me.panelDetails.PerformLayout()
+        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class
