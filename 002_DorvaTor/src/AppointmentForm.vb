@@ -22,7 +22,7 @@ Public Class AppointmentForm
     Private mBorderColor As System.Drawing.Color = Color.Blue
     Private mCategoryTag As Enumerations.AppointmentCategories = Enumerations.AppointmentCategories.None
     Private mImageIndex As Integer = -1
-    Private mSchedule As Schedule
+    Private mSchedule As Janus.Windows.Schedule.Schedule
     Private mInitialized As Boolean = False
     Private mIsNew As Boolean = False
     ''' <summary>
@@ -51,7 +51,7 @@ Public Class AppointmentForm
     ''' <param name="startDate"></param>
     ''' <param name="duration"></param>
     ''' <param name="app"></param>
-    Public Function CreateAppointmentForm(ByRef argSchedule As Schedule, ByVal startDate As Date, ByVal duration As System.TimeSpan, ByRef app As ScheduleAppointment, ByVal IsNew As Boolean, Optional ByVal IsSharedAppt As Boolean = False, Optional ByVal IsReadOnly As Boolean = False, Optional ByVal MustSynchronize As Boolean = False) As System.Windows.Forms.DialogResult
+    Public Function CreateAppointmentForm(ByRef argSchedule As Janus.Windows.Schedule.Schedule, ByVal startDate As Date, ByVal duration As System.TimeSpan, ByRef app As ScheduleAppointment, ByVal IsNew As Boolean, Optional ByVal IsSharedAppt As Boolean = False, Optional ByVal IsReadOnly As Boolean = False, Optional ByVal MustSynchronize As Boolean = False) As System.Windows.Forms.DialogResult
 
         mIsNew = IsNew
         ' The task, reminder and Outlook options are shown only for new appointments.
@@ -780,6 +780,19 @@ Public Class AppointmentForm
 
         Return completeDate
     End Function
+
+    ''' <summary>
+    ''' An all-day event runs from midnight to midnight of its dates, so the time pickers are hidden,
+    ''' and the caption, the warnings and the changed flag follow the new span.
+    ''' </summary>
+    Private Sub chkAllDayEvent_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+        jsccStartTime.Visible = Not chkAllDayEvent.Checked
+        jsccEndTime.Visible = Not chkAllDayEvent.Checked
+        SetFormText()
+        If Not mInitialized Then Return
+        SetWarningText()
+        mHasChanged = True
+    End Sub
 
     Private Sub value_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles chkUnderline.CheckedChanged, chkBold.CheckedChanged, chkStrikeout.CheckedChanged, chkItalic.CheckedChanged, cboReminderOptions.SelectionChangeCommitted, cboClient.SelectionChangeCommitted, txtDescriptionRich.TextChanged
         mHasChanged = True

@@ -42,7 +42,7 @@ Public Class RegionFileReader
         Cursor.Current = Cursors.WaitCursor
 
         Try
-            Using MyReader As New FileIO.TextFieldParser(mstrFileName)
+            Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(mstrFileName)
                 MyReader.SetDelimiters(New String() {delimiter})
 
                 Do Until MyReader.EndOfData

@@ -4,7 +4,7 @@ Imports DorvaTor.DataOperations
 #End Region
 
 Public Class Reminder
-    Inherits BusinessObjectBaseClass.BusinessObject
+    Inherits BusinessObject
 
 #Region "Private Constants"
     Private Const TABLENAME As String = "REMINDER"

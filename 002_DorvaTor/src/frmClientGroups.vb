@@ -1,3 +1,4 @@
+Imports DorvaTor.DataAccess
 Public Class frmClientGroups
 
     Private mblnDirty As Boolean = False

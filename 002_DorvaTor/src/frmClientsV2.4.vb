@@ -1,5 +1,6 @@
 Imports System.Text
 Imports System.Data.OleDb
+Imports DorvaTor.DataAccess
 
 Imports DorvaTor.ElleTro.Utility
 
@@ -10,7 +11,6 @@ Partial Public Class frmClientsV2
 #Region "Private Member Variables"
 #End Region
 
-    Public Property ObjectID As String
 #Region " Home Purchase Tab Methods "
     Private Sub PopulateHomePurchaseTab(ByVal argObjectId As String)
 

@@ -236,23 +236,23 @@ Partial Public Class frmClientsV2
                 RealRemind.RunRealRemind(Me.mobjObjectID, frmMain.objCulture.DatabaseConnString, False, False, False, mblnRealRemind_PurchaseDateEnabled)
             End If
 
-            RefreshTab("Hot Prospects List")
-            RefreshTab("Listed")
-            RefreshTab("Sold")
-            RefreshTab("Purchased")
-            RefreshTab("Custom")
+            frmMain.RefreshTab("Hot Prospects List")
+            frmMain.RefreshTab("Listed")
+            frmMain.RefreshTab("Sold")
+            frmMain.RefreshTab("Purchased")
+            frmMain.RefreshTab("Custom")
 
             ' The commission tabs are refreshed only when something on this form changed the
             ' results; the list tabs are always refreshed.
             If mblnCommissionResultsChanged Then
-                RefreshTab("Commission")
-                RefreshTab("Commission This Month")
-                RefreshTab("Commission YTD")
+                frmMain.RefreshTab("Commission")
+                frmMain.RefreshTab("Commission This Month")
+                frmMain.RefreshTab("Commission YTD")
             End If
             If mblnListingCommissionValueResultsChanged Then
-                RefreshTab("Commission Value")
-                RefreshTab("Commission Value This Month")
-                RefreshTab("Commission Value YTD")
+                frmMain.RefreshTab("Commission Value")
+                frmMain.RefreshTab("Commission Value This Month")
+                frmMain.RefreshTab("Commission Value YTD")
             End If
 
             ' The DialogResult is set before Close so the caller sees OK.

@@ -19,7 +19,7 @@ Partial Public Class frmMain
     ''' Field initializers run before the body of New, so this is ready for the licence checks
     ''' there. The same instance is passed to the tabs and forms opened here.
     ''' </summary>
-    Private objCulture As New Culture
+    Friend objCulture As New Culture
 
 
     Public Property InitialText() As String

@@ -49,7 +49,7 @@ Partial Public Class frmMain
     ''' Does nothing if the dictionary was never created or no tab has this key. Exists guards the
     ''' call, because objTab still holds the last value looked at when no key matched.
     ''' </summary>
-    Private Sub RefreshTab(ByVal argTabKey As String)
+    Friend Sub RefreshTab(ByVal argTabKey As String)
         If m_TabbaseCollection Is Nothing Then Exit Sub
         Dim objTab As New tabTabBase()
         Dim Exists As Boolean = False

@@ -487,7 +487,7 @@ Partial Public Class frmSettings
 
         ' The calendar tab is refreshed so the new hours and view take effect without a
         ' restart.
-        RefreshTab("Calendar")
+        frmMain.RefreshTab("Calendar")
     End Sub
 
     Private Sub SaveClientAndPropertyDefaultTab()

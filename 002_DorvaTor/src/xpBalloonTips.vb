@@ -282,6 +282,16 @@ Public Class xpBalloonTip
     Private cObjTag As Object
 
     Private disposed As Boolean = False
+
+    ' The tip belongs to one control: its window carries the tool, and the parent's messages
+    ' (moves, clicks, tooltip notifications) show, pop and hide it.
+    Public Sub New(ByVal iParent As Control)
+        Me.cCtlParent = iParent
+        Me.cNWwTipMessages = New NativeWindow
+        Me.cTPMParentMessages = New toolTipParentMessages(iParent)
+        Me.cIntMaxWith = 250
+    End Sub
+
     ''' <summary>
     ''' Dispose only hides the tip, which destroys its tooltip window.
     ''' </summary>

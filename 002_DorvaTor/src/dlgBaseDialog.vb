@@ -1,0 +1,41 @@
+''' <summary>
+''' Base of the modal add/edit dialogs. It keeps the dialog's mode, captions the window after the
+''' item it edits ("Add New Client Group", "Edit Client Group") and holds the error and hint
+''' providers the field validation writes to. Each dialog overrides Save.
+''' </summary>
+Public Class dlgBaseDialog
+    Inherits System.Windows.Forms.Form
+
+    Private mMode As Enumerations.DialogMode = Enumerations.DialogMode.NewRecord
+    Protected Friend WithEvents ErrorProvider1 As New ErrorProvider
+    Protected Friend WithEvents InfoProvider As New ErrorProvider
+
+    Public Sub New()
+        ErrorProvider1.ContainerControl = Me
+        InfoProvider.ContainerControl = Me
+        InfoProvider.Icon = SystemIcons.Information
+    End Sub
+
+    Public Sub New(ByVal argMode As Enumerations.DialogMode, ByVal argItemName As String)
+        Me.New()
+        mMode = argMode
+        If argMode = Enumerations.DialogMode.NewRecord Then
+            Me.Text = "Add New " & argItemName
+        Else
+            Me.Text = "Edit " & argItemName
+        End If
+    End Sub
+
+    Public Property Mode() As Enumerations.DialogMode
+        Get
+            Return mMode
+        End Get
+        Set(ByVal value As Enumerations.DialogMode)
+            mMode = value
+        End Set
+    End Property
+
+    Protected Overridable Function Save() As Boolean
+        Return False
+    End Function
+End Class
