@@ -15,6 +15,10 @@ Public Class HtmlEditorControl
     Private mBodyFont As New HtmlFontProperty("Times New Roman", CType(3, HtmlFontSize), False, False, False, False, False, False)
     Private mBodyBackColor As Color = Color.White
     Private mBodyForeColor As Color = Color.Black
+    ' The editor's own undo is not used: each command, and each word the user types, leaves the text before it here.
+    Private ReadOnly undoTexts As New Stack(Of String), redoTexts As New Stack(Of String)
+    Private mText As String = ""
+    Private mQuiet, mTyping As Boolean
 
     Public Sub New()
         editor.Dock = DockStyle.Fill
@@ -49,7 +53,9 @@ Public Class HtmlEditorControl
             Return editor.Text
         End Get
         Set(ByVal value As String)
-            editor.Text = If(value, "")
+            SetQuietly(If(value, ""))
+            undoTexts.Clear()
+            redoTexts.Clear()
         End Set
     End Property
 
@@ -166,7 +172,8 @@ Public Class HtmlEditorControl
     End Sub
 
     Public Sub TextCut()
-        editor.Cut()
+        editor.Copy()
+        Insert("")
     End Sub
 
     Public Sub TextCopy()
@@ -186,11 +193,54 @@ Public Class HtmlEditorControl
     End Sub
 
     Public Sub EditUndo()
-        editor.Undo()
+        If undoTexts.Count > 0 Then Restore(undoTexts.Pop(), redoTexts)
     End Sub
 
     Public Sub EditRedo()
-        editor.Redo()
+        If redoTexts.Count > 0 Then Restore(redoTexts.Pop(), undoTexts)
+    End Sub
+
+    ''' <summary>Goes back (or forth) to a text, keeping the present one on the other stack; the caret goes where they differ.</summary>
+    Private Sub Restore(ByVal text As String, ByVal other As Stack(Of String))
+        Dim present As String = editor.Text, same As Integer = 0
+        other.Push(present)
+        While same < text.Length AndAlso same < present.Length AndAlso text(same) = present(same)
+            same += 1
+        End While
+        SetQuietly(text)
+        editor.Select(same, 0)
+    End Sub
+
+    Private Sub SetQuietly(ByVal text As String)
+        mQuiet = True
+        editor.Text = text
+        mQuiet = False
+        mText = editor.Text
+        mTyping = False
+    End Sub
+
+    Private Sub Remember(ByVal text As String)
+        undoTexts.Push(text)
+        redoTexts.Clear()
+    End Sub
+
+    Private Sub editor_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles editor.TextChanged
+        If mQuiet Then Exit Sub
+        If Not mTyping Then Remember(mText)
+        mTyping = True
+        mText = editor.Text
+    End Sub
+
+    Private Sub editor_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles editor.KeyPress
+        If Char.IsWhiteSpace(e.KeyChar) Then mTyping = False
+    End Sub
+
+    Private Sub editor_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles editor.KeyDown
+        If e.Control AndAlso (e.KeyCode = Keys.Z OrElse e.KeyCode = Keys.Y) Then
+            If e.KeyCode = Keys.Z Then EditUndo() Else EditRedo()
+            e.Handled = True
+            e.SuppressKeyPress = True
+        End If
     End Sub
 
     ''' <summary>Asks what to find and what to put in its place, and replaces every occurrence.</summary>
@@ -204,7 +254,12 @@ Public Class HtmlEditorControl
     End Sub
 
     Private Sub Insert(ByVal html As String)
+        Remember(editor.Text)
+        mQuiet = True
         editor.SelectedText = html
+        mQuiet = False
+        mText = editor.Text
+        mTyping = False
     End Sub
 
     ''' <summary>Puts the tags around the selection and keeps the same text selected.</summary>
@@ -409,7 +464,7 @@ Public Class HtmlFontProperty
     ''' <summary>The CSS size that the HTML font size stands for.</summary>
     Friend ReadOnly Property CssSize() As String
         Get
-            Dim names As String() = {"xx-small", "x-small", "small", "medium", "large", "x-large", "xx-large"}
+            Dim names As String() = {"x-small", "small", "medium", "large", "x-large", "xx-large", "xxx-large"}
             Return names(Math.Max(1, Math.Min(7, CInt(Size))) - 1)
         End Get
     End Property
