@@ -264,19 +264,29 @@ Public Class ScheduleAppointment
         End Get
     End Property
 
+    ''' <summary>On a master, the occurrences take the new times of day and length too.</summary>
     Public Sub Move(ByVal startTime As Date, ByVal endTime As Date)
         mStart = startTime
         mEnd = endTime
+        If mPattern IsNot Nothing Then
+            mPattern.StartTime = startTime.TimeOfDay
+            mPattern.EndTime = endTime.TimeOfDay
+            mPattern.Duration = endTime - startTime
+        End If
         Changed()
     End Sub
 
-    ''' <summary>Setting a pattern makes this appointment the master of its occurrences.</summary>
+    ''' <summary>Setting a pattern makes this appointment the master of its occurrences; an occurrence hands it to its master.</summary>
     Public Property RecurrencePattern As RecurrencePattern
         Get
             If mMaster IsNot Nothing Then Return mMaster.RecurrencePattern
             Return mPattern
         End Get
         Set(ByVal value As RecurrencePattern)
+            If mMaster IsNot Nothing Then
+                mMaster.RecurrencePattern = value
+                Return
+            End If
             mPattern = value
             Changed()
         End Set
