@@ -390,7 +390,10 @@ Public Class Schedule
                 g.DrawImage(ImageList.Images(a.ImageIndex2), r.Right - ImageList.ImageSize.Width - 1, r.Top + 1)
                 textArea.Width -= ImageList.ImageSize.Width
             End If
-            g.DrawString(text, textFont, fore, textArea)
+            Using format As New StringFormat With {.Trimming = StringTrimming.EllipsisCharacter}
+                If mView = ScheduleView.Month OrElse a.AllDayEvent Then format.FormatFlags = StringFormatFlags.NoWrap
+                g.DrawString(text, textFont, fore, textArea, format)
+            End Using
         End Using
     End Sub
 
