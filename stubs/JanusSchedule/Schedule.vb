@@ -308,6 +308,8 @@ Public Class Schedule
 
     ''' <summary>Draws the view into bounds; the printed document uses it too, without the selection.</summary>
     Friend Sub Render(ByVal g As Graphics, ByVal bounds As Rectangle, ByVal font As Font, ByVal firstTime As TimeSpan, ByVal rowHeight As Integer, ByVal showSelection As Boolean)
+        Dim outside As Region = g.Clip
+        g.SetClip(bounds, Drawing2D.CombineMode.Intersect)
         g.FillRectangle(SystemBrushes.Window, bounds)
         Dim days As List(Of Date) = VisibleDays()
         Using linePen As New Pen(Color.LightGray), headerFont As New Font(font, FontStyle.Bold)
@@ -368,6 +370,7 @@ Public Class Schedule
         For Each block As KeyValuePair(Of Rectangle, ScheduleAppointment) In Layout(bounds, font, firstTime, rowHeight)
             DrawAppointment(g, block.Key, block.Value, font, showSelection AndAlso IsCurrent(block.Value))
         Next
+        g.Clip = outside
     End Sub
 
     Private Function IsCurrent(ByVal a As ScheduleAppointment) As Boolean
