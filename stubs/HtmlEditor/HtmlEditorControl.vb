@@ -262,10 +262,10 @@ Public Class HtmlEditorControl
         mTyping = False
     End Sub
 
-    ''' <summary>Puts the tags around the selection and keeps the same text selected.</summary>
-    Private Sub Wrap(ByVal open As String, ByVal close As String)
+    ''' <summary>Puts the tags around the selection (or around the text given for it) and selects what is inside.</summary>
+    Private Sub Wrap(ByVal open As String, ByVal close As String, Optional ByVal inner As String = Nothing)
         Dim start As Integer = editor.SelectionStart
-        Dim inner As String = editor.SelectedText
+        If inner Is Nothing Then inner = editor.SelectedText
         Insert(open & inner & close)
         editor.Select(start + open.Length, inner.Length)
     End Sub
@@ -334,7 +334,7 @@ Public Class HtmlEditorControl
     Public Sub FormatList(ByVal listType As HtmlListType)
         Dim tag As String = If(listType = HtmlListType.OrderedList, "ol", "ul")
         Dim lines As String() = editor.SelectedText.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
-        Wrap("<" & tag & "><li>" & String.Join("</li><li>", lines) & "</li></" & tag & ">", "")
+        Wrap("<" & tag & "><li>", "</li></" & tag & ">", String.Join("</li><li>", lines))
     End Sub
 
     Public Sub FormatFontAttributesPrompt()
