@@ -10,6 +10,19 @@ Public Class DatabaseTests
         Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strFile & ";"
     End Function
 
+    'Runs a job that ends in message boxes, answering each with its default button.
+    Friend Shared Sub AnsweringMessageBoxes(ByVal job As Action)
+        Using objTimer As New System.Windows.Forms.Timer() With {.Interval = 100}
+            AddHandler objTimer.Tick, Sub()
+                                          For Each objForm As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+                                              If objForm.Modal Then objForm.Close()
+                                          Next
+                                      End Sub
+            objTimer.Start()
+            job()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub DataAccessRunsTheJetSqlTheCodeSends()
         Dim objData As New DorvaTor.DataAccess(FreshDatabase())
@@ -25,6 +38,26 @@ Public Class DatabaseTests
         Assert.True(objData.RecordExists("PROVINCE", "ID", "WHERE Name = ""LAGUNES"""))
         objData.blnExecuteSQL("DELETE * FROM PROVINCE WHERE CountryID = ""c1""")
         Assert.False(objData.RecordExists("PROVINCE", "ID", "WHERE Name = ""Lagunes"""))
+    End Sub
+
+    <Fact>
+    Public Sub CompactingKeepsTheRowsInASmallerOrEqualFile()
+        Dim strConnection As String = FreshDatabase()
+        Dim objData As New DorvaTor.DataAccess(strConnection)
+        For i As Integer = 1 To 200
+            objData.blnExecuteSQL("INSERT INTO CLIENTCOMMENTS (ID, Comment) VALUES (""" & i & """, """ & New String("x"c, 2000) & """)")
+        Next
+        objData.blnExecuteSQL("DELETE FROM CLIENTCOMMENTS WHERE ID <> ""7""")
+        objData.Close()
+        Dim strFile As String = objData.DatabasePath
+        Dim lngBefore As Long = New FileInfo(strFile).Length
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor")
+
+        AnsweringMessageBoxes(Sub() DorvaTor.DatabaseCompacter.Compact(strConnection))
+
+        Assert.True(New FileInfo(strFile).Length < lngBefore)
+        Assert.True(objData.RecordExists("CLIENTCOMMENTS", "ID", "WHERE ID = ""7"""))
+        Assert.True(objData.RecordExists("TASKTYPE", "ID", "WHERE TypeName = ""Open House"""))
     End Sub
 
 End Class
