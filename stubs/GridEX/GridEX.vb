@@ -9,6 +9,9 @@ Public Class GridEX
 
     Private WithEvents mView As New DataGridView
     Private ReadOnly mGroupByBox As New Label
+    Private WithEvents mFilterView As New DataGridView
+    Private mFilterMode As FilterMode
+    Private mLoadingFilter As Boolean
     Private ReadOnly mTable As GridEXTable
     Private mData As DataTable
     Private ReadOnly mRows As New List(Of GridEXRow)
@@ -44,7 +47,17 @@ Public Class GridEX
         mGroupByBox.TextAlign = ContentAlignment.MiddleLeft
         mGroupByBox.BackColor = SystemColors.ControlDark
         mGroupByBox.ForeColor = SystemColors.ControlLightLight
+        mFilterView.Dock = DockStyle.Top
+        mFilterView.ColumnHeadersVisible = False
+        mFilterView.RowHeadersVisible = False
+        mFilterView.AllowUserToAddRows = False
+        mFilterView.AllowUserToDeleteRows = False
+        mFilterView.AllowUserToResizeRows = False
+        mFilterView.ScrollBars = ScrollBars.None
+        mFilterView.BackgroundColor = SystemColors.Info
+        mFilterView.Visible = False
         Controls.Add(mView)
+        Controls.Add(mFilterView)
         Controls.Add(mGroupByBox)
         For Each s As GridEXFormatStyle In New GridEXFormatStyle() {RowFormatStyle, AlternatingRowFormatStyle, SelectedFormatStyle, HeaderFormatStyle, GroupRowFormatStyle}
             AddHandler s.Changed, AddressOf FormatStyleChanged
@@ -90,7 +103,6 @@ Public Class GridEX
     Public Property BlendColor() As Color
     Public Property FrozenColumns() As Integer
     Public Property HideSelection() As HideSelection
-    Public Property FilterMode() As FilterMode
     Public Property AutoEdit() As Boolean
     Public Property AutomaticSort() As Boolean = True
     Public Property CellSelectionMode() As CellSelectionMode
@@ -154,6 +166,17 @@ Public Class GridEX
         End Get
         Set(ByVal value As Color)
             mView.GridColor = value
+        End Set
+    End Property
+
+    ''' <summary>Automatic shows a filter row over the rows: text typed under a column keeps the rows whose value begins with it.</summary>
+    Public Property FilterMode() As FilterMode
+        Get
+            Return mFilterMode
+        End Get
+        Set(ByVal value As FilterMode)
+            mFilterMode = value
+            ShowFilterRow()
         End Set
     End Property
 
@@ -291,7 +314,7 @@ Public Class GridEX
     ''' <summary>The row that holds the filter's text for each column.</summary>
     Public ReadOnly Property FilterRow() As GridEXRow
         Get
-            If mFilterRow Is Nothing Then mFilterRow = New GridEXRow(mTable, RowType.Record, Nothing)
+            If mFilterRow Is Nothing Then mFilterRow = New GridEXRow(mTable, RowType.Record, Nothing) With {.IsFilterRow = True}
             Return mFilterRow
         End Get
     End Property
@@ -364,6 +387,67 @@ Public Class GridEX
         End Try
         ApplyReadOnly()
         LoadRows()
+        ShowFilterRow()
+    End Sub
+
+    ''' <summary>Shows the filter row, one cell under each column, holding the filter row's texts.</summary>
+    Friend Sub ShowFilterRow()
+        If mLoadingFilter Then Return
+        mFilterView.Visible = (mFilterMode = FilterMode.Automatic AndAlso mTable.Columns.Count > 0)
+        If Not mFilterView.Visible Then Return
+        mLoadingFilter = True
+        Try
+            If mFilterView.Columns.Count <> mView.Columns.Count Then
+                mFilterView.Rows.Clear()
+                mFilterView.Columns.Clear()
+                For Each vc As DataGridViewColumn In mView.Columns
+                    mFilterView.Columns.Add(New DataGridViewTextBoxColumn With {.Name = vc.Name, .Tag = vc.Tag})
+                Next
+                mFilterView.Rows.Add()
+            End If
+            For Each fc As DataGridViewColumn In mFilterView.Columns
+                mFilterView.Rows(0).Cells(fc.Index).Value = FilterRow.Cells.Find(CType(fc.Tag, GridEXColumn)).Text
+            Next
+            mFilterView.Height = mFilterView.Rows(0).Height + 2
+            SyncFilterColumns()
+        Finally
+            mLoadingFilter = False
+        End Try
+    End Sub
+
+    Private Sub SyncFilterColumns()
+        If Not mFilterView.Visible OrElse mFilterView.Columns.Count <> mView.Columns.Count Then Return
+        For Each vc As DataGridViewColumn In mView.Columns
+            mFilterView.Columns(vc.Index).Visible = vc.Visible
+            mFilterView.Columns(vc.Index).Width = vc.Width
+        Next
+        mFilterView.HorizontalScrollingOffset = mView.HorizontalScrollingOffset
+    End Sub
+
+    ''' <summary>Text typed in the filter row filters the rows on every column that has some.</summary>
+    Private Sub mFilterView_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles mFilterView.CellValueChanged
+        If mLoadingFilter OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+        mLoadingFilter = True
+        Try
+            Dim cond As New GridEXFilterCondition()
+            For Each fc As DataGridViewColumn In mFilterView.Columns
+                Dim col As GridEXColumn = CType(fc.Tag, GridEXColumn)
+                Dim text As String = If(mFilterView.Rows(0).Cells(fc.Index).Value, "").ToString()
+                FilterRow.Cells.Find(col).Value = text
+                If text <> "" Then cond.AddCondition(New GridEXFilterCondition(col, ConditionOperator.BeginsWith, text))
+            Next
+            mTable.ApplyFilter(If(cond.Conditions.Count = 0, Nothing, cond))
+        Finally
+            mLoadingFilter = False
+        End Try
+    End Sub
+
+    Private Sub mView_ColumnWidthChanged(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs) Handles mView.ColumnWidthChanged
+        SyncFilterColumns()
+    End Sub
+
+    Private Sub mView_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles mView.Scroll
+        SyncFilterColumns()
     End Sub
 
     ''' <summary>Lays out the shown rows: the bound records that pass the filter, sorted by groups and sort keys, with a group row where a group's value changes.</summary>
@@ -510,6 +594,7 @@ Public Class GridEX
             If mColumnAutoResize AndAlso total > 0 AndAlso room > 20 Then w = Math.Max(CInt(w * room / total), 5)
             col.ViewColumn.Width = Math.Max(w, 2)
         Next
+        SyncFilterColumns()
     End Sub
 
     Protected Overrides Sub OnResize(ByVal e As EventArgs)

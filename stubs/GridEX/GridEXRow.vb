@@ -12,6 +12,8 @@ Public Class GridEXRow
 
     Public ReadOnly Property RowType() As RowType
     Friend ReadOnly Property DataRow() As DataRow
+    ''' <summary>The grid's filter row: its cells hold the text typed to filter each column.</summary>
+    Friend Property IsFilterRow() As Boolean
     ''' <summary>For a group row: the text it shows.</summary>
     Friend Property GroupCaption() As String = ""
     ''' <summary>For a record: its place among the shown records.</summary>
@@ -93,6 +95,7 @@ Public Class GridEXCell
                 mRow.DataRow(Column.DataMember) = If(value Is Nothing, DBNull.Value, value)
             Else
                 mOwnValue = value
+                If mRow.IsFilterRow AndAlso Column.Table IsNot Nothing AndAlso Column.Table.Owner IsNot Nothing Then Column.Table.Owner.ShowFilterRow()
             End If
         End Set
     End Property
