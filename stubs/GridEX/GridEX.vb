@@ -47,6 +47,10 @@ Public Class GridEX
         mGroupByBox.TextAlign = ContentAlignment.MiddleLeft
         mGroupByBox.BackColor = SystemColors.ControlDark
         mGroupByBox.ForeColor = SystemColors.ControlLightLight
+        mGroupByBox.AllowDrop = True
+        AddHandler mGroupByBox.DragEnter, AddressOf GroupByBox_DragEnter
+        AddHandler mGroupByBox.DragDrop, AddressOf GroupByBox_DragDrop
+        AddHandler mGroupByBox.DoubleClick, AddressOf GroupByBox_DoubleClick
         mFilterView.Dock = DockStyle.Top
         mFilterView.ColumnHeadersVisible = False
         mFilterView.RowHeadersVisible = False
@@ -731,9 +735,14 @@ Public Class GridEX
         If Not mLoading Then RaiseEvent SelectionChanged(Me, EventArgs.Empty)
     End Sub
 
-    ''' <summary>A right click selects the row under the mouse unless it is selected already.</summary>
+    ''' <summary>A right click selects the row under the mouse unless it is selected already; a left press on a header may start a drag to the group-by box.</summary>
     Private Sub mView_CellMouseDown(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles mView.CellMouseDown
         If e.Button = MouseButtons.Right AndAlso e.RowIndex >= 0 AndAlso Not mView.Rows(e.RowIndex).Selected Then MoveTo(e.RowIndex)
+        mDragColumn = Nothing
+        If e.RowIndex = -1 AndAlso e.ColumnIndex >= 0 AndAlso e.Button = MouseButtons.Left Then
+            mDragColumn = CType(mView.Columns(e.ColumnIndex).Tag, GridEXColumn)
+            mDragStart = Control.MousePosition
+        End If
     End Sub
 
     ''' <summary>A click on a column header sorts on that column, the other way on a second click.</summary>
@@ -743,6 +752,37 @@ Public Class GridEX
         Dim order As SortOrder = If(col.SortOrder = SortOrder.Ascending, SortOrder.Descending, SortOrder.Ascending)
         mTable.SortKeys.ClearItems()
         mTable.SortKeys.Add(New GridEXSortKey(col, order))
+    End Sub
+
+    Private mDragColumn As GridEXColumn
+    Private mDragStart As Point
+
+    ''' <summary>A column header dragged onto the group-by box groups the rows by that column.</summary>
+    Private Sub mView_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles mView.MouseMove
+        If mDragColumn Is Nothing OrElse e.Button <> MouseButtons.Left OrElse Not mGroupByBox.Visible Then Return
+        Dim p As Point = Control.MousePosition
+        If Math.Abs(p.X - mDragStart.X) + Math.Abs(p.Y - mDragStart.Y) < 8 Then Return
+        Dim col As GridEXColumn = mDragColumn
+        mDragColumn = Nothing
+        mView.DoDragDrop(col.Key, DragDropEffects.Copy)
+    End Sub
+
+    Private Sub GroupByBox_DragEnter(ByVal sender As Object, ByVal e As DragEventArgs)
+        If e.Data.GetDataPresent(GetType(String)) Then e.Effect = DragDropEffects.Copy
+    End Sub
+
+    Private Sub GroupByBox_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs)
+        Dim col As GridEXColumn = mTable.Columns(CStr(e.Data.GetData(GetType(String))))
+        For Each g As GridEXGroup In mTable.Groups
+            If g.Column Is col Then Return
+        Next
+        mTable.Groups.Add(New GridEXGroup(col))
+    End Sub
+
+    ''' <summary>A double click on the group-by box takes off the innermost group.</summary>
+    Private Sub GroupByBox_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+        If mTable.Groups.Count = 0 Then Return
+        mTable.Groups.RemoveAt(mTable.Groups.Count - 1)
     End Sub
 
     Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)

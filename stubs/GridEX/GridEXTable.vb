@@ -311,6 +311,11 @@ Public Class GridEXGroupCollection
         mTable.Changed()
     End Sub
 
+    Friend Sub RemoveAt(ByVal index As Integer)
+        mItems.RemoveAt(index)
+        mTable.Changed()
+    End Sub
+
     Friend Sub ClearItems()
         mItems.Clear()
     End Sub
