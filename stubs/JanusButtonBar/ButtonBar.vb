@@ -312,7 +312,7 @@ Public Class ButtonBar
                     g.DrawImage(h.Key.Image, x, r.Y + (r.Height - 16) \ 2, 16, 16)
                     x += 20
                 End If
-                TextRenderer.DrawText(g, h.Key.Text, bold, New Rectangle(x, r.Y, r.Width - x, r.Height), ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+                TextRenderer.DrawText(g, h.Key.Text, bold, New Rectangle(x, r.Y, r.Width - x, r.Height), ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.NoPrefix)
                 If h.Key IsNot mSelectedGroup Then Continue For
                 For Each i In h.Key.Items.List
                     Dim back As Color = Color.Empty
@@ -332,7 +332,7 @@ Public Class ButtonBar
                         End If
                     End If
                     ix += 22
-                    TextRenderer.DrawText(g, i.Text, Font, New Rectangle(ix, i.Bounds.Y, Width - ix, ItemHeight), If(i.Enabled, ForeColor, SystemColors.GrayText), TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+                    TextRenderer.DrawText(g, i.Text, Font, New Rectangle(ix, i.Bounds.Y, Width - ix, ItemHeight), If(i.Enabled, ForeColor, SystemColors.GrayText), TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.NoPrefix)
                 Next
             Next
         End Using

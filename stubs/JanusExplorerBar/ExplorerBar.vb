@@ -281,8 +281,8 @@ Public Class ExplorerBar
                 If HoverItemFormatStyle.Font IsNot Nothing Then itemFont = HoverItemFormatStyle.Font
                 If Not HoverItemFormatStyle.ForeColor.IsEmpty Then colour = HoverItemFormatStyle.ForeColor
             End If
-            Dim flags As TextFormatFlags = TextFormatFlags.WordBreak
-            If i.IsLink Then flags = TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis
+            Dim flags As TextFormatFlags = TextFormatFlags.WordBreak Or TextFormatFlags.NoPrefix
+            If i.IsLink Then flags = TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.NoPrefix
             Select Case i.TextAlignment
                 Case Alignment.Center : flags = flags Or TextFormatFlags.HorizontalCenter
                 Case Alignment.Far : flags = flags Or TextFormatFlags.Right
