@@ -15,7 +15,7 @@ Public Class DatabaseTests
         Using objTimer As New System.Windows.Forms.Timer() With {.Interval = 100}
             AddHandler objTimer.Tick, Sub()
                                           For Each objForm As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
-                                              If objForm.Modal Then objForm.Close()
+                                              If objForm.GetType().Name = "MessageBoxForm" Then objForm.Close()
                                           Next
                                       End Sub
             objTimer.Start()
