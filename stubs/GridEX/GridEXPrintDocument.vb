@@ -47,30 +47,36 @@ Public Class GridEXPrintDocument
         End Get
     End Property
 
-    Private Function RowsPerPage(ByVal area As Rectangle, ByVal first As Boolean) As Integer
-        Dim lines As Integer = CInt(Math.Floor(area.Height / LineHeight)) - 2
-        If first OrElse RepeatHeaders Then lines -= 1
-        Return Math.Max(lines, 1)
+    ''' <summary>How many rows a page of this area holds under its page header and (on the first page, or on each with RepeatHeaders) the column headers, above its footer.</summary>
+    Private Function RowsOnPage(ByVal area As Rectangle, ByVal page As Integer) As Integer
+        Dim h As Single = LineHeight
+        Dim y As Single = area.Top + h
+        If page = 1 OrElse RepeatHeaders Then y += h
+        Dim n As Integer = 0
+        While y + h <= area.Bottom - h
+            n += 1
+            y += h
+        End While
+        Return Math.Max(n, 1)
     End Function
 
     Protected Overrides Sub OnBeginPrint(ByVal e As PrintEventArgs)
         MyBase.OnBeginPrint(e)
         mPage = 0
         mNextRow = 0
-        Dim rows As Integer = If(GridEX Is Nothing, 0, GridEX.DisplayRows.Count)
-        Dim area As Rectangle = DefaultPageSettings.Bounds
-        Dim m As Margins = DefaultPageSettings.Margins
-        area = New Rectangle(area.Left + m.Left, area.Top + m.Top, area.Width - m.Left - m.Right, area.Height - m.Top - m.Bottom)
-        mTotalPages = 1
-        Dim left As Integer = rows - RowsPerPage(area, True)
-        While left > 0
-            mTotalPages += 1
-            left -= RowsPerPage(area, False)
-        End While
+        mTotalPages = 0
     End Sub
 
     Protected Overrides Sub OnPrintPage(ByVal e As PrintPageEventArgs)
         mPage += 1
+        If mPage = 1 Then
+            Dim left As Integer = If(GridEX Is Nothing, 0, GridEX.DisplayRows.Count) - RowsOnPage(e.MarginBounds, 1)
+            mTotalPages = 1
+            While left > 0
+                mTotalPages += 1
+                left -= RowsOnPage(e.MarginBounds, mTotalPages)
+            End While
+        End If
         MyBase.OnPrintPage(e)
         If e.Cancel Then Return
         Dim g As Graphics = e.Graphics
@@ -121,8 +127,8 @@ Public Class GridEXPrintDocument
             y += h
         End If
 
-        Dim bottom As Single = area.Bottom - h
-        While mNextRow < rows.Count AndAlso y + h <= bottom
+        Dim last As Integer = mNextRow + RowsOnPage(area, mPage)
+        While mNextRow < rows.Count AndAlso mNextRow < last
             Dim r As GridEXRow = rows(mNextRow)
             Dim f As Font = font
             Dim back As Color = Color.Empty
