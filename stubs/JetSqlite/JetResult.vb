@@ -63,7 +63,8 @@ Public NotInheritable Class JetResult
 
     Friend Shared Function Load(ByVal reader As SqliteDataReader, ByVal translation As JetSqlTranslator.Translation, ByVal connection As SqliteConnection, ByVal withSchema As Boolean) As JetResult
         Dim objResult As New JetResult()
-        Dim intCount As Integer = reader.FieldCount
+        'Asked for key information, SQLite adds hidden key columns after the selected ones: they are left out.
+        Dim intCount As Integer = reader.VisibleFieldCount
         Dim blnDeclared(intCount - 1) As Boolean
         For i As Integer = 0 To intCount - 1
             objResult.m_colNames.Add(reader.GetName(i))
@@ -72,7 +73,12 @@ Public NotInheritable Class JetResult
             blnDeclared(i) = strType <> ""
             objResult.m_colTypes.Add(If(blnDeclared(i), reader.GetFieldType(i), GetType(Object)))
         Next
-        If withSchema OrElse HasDuplicateNames(objResult.m_colNames) Then objResult.m_objSchema = reader.GetSchemaTable()
+        If withSchema OrElse HasDuplicateNames(objResult.m_colNames) Then
+            objResult.m_objSchema = reader.GetSchemaTable()
+            While objResult.m_objSchema.Rows.Count > intCount
+                objResult.m_objSchema.Rows.RemoveAt(intCount)
+            End While
+        End If
         While reader.Read()
             Dim objRow(intCount - 1) As Object
             For i As Integer = 0 To intCount - 1

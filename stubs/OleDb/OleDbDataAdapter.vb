@@ -43,6 +43,18 @@ Namespace Global.System.Data.OleDb
             DataAdapter = adapter
         End Sub
 
+        'A SELECT over a join writes back to the table of its key: the other tables' columns are only shown.
+        Protected Overrides Function GetSchemaTable(ByVal sourceCommand As DbCommand) As DataTable
+            Dim objSchema As DataTable = MyBase.GetSchemaTable(sourceCommand)
+            Dim objKey As DataRow = objSchema.Select("IsKey = True").FirstOrDefault()
+            If objKey IsNot Nothing Then
+                For Each objRow As DataRow In objSchema.Rows
+                    If Not Equals(objRow("BaseTableName"), objKey("BaseTableName")) Then objRow("BaseTableName") = DBNull.Value
+                Next
+            End If
+            Return objSchema
+        End Function
+
         Protected Overrides Sub ApplyParameterInfo(ByVal parameter As DbParameter, ByVal datarow As DataRow, ByVal statementType As StatementType, ByVal whereClause As Boolean)
         End Sub
 

@@ -60,4 +60,27 @@ Public Class DatabaseTests
         Assert.True(objData.RecordExists("TASKTYPE", "ID", "WHERE TypeName = ""Open House"""))
     End Sub
 
+    <Fact>
+    Public Sub EmailTemplatesExportThenImportBringsBackTheTemplates()
+        Dim strConnection As String = FreshDatabase()
+        Dim objData As New DorvaTor.DataAccess(strConnection)
+        objData.blnExecuteSQL("INSERT INTO EMAILTEMPLATES (ID, TemplateName, TemplateDescr, TemplateTypeID, DocumentHTML, UseHTML, StyleID, Subject) VALUES (""t1"", ""Welcome"", ""First letter"", ""e7ca084c-39fb-4a58-9c1d-28a0a4c546ff"", ""<p class=""""x"""">O'Brien & co</p>"", True, """", ""Hello"")")
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".rat")
+        Dim objExporter As New DorvaTor.ArtVandelayImporterExporter(strConnection, strFile)
+        objExporter.Export("SELECT EMAILTEMPLATE_TYPE.*, EMAILTEMPLATES.* FROM EMAILTEMPLATE_TYPE INNER JOIN EMAILTEMPLATES ON EMAILTEMPLATE_TYPE.ID = EMAILTEMPLATES.TemplateTypeID;", "EMAILTEMPLATES")
+        objData.blnExecuteSQL("DELETE FROM EMAILTEMPLATES")
+
+        Dim objImporter As New DorvaTor.ArtVandelayImporterExporter(strConnection, strFile)
+        Assert.True(objImporter.DataExists("EMAILTEMPLATES"))
+        objImporter.Import()
+        objImporter.UpdateEmailTemplatesData()
+
+        Dim rdr = objData.blnExecuteSQL("SELECT * FROM EMAILTEMPLATES")
+        Assert.True(rdr.Read())
+        Assert.Equal("<p class=""x"">O'Brien & co</p>", rdr("DocumentHTML"))
+        Assert.Equal(True, rdr("UseHTML"))
+        Assert.False(rdr.Read())
+        Assert.Equal(4L, DorvaTor.Culture.GetRecordCount("EMAILTEMPLATE_TYPE", "1=1", strConnection))
+    End Sub
+
 End Class
