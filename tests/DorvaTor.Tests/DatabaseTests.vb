@@ -83,4 +83,11 @@ Public Class DatabaseTests
         Assert.Equal(4L, DorvaTor.Culture.GetRecordCount("EMAILTEMPLATE_TYPE", "1=1", strConnection))
     End Sub
 
+    <Fact>
+    Public Sub AMissingDatabaseFileIsADatabaseError()
+        Dim objData As New DorvaTor.DataAccess("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".mdb") & ";")
+        Assert.Null(objData.GetDataSet("SELECT * FROM COUNTRY", "COUNTRY"))
+        Assert.False(objData.RecordExists("COUNTRY", "ID", ""))
+    End Sub
+
 End Class
