@@ -1,6 +1,7 @@
 Imports System.IO
 
 'The database jobs: DorvaTor's own data classes on a fresh copy of the shipped database.
+<Collection("User folder")>
 Public Class DatabaseTests
 
     'A copy of the database.mdb that the build made, and its Jet connection string.
