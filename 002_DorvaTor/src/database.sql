@@ -294,14 +294,14 @@ INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('UserTelephone', NULL);
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('ApplicationLoginUsername', NULL);
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('ApplicationLoginPassword', NULL);
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('ApplicationLoginRememberPassword', 'True');
-INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Text1', NULL);
-INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Text2', NULL);
-INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Text3', NULL);
-INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Text4', NULL);
-INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Text5', NULL);
-INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Date1', NULL);
-INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Date2', NULL);
-INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Date3', NULL);
+INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Text1', '');
+INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Text2', '');
+INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Text3', '');
+INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Text4', '');
+INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Text5', '');
+INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Date1', '');
+INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Date2', '');
+INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Date3', '');
 INSERT INTO SCHEDULESETTINGS (KeyName, KeyValue) VALUES ('ScheduleWorkDayStartTime','08:00:00'), ('ScheduleWorkDayEndTime','17:00:00'), ('ScheduleDefaultView','0'); -- view = CInt of Janus ScheduleView, value 0 assumed
 INSERT INTO ACCOUNTINGSETTINGS (KeyName, KeyValue) VALUES ('IncomeGSTRate','0'), ('IncomeProvStateTaxRate','0'), ('ExpenseGSTRate','0'), ('ExpenseProvStateTaxRate','0');
 INSERT INTO COMMISSION_CONFIG VALUES ('d59bc5fd-34fb-4678-a346-75893835181d', 1, 0, 0, 0, 0, 0, 0, 0, '0', '0'); -- exactly one row, no NULLs (Culture.vb:1263-1272 has no null checks; CurrencyFlat/Tiered are combo indexes, CommissionRates.vb:84-85)
