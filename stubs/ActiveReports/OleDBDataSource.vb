@@ -8,6 +8,8 @@ Namespace DataSources
         Public Property ConnectionString As String
         Public Property SQL As String
         Public Property CommandTimeout As Integer
+        ' Values for the ? marks of the SQL, in their order.
+        Public ReadOnly Property Parameters As New List(Of Object)
 
         Public Sub New(ByVal connectionString As String, ByVal sql As String, ByVal commandTimeout As Integer)
             Me.ConnectionString = connectionString
@@ -19,7 +21,7 @@ Namespace DataSources
         Friend Sub Load(ByRef names As IList(Of String), ByRef rows As IList(Of Object()))
             Using objConnection As New JetSqlite.JetConnection(ConnectionString)
                 objConnection.Open()
-                Dim objResult As JetSqlite.JetResult = objConnection.Execute(SQL)
+                Dim objResult As JetSqlite.JetResult = objConnection.Execute(SQL, Parameters)
                 names = objResult.ColumnNames
                 rows = objResult.Rows
             End Using
