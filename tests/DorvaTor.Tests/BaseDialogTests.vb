@@ -2,6 +2,8 @@ Imports System.IO
 Imports System.Windows.Forms
 
 'The add/edit dialogs on dlgBaseDialog: OK runs the dialog's own Save.
+'It points the user's folder (XDG_CONFIG_HOME) elsewhere while Culture starts.
+<Collection("User folder")>
 Public Class BaseDialogTests
 
     <Fact>
