@@ -118,3 +118,52 @@ Public Class ReportTests
     End Sub
 
 End Class
+
+'A bound report reads the database of the main window's Culture, which opens the user's copy; it
+'points the user's folder (XDG_CONFIG_HOME) at a fresh copy for a while.
+<Collection("User folder")>
+Public Class BoundReportTests
+
+    <Fact>
+    Public Sub IncomeByAccountGroupsEntriesByPeriodAndAccountWithTheirTotals()
+        Dim strConfig As String = IO.Path.Combine(IO.Path.GetTempPath(), "dorvator-home-" & Guid.NewGuid().ToString())
+        Dim strOldConfig As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        IO.Directory.CreateDirectory(IO.Path.Combine(strConfig, "DorvaTor"))
+        For Each strFile As String In {"database.mdb", "dorvator.udl"}
+            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, strFile), IO.Path.Combine(strConfig, "DorvaTor", strFile))
+        Next
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strConfig)
+        Try
+            Dim objReport As New DorvaTor.rptAccountingEntriesIncomeByAccount("")
+            Dim objData As New DorvaTor.DataAccess(CType(objReport.DataSource, DataDynamics.ActiveReports.DataSources.OleDBDataSource).ConnectionString)
+            For Each strStatement As String In {
+                "INSERT INTO ACCOUNTINGPERIOD (ID, PeriodName, StartDate, EndDate, IsActive) VALUES (""rp1"", ""FY2031"", ""2031-01-01"", ""2031-12-31"", True)",
+                "INSERT INTO ACCOUNTLEVEL1 (ID, AccountName, GLCode) VALUES (""ra1"", ""Commissions"", ""4100"")",
+                "INSERT INTO ACCOUNTLEVEL1 (ID, AccountName, GLCode) VALUES (""ra2"", ""Referral Fees"", ""4200"")",
+                "INSERT INTO ACCOUNTINGENTRY_INCOME (ID, AccountingPeriodID, AccountID, EntryDate, Description, Amount, GST, ProvStateTax) VALUES (""ri1"", ""rp1"", ""ra1"", ""2031-01-05"", ""Sale on Elm"", 100, 5, 7)",
+                "INSERT INTO ACCOUNTINGENTRY_INCOME (ID, AccountingPeriodID, AccountID, EntryDate, Description, Amount, GST, ProvStateTax) VALUES (""ri2"", ""rp1"", ""ra1"", ""2031-01-09"", ""Sale on Oak"", 50.25, 2.5, 3.5)",
+                "INSERT INTO ACCOUNTINGENTRY_INCOME (ID, AccountingPeriodID, AccountID, EntryDate, Description, Amount, GST, ProvStateTax) VALUES (""ri3"", ""rp1"", ""ra2"", ""2031-01-20"", ""Referral"", 30, 1.5, 2)"}
+                objData.blnExecuteSQL(strStatement)
+            Next
+            objData.Close()
+
+            Using objViewer As New DorvaTor.frmReportViewer(True, True, objReport, "Income by Period & Account", False, True)
+                objViewer.Show()
+                CType(objViewer.Controls.Find("chkDateFilter", True)(0), System.Windows.Forms.CheckBox).Checked = True
+                CType(objViewer.Controls.Find("dtpFromDate", True)(0), System.Windows.Forms.DateTimePicker).Value = New Date(2031, 1, 1)
+                CType(objViewer.Controls.Find("dtpToDate", True)(0), System.Windows.Forms.DateTimePicker).Value = New Date(2031, 12, 31)
+                CType(objViewer.Controls.Find("btnRunReport", True)(0), System.Windows.Forms.Button).PerformClick()
+            End Using
+            Dim strText As String = String.Join(vbLf, objReport.Document.Pages.Select(Function(p) p.GetText()))
+            'Commissions' two entries and their total come before Referral Fees' entry and its total.
+            Dim intAt As Integer = 0
+            For Each strExpected As String In {"FY2031", "Commissions", "Sale on Elm", "Sale on Oak", "$150.25", "Referral Fees", "Referral", "$30.00", "$180.25"}
+                intAt = strText.IndexOf(strExpected, intAt)
+                Assert.True(intAt >= 0, strExpected & " missing in order from:" & vbLf & strText)
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strOldConfig)
+        End Try
+    End Sub
+
+End Class
