@@ -51,4 +51,27 @@ Public Class JanusUIFormsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ListComboIsFilledFromTheDatabaseWithItsIdsInStep()
+        Dim strConnection As String = DatabaseTests.FreshDatabase()
+        Dim objData As New DorvaTor.DataAccess(strConnection)
+        objData.blnExecuteSQL("INSERT INTO COUNTRY (ID, Name, Abbreviation) VALUES (""c-mx"", ""Mexico"", ""MX"")")
+        objData.Close()
+        Dim objBO As New DorvaTor.BusinessObject(Nothing, "COUNTRY", strConnection)
+        Dim cboCountry As New Janus.Windows.EditControls.UIComboBox()
+        Dim objIDs As New ArrayList()
+
+        ' A second fill replaces the first, as when a form reloads its lists.
+        objBO.InitListUI("SELECT ID, Name FROM COUNTRY ORDER BY COUNTRY.Name;", "Name", cboCountry, objIDs, strConnection, False)
+        objBO.InitListUI("SELECT ID, Name FROM COUNTRY ORDER BY COUNTRY.Name;", "Name", cboCountry, objIDs, strConnection, True)
+
+        Assert.Equal(objIDs.Count, cboCountry.Items.Count)
+        Assert.Equal(0, cboCountry.SelectedIndex)
+        Assert.Equal("", cboCountry.Items(0).Text)
+        ' Forms select by the shown text and read the ID at the same index.
+        cboCountry.SelectedValue = "Mexico"
+        Assert.Equal("Mexico", cboCountry.Text)
+        Assert.Equal("c-mx", objIDs(cboCountry.SelectedIndex))
+    End Sub
+
 End Class
