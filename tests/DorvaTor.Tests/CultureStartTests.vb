@@ -1,8 +1,6 @@
 Imports System.IO
 
 'The program's start: Culture opens the user's copy of the shipped database and reads its settings.
-'It points the user's folder (XDG_CONFIG_HOME) elsewhere for a while, so it runs with no other test beside it.
-<Collection("User folder")>
 Public Class CultureStartTests
 
     <Fact>
@@ -26,8 +24,4 @@ Public Class CultureStartTests
         End Try
     End Sub
 
-End Class
-
-<CollectionDefinition("User folder", DisableParallelization:=True)>
-Public Class UserFolderCollection
 End Class

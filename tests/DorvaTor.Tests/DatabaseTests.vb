@@ -1,7 +1,6 @@
 Imports System.IO
 
 'The database jobs: DorvaTor's own data classes on a fresh copy of the shipped database.
-<Collection("User folder")>
 Public Class DatabaseTests
 
     'A copy of the database.mdb that the build made, and its Jet connection string.
@@ -11,18 +10,40 @@ Public Class DatabaseTests
         Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strFile & ";"
     End Function
 
-    'Runs a job that ends in message boxes, answering each with its default button.
-    Friend Shared Sub AnsweringMessageBoxes(ByVal job As Action)
+    'The database of the main window's Culture, which the business objects use: the program's
+    'start copied the shipped one into the user's folder (here a temporary one).
+    Friend Shared Function ProgramDatabase() As String
+        SyncLock GetType(DatabaseTests)
+            Dim strConfig As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+            If strConfig Is Nothing OrElse Not File.Exists(Path.Combine(strConfig, "DorvaTor", "database.mdb")) Then
+                strConfig = Path.Combine(Path.GetTempPath(), "dorvator-home-" & Guid.NewGuid().ToString())
+                Directory.CreateDirectory(Path.Combine(strConfig, "DorvaTor"))
+                For Each strFile As String In {"database.mdb", "dorvator.udl"}
+                    File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, strFile), Path.Combine(strConfig, "DorvaTor", strFile))
+                Next
+                Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strConfig)
+            End If
+        End SyncLock
+        Return New DorvaTor.Country(Nothing).DataAccObject.DBConnString
+    End Function
+
+    'Runs a job that may end in message boxes, answering each with its default button; returns how many there were.
+    Friend Shared Function AnsweringMessageBoxes(ByVal job As Action) As Integer
+        Dim intBoxes As Integer = 0
         Using objTimer As New System.Windows.Forms.Timer() With {.Interval = 100}
             AddHandler objTimer.Tick, Sub()
                                           For Each objForm As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
-                                              If objForm.GetType().Name = "MessageBoxForm" Then objForm.Close()
+                                              If objForm.GetType().Name = "MessageBoxForm" Then
+                                                  intBoxes += 1
+                                                  objForm.Close()
+                                              End If
                                           Next
                                       End Sub
             objTimer.Start()
             job()
         End Using
-    End Sub
+        Return intBoxes
+    End Function
 
     <Fact>
     Public Sub DataAccessRunsTheJetSqlTheCodeSends()
@@ -89,6 +110,65 @@ Public Class DatabaseTests
         Dim objData As New DorvaTor.DataAccess("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".mdb") & ";")
         Assert.Null(objData.GetDataSet("SELECT * FROM COUNTRY", "COUNTRY"))
         Assert.False(objData.RecordExists("COUNTRY", "ID", ""))
+    End Sub
+
+    <Fact>
+    Public Sub CountryIsSavedReadChangedAndDeletedOnceNoProvinceUsesIt()
+        Dim strConnection As String = ProgramDatabase()
+        Dim objCountry As New DorvaTor.Country(Nothing)
+        objCountry.Save("""Narnia"", ""NA""")
+        Dim rdr = objCountry.GetRecord(objCountry.ObjectID)
+        Assert.True(rdr.Read())
+        Assert.Equal("NA", rdr("ABBREVIATION"))
+        objCountry.ReSave("SET Name = ""Narnia's Realm"", Abbreviation = ""NR""WHERE ID = """ & objCountry.ObjectID & """")
+        rdr = objCountry.GetRecord(objCountry.ObjectID)
+        Assert.True(rdr.Read())
+        Assert.Equal("Narnia's Realm", rdr("Name"))
+
+        Dim objProvince As New DorvaTor.Province(Nothing)
+        objProvince.Save("""Cair Paravel"", ""CP"", """ & objCountry.ObjectID & """")
+        Dim enmProblem As DorvaTor.Enumerations.CountryReferentialIntegrities = DorvaTor.Enumerations.CountryReferentialIntegrities.Customer
+        Assert.False(DorvaTor.Country.DeletionOK(objCountry.ObjectID, strConnection, enmProblem))
+        Assert.Equal(DorvaTor.Enumerations.CountryReferentialIntegrities.Province, enmProblem)
+        objProvince.Delete()
+        Assert.True(DorvaTor.Country.DeletionOK(objCountry.ObjectID, strConnection, enmProblem))
+        objCountry.Delete()
+        Assert.Equal(0L, DorvaTor.Culture.GetRecordCount("COUNTRY", "Name = ""NARNIA'S REALM""", strConnection))
+    End Sub
+
+    <Fact>
+    Public Sub UpdatingTheDatabaseTwiceLeavesOneVersionAndNoError()
+        Dim strConnection As String = ProgramDatabase()
+        Dim strVersion As String = GetType(DorvaTor.DataAccess).Assembly.GetName().Version.ToString()
+        Dim intBoxes As Integer = AnsweringMessageBoxes(
+            Sub()
+                For i As Integer = 1 To 2
+                    DorvaTor.DatabaseUpdate.UpdateOutOfDateDatabase()
+                    DorvaTor.DatabaseUpdate.UpdateDatabaseVersion(strVersion)
+                Next
+            End Sub)
+
+        Assert.Equal(0, intBoxes)
+        Assert.Equal(1L, DorvaTor.Culture.GetRecordCount("VERSION", "1=1", strConnection))
+        Assert.Equal(New Version(strVersion), DorvaTor.DatabaseUpdate.GetDatabaseVersion())
+        Assert.False(DorvaTor.DatabaseUpdate.DatabaseVersionIsOld())
+        Assert.Equal(1L, DorvaTor.Culture.GetRecordCount("CULTURE", "KeyName = ""CommissionCalcsIncludeStdFees""", strConnection))
+    End Sub
+
+    <Fact>
+    Public Sub RegionFileWritesItsRegionsAndTheirNeighbourhoods()
+        Dim strConnection As String = ProgramDatabase()
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".csv")
+        File.WriteAllLines(strFile, {"North Shore,""O'Hare, West""", "Lynn Valley,Deep Cove", "Airport"})
+
+        Dim objReader As New DorvaTor.RegionFileReader(strFile)
+        objReader.Read()
+
+        Dim strRegion As String = DorvaTor.Culture.GetTextField("NEIGHBOURHOOD_LEVEL1", "ID", "NeighbourhoodLevel1Name = ""O'Hare, West""", strConnection, "", "")
+        Assert.NotEqual("", strRegion)
+        Assert.Equal("Airport", DorvaTor.Culture.GetTextField("NEIGHBOURHOOD_LEVEL2", "NeighbourhoodLevel2Name", "Level1ID = """ & strRegion & """", strConnection, "", ""))
+        Dim strNorthShore As String = DorvaTor.Culture.GetTextField("NEIGHBOURHOOD_LEVEL1", "ID", "NeighbourhoodLevel1Name = ""north shore""", strConnection, "", "")
+        Assert.Equal(2L, DorvaTor.Culture.GetRecordCount("NEIGHBOURHOOD_LEVEL2", "Level1ID = """ & strNorthShore & """", strConnection))
     End Sub
 
 End Class
