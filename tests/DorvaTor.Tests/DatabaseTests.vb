@@ -23,8 +23,12 @@ Public Class DatabaseTests
                 Next
                 Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strConfig)
             End If
+            'The main window may have started in another test's folder: the user's folder is then that one.
+            Dim strConnection As String = New DorvaTor.Country(Nothing).DataAccObject.DBConnString
+            Dim strDatabase As String = strConnection.Substring(strConnection.IndexOf("Data Source=") + 12).TrimEnd(";"c).Replace("\", "/")
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.GetDirectoryName(Path.GetDirectoryName(strDatabase)))
+            Return strConnection
         End SyncLock
-        Return New DorvaTor.Country(Nothing).DataAccObject.DBConnString
     End Function
 
     'Runs a job that may end in message boxes, answering each with its default button; returns how many there were.
