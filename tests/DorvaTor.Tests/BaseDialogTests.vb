@@ -2,25 +2,25 @@ Imports System.IO
 Imports System.Windows.Forms
 
 'The add/edit dialogs on dlgBaseDialog: OK runs the dialog's own Save.
-'It points the user's folder (XDG_CONFIG_HOME) elsewhere while Culture starts.
+'It points the user's folder (XDG_CONFIG_HOME) elsewhere.
 <Collection("User folder")>
 Public Class BaseDialogTests
 
-    <Fact>
-    Public Sub TaxRateDialogSavesTheRatesOnOk()
+    'Runs a part of the program's start with the user's folder (XDG_CONFIG_HOME) on a fresh copy of
+    'the shipped database, and leaves it there for the tests beside it.
+    Friend Shared Function WithUserFolder(Of T)(ByVal start As Func(Of T)) As T
         Dim strConfig As String = Path.Combine(Path.GetTempPath(), "dorvator-home-" & Guid.NewGuid().ToString())
-        Dim strOldConfig As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
         Directory.CreateDirectory(Path.Combine(strConfig, "DorvaTor"))
         For Each strFile As String In {"database.mdb", "dorvator.udl"}
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, strFile), Path.Combine(strConfig, "DorvaTor", strFile))
         Next
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strConfig)
-        Dim objCulture As DorvaTor.Culture
-        Try
-            objCulture = New DorvaTor.Culture()
-        Finally
-            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strOldConfig)
-        End Try
+        Return start()
+    End Function
+
+    <Fact>
+    Public Sub TaxRateDialogSavesTheRatesOnOk()
+        Dim objCulture As DorvaTor.Culture = WithUserFolder(Function() New DorvaTor.Culture())
 
         Using frm As New DorvaTor.frmAccountingSettings(objCulture)
             frm.Show()
