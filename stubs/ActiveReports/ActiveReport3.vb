@@ -212,34 +212,35 @@ Public Class ActiveReport3
         End Get
     End Property
 
+    ' A section that does not fit the page goes on from the next one; so do the controls below a page break.
     Private Sub PrintSection(ByVal section As Section, ByVal values As Dictionary(Of String, Object))
         If Not section.Visible Then Return
         BindControls(section, values)
         Dim sngHeight As Single = section.PrintHeight()
         If m_sngY + sngHeight > BodyBottom AndAlso m_blnBodyPrinted Then NewPage()
         m_blnBodyPrinted = True
-        Dim sngTop As Single = m_sngY
-        Dim sngBreak As Single = Single.MaxValue
-        For Each objBreak As PageBreak In section.Controls.OfType(Of PageBreak)()
-            sngBreak = Math.Min(sngBreak, objBreak.Location.Y)
-        Next
-        Dim colAfterBreak As New List(Of ARControl)
-        For Each objControl As ARControl In section.Controls
-            If Not objControl.Visible Then Continue For
-            If objControl.Location.Y >= sngBreak AndAlso Not TypeOf objControl Is PageBreak Then
-                colAfterBreak.Add(objControl)
-            Else
-                AddItem(objControl, New PointF(PageSettings.Margins.Left, sngTop))
-            End If
-        Next
-        m_sngY = sngTop + sngHeight
-        If colAfterBreak.Count > 0 Then
-            NewPage()
-            For Each objControl As ARControl In colAfterBreak
-                AddItem(objControl, New PointF(PageSettings.Margins.Left, m_sngY - sngBreak))
+        Dim colControls As List(Of ARControl) = section.Controls.Where(Function(c) c.Visible).ToList()
+        Dim sngOffset As Single = 0
+        Do
+            Dim sngBreak As Single = sngOffset + BodyBottom - m_sngY
+            For Each objBreak As PageBreak In colControls.OfType(Of PageBreak)()
+                If objBreak.Location.Y > sngOffset Then sngBreak = Math.Min(sngBreak, objBreak.Location.Y)
             Next
-            m_sngY += sngHeight - sngBreak
-        End If
+            Dim colRest As New List(Of ARControl)
+            For Each objControl As ARControl In colControls
+                If objControl.Location.Y > sngOffset AndAlso objControl.Location.Y + objControl.Size.Height > sngBreak Then
+                    colRest.Add(objControl)
+                Else
+                    AddItem(objControl, New PointF(PageSettings.Margins.Left, m_sngY - sngOffset))
+                End If
+            Next
+            If colRest.Count = 0 Then Exit Do
+            NewPage()
+            m_blnBodyPrinted = True
+            sngOffset = Math.Min(sngBreak, colRest.Min(Function(c) c.Location.Y))
+            colControls = colRest
+        Loop
+        m_sngY += sngHeight - sngOffset
     End Sub
 
     Private Sub AddItem(ByVal control As ARControl, ByVal origin As PointF)

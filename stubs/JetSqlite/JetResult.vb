@@ -67,7 +67,8 @@ Public NotInheritable Class JetResult
         Dim intCount As Integer = reader.VisibleFieldCount
         Dim blnDeclared(intCount - 1) As Boolean
         For i As Integer = 0 To intCount - 1
-            objResult.m_colNames.Add(reader.GetName(i))
+            'SQLite names the second column of a name that * brings twice "Name:1"; Jet qualifies both below.
+            objResult.m_colNames.Add(System.Text.RegularExpressions.Regex.Replace(reader.GetName(i), ":\d+$", ""))
             Dim strType As String = If(reader.GetDataTypeName(i), "")
             objResult.m_colTypeNames.Add(strType)
             blnDeclared(i) = strType <> ""

@@ -15,12 +15,7 @@ Public Class HtmlEditorFormsTests
 
     Shared Sub New()
         'The program's start copies the shipped database into the user's folder: the main window's settings come from there.
-        Dim strConfig As String = Path.Combine(Path.GetTempPath(), "dorvator-html-" & Guid.NewGuid().ToString())
-        Directory.CreateDirectory(Path.Combine(strConfig, "DorvaTor"))
-        For Each strFile As String In {"database.mdb", "dorvator.udl"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, strFile), Path.Combine(strConfig, "DorvaTor", strFile))
-        Next
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strConfig)
+        TestUserFolder.UseFreshCopy()
     End Sub
 
     Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T

@@ -119,30 +119,25 @@ Public Class ReportTests
 
 End Class
 
-'A bound report reads the database of the main window's Culture, which opens the user's copy; it
-'points the user's folder (XDG_CONFIG_HOME) at a fresh copy for a while.
+'A bound report reads the database of the main window's Culture, in the user's folder that the
+'tests share; its rows are taken out again at the end.
 <Collection("User folder")>
 Public Class BoundReportTests
 
     <Fact>
     Public Sub IncomeByAccountGroupsEntriesByPeriodAndAccountWithTheirTotals()
-        Dim strConfig As String = IO.Path.Combine(IO.Path.GetTempPath(), "dorvator-home-" & Guid.NewGuid().ToString())
-        Dim strOldConfig As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
-        IO.Directory.CreateDirectory(IO.Path.Combine(strConfig, "DorvaTor"))
-        For Each strFile As String In {"database.mdb", "dorvator.udl"}
-            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, strFile), IO.Path.Combine(strConfig, "DorvaTor", strFile))
-        Next
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strConfig)
+        TestUserFolder.UseFreshCopy()
+        Dim objReport As New DorvaTor.rptAccountingEntriesIncomeByAccount("")
+        Dim objData As New DorvaTor.DataAccess(CType(objReport.DataSource, DataDynamics.ActiveReports.DataSources.OleDBDataSource).ConnectionString)
+        Dim k As String = Guid.NewGuid().ToString("N")
         Try
-            Dim objReport As New DorvaTor.rptAccountingEntriesIncomeByAccount("")
-            Dim objData As New DorvaTor.DataAccess(CType(objReport.DataSource, DataDynamics.ActiveReports.DataSources.OleDBDataSource).ConnectionString)
             For Each strStatement As String In {
-                "INSERT INTO ACCOUNTINGPERIOD (ID, PeriodName, StartDate, EndDate, IsActive) VALUES (""rp1"", ""FY2031"", ""2031-01-01"", ""2031-12-31"", True)",
-                "INSERT INTO ACCOUNTLEVEL1 (ID, AccountName, GLCode) VALUES (""ra1"", ""Commissions"", ""4100"")",
-                "INSERT INTO ACCOUNTLEVEL1 (ID, AccountName, GLCode) VALUES (""ra2"", ""Referral Fees"", ""4200"")",
-                "INSERT INTO ACCOUNTINGENTRY_INCOME (ID, AccountingPeriodID, AccountID, EntryDate, Description, Amount, GST, ProvStateTax) VALUES (""ri1"", ""rp1"", ""ra1"", ""2031-01-05"", ""Sale on Elm"", 100, 5, 7)",
-                "INSERT INTO ACCOUNTINGENTRY_INCOME (ID, AccountingPeriodID, AccountID, EntryDate, Description, Amount, GST, ProvStateTax) VALUES (""ri2"", ""rp1"", ""ra1"", ""2031-01-09"", ""Sale on Oak"", 50.25, 2.5, 3.5)",
-                "INSERT INTO ACCOUNTINGENTRY_INCOME (ID, AccountingPeriodID, AccountID, EntryDate, Description, Amount, GST, ProvStateTax) VALUES (""ri3"", ""rp1"", ""ra2"", ""2031-01-20"", ""Referral"", 30, 1.5, 2)"}
+                "INSERT INTO ACCOUNTINGPERIOD (ID, PeriodName, StartDate, EndDate, IsActive) VALUES (""p" & k & """, ""FY2031"", ""2031-01-01"", ""2031-12-31"", True)",
+                "INSERT INTO ACCOUNTLEVEL1 (ID, AccountName, GLCode) VALUES (""a" & k & """, ""Commissions"", ""4100"")",
+                "INSERT INTO ACCOUNTLEVEL1 (ID, AccountName, GLCode) VALUES (""b" & k & """, ""Referral Fees"", ""4200"")",
+                "INSERT INTO ACCOUNTINGENTRY_INCOME (ID, AccountingPeriodID, AccountID, EntryDate, Description, Amount, GST, ProvStateTax) VALUES (""1" & k & """, ""p" & k & """, ""a" & k & """, ""2031-01-05"", ""Sale on Elm"", 100, 5, 7)",
+                "INSERT INTO ACCOUNTINGENTRY_INCOME (ID, AccountingPeriodID, AccountID, EntryDate, Description, Amount, GST, ProvStateTax) VALUES (""2" & k & """, ""p" & k & """, ""a" & k & """, ""2031-01-09"", ""Sale on Oak"", 50.25, 2.5, 3.5)",
+                "INSERT INTO ACCOUNTINGENTRY_INCOME (ID, AccountingPeriodID, AccountID, EntryDate, Description, Amount, GST, ProvStateTax) VALUES (""3" & k & """, ""p" & k & """, ""b" & k & """, ""2031-01-20"", ""Referral"", 30, 1.5, 2)"}
                 objData.blnExecuteSQL(strStatement)
             Next
             objData.Close()
@@ -162,7 +157,10 @@ Public Class BoundReportTests
                 Assert.True(intAt >= 0, strExpected & " missing in order from:" & vbLf & strText)
             Next
         Finally
-            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strOldConfig)
+            objData.blnExecuteSQL("DELETE FROM ACCOUNTINGENTRY_INCOME WHERE AccountingPeriodID = ""p" & k & """")
+            objData.blnExecuteSQL("DELETE FROM ACCOUNTLEVEL1 WHERE ID IN (""a" & k & """, ""b" & k & """)")
+            objData.blnExecuteSQL("DELETE FROM ACCOUNTINGPERIOD WHERE ID = ""p" & k & """")
+            objData.Close()
         End Try
     End Sub
 
