@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Shows a report in the viewer. Where asked, a client chooser and a from/to date filter set the
 ''' report's IDynamicReport selection, and Run Report rebuilds its data and runs it again.
@@ -56,22 +54,17 @@ Public Class frmReportViewer
     End Property
 
     ''' <summary>
-    ''' Lists the clients of the database the report reads (a report with a client filter keeps its
-    ''' connection string in mstrDataConnString), last name first, after "(All clients)" where allowed.
+    ''' Lists the clients, last name first, after "(All clients)" where allowed.
     ''' </summary>
     Private Sub LoadClients()
         cboClient.Items.Clear()
         If mblnAllowAllSelection Then cboClient.Items.Add(New ComboItem("(All clients)", ""))
-        Dim objField As FieldInfo = mobjReport.GetType().GetField("mstrDataConnString", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim strConnString As String = If(objField Is Nothing, "", CStr(objField.GetValue(mobjReport)))
-        If strConnString <> "" Then
-            Dim objDA As New DataAccess(strConnString)
-            Dim objDR As OleDb.OleDbDataReader = objDA.blnExecuteSQL("SELECT ID, LastName, FirstName FROM CUSTOMER ORDER BY LastName, FirstName")
-            While objDR IsNot Nothing AndAlso objDR.Read()
-                cboClient.Items.Add(New ComboItem(objDR("LastName").ToString() & ", " & objDR("FirstName").ToString(), objDR("ID").ToString()))
-            End While
-            objDA.Close()
-        End If
+        Dim objDA As New DataAccess(frmMain.objCulture.DatabaseConnString)
+        Dim objDR As OleDb.OleDbDataReader = objDA.blnExecuteSQL("SELECT ID, LastName, FirstName FROM CUSTOMER ORDER BY LastName, FirstName")
+        While objDR IsNot Nothing AndAlso objDR.Read()
+            cboClient.Items.Add(New ComboItem(objDR("LastName").ToString() & ", " & objDR("FirstName").ToString(), objDR("ID").ToString()))
+        End While
+        objDA.Close()
         cboClient.DisplayMember = "Text"
         If cboClient.Items.Count > 0 Then cboClient.SelectedIndex = 0
     End Sub

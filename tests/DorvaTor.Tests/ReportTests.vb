@@ -4,6 +4,11 @@ Imports System.Windows.Forms
 'fresh database; what the report printed is read back from its document's pages.
 Public Class ReportTests
 
+    Shared Sub New()
+        'The viewer's client chooser lists the clients of the main window's database.
+        TestUserFolder.UseFreshCopy()
+    End Sub
+
     Private Shared Function Run(ByVal sql As String()) As String
         Dim strConnection As String = DatabaseTests.FreshDatabase()
         Dim objData As New DorvaTor.DataAccess(strConnection)
