@@ -5,7 +5,6 @@ Imports System.IO
 ''' which reads the rows through ADODB and writes them into Excel; the Excel stand-in writes the sheet
 ''' it is shown with to its folder (OFFICE_STANDIN_DIR), where the test reads it back.
 ''' </summary>
-<Collection("Office stand-in folder")>
 Public Class ExcelExportTests
     Implements IDisposable
 

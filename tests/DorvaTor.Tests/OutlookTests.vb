@@ -4,7 +4,6 @@ Imports System.IO
 ''' Outlook jobs through the program's own classes, over the Outlook stand-in: its folder (named by
 ''' OFFICE_STANDIN_DIR) is fed with item files the way a run feeds it.
 ''' </summary>
-<Collection("Office stand-in folder")>
 Public Class OutlookTests
     Implements IDisposable
 
