@@ -25,21 +25,22 @@ Public Class DatabaseTests
             End If
             'The main window may have started in another test's folder: the user's folder is then that one.
             Dim strConnection As String = New DorvaTor.Country(Nothing).DataAccObject.DBConnString
-            Dim strDatabase As String = strConnection.Substring(strConnection.IndexOf("Data Source=") + 12).TrimEnd(";"c).Replace("\", "/")
-            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.GetDirectoryName(Path.GetDirectoryName(strDatabase)))
+            Dim strFolder As String = Path.GetDirectoryName(New DorvaTor.DataAccess(strConnection).DatabasePath.Replace("\", "/"))
+            If Path.GetFileName(strFolder) = "DorvaTor" Then Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.GetDirectoryName(strFolder))
             Return strConnection
         End SyncLock
     End Function
 
-    'Runs a job that may end in message boxes, answering each with its default button; returns how many there were.
-    Friend Shared Function AnsweringMessageBoxes(ByVal job As Action) As Integer
+    'Runs a job that may end in message boxes, answering each with the given button (else closing it); returns how many there were.
+    Friend Shared Function AnsweringMessageBoxes(ByVal job As Action, Optional ByVal answer As String = "") As Integer
         Dim intBoxes As Integer = 0
         Using objTimer As New System.Windows.Forms.Timer() With {.Interval = 100}
             AddHandler objTimer.Tick, Sub()
                                           For Each objForm As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
                                               If objForm.GetType().Name = "MessageBoxForm" Then
                                                   intBoxes += 1
-                                                  objForm.Close()
+                                                  Dim objButton = objForm.Controls.OfType(Of System.Windows.Forms.Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = answer)
+                                                  If objButton IsNot Nothing Then objButton.PerformClick() Else objForm.Close()
                                               End If
                                           Next
                                       End Sub
@@ -173,6 +174,24 @@ Public Class DatabaseTests
         Assert.Equal("Airport", DorvaTor.Culture.GetTextField("NEIGHBOURHOOD_LEVEL2", "NeighbourhoodLevel2Name", "Level1ID = """ & strRegion & """", strConnection, "", ""))
         Dim strNorthShore As String = DorvaTor.Culture.GetTextField("NEIGHBOURHOOD_LEVEL1", "ID", "NeighbourhoodLevel1Name = ""north shore""", strConnection, "", "")
         Assert.Equal(2L, DorvaTor.Culture.GetRecordCount("NEIGHBOURHOOD_LEVEL2", "Level1ID = """ & strNorthShore & """", strConnection))
+    End Sub
+
+    <Fact>
+    Public Sub PriorityListEditsAreWrittenBackWhenTheUserSavesOnClosing()
+        Dim strConnection As String = ProgramDatabase()
+        Dim form As New DorvaTor.frmPriorityMgr(New DorvaTor.Culture())
+        form.Show()
+        System.Windows.Forms.Application.DoEvents()
+        Dim grid = form.Controls.Find("gridManage", True)(0).Controls.OfType(Of System.Windows.Forms.DataGridView)().First(Function(g) g.Columns.Contains("Priority Code"))
+        Dim row = grid.Rows.Cast(Of System.Windows.Forms.DataGridViewRow)().First(Function(r) CStr(r.Cells("Priority Code").Value) = "Normal")
+        row.Cells("Priority Code").Value = "Normal's Urgent"
+        grid.EndEdit()
+
+        Dim intBoxes As Integer = AnsweringMessageBoxes(Sub() form.Close(), "Yes")
+
+        Assert.Equal(1, intBoxes)
+        Assert.True(form.IsDisposed)
+        Assert.Equal("Normal's Urgent", DorvaTor.Priority.GetPriority(strConnection, "a386c408-f5b7-4614-98d9-e4c6608102bb"))
     End Sub
 
 End Class
