@@ -194,4 +194,18 @@ Public Class DatabaseTests
         Assert.Equal("Normal's Urgent", DorvaTor.Priority.GetPriority(strConnection, "a386c408-f5b7-4614-98d9-e4c6608102bb"))
     End Sub
 
+    <Fact>
+    Public Sub ClientPhotosMoveToTheClientsListingWhileTheyAreRead()
+        Dim strConnection As String = ProgramDatabase()
+        Dim objData As New DorvaTor.DataAccess(strConnection)
+        objData.blnExecuteSQL("INSERT INTO CUSTOMER_HOME (ID, CustomerID) VALUES (""home-7"", ""client-7"")")
+        objData.blnExecuteSQL("INSERT INTO CLIENT_HOMEPHOTOS (ID, ClientID, ImageFilePath) VALUES (""photo-7"", ""client-7"", ""C:\Photos\front door.jpg"")")
+
+        Dim intBoxes As Integer = AnsweringMessageBoxes(Sub() DorvaTor.DatabaseUpdate.ConvertClientHomePhotosToListingPhotos())
+
+        Assert.Equal(0, intBoxes)
+        Assert.Equal("home-7", DorvaTor.Culture.GetTextField("LISTING_HOMEPHOTOS", "ListingID", "ID = ""photo-7""", strConnection, "", ""))
+        Assert.Equal("C:\Photos\front door.jpg", DorvaTor.Culture.GetTextField("LISTING_HOMEPHOTOS", "ImageFilePath", "ID = ""photo-7""", strConnection, "", ""))
+    End Sub
+
 End Class
