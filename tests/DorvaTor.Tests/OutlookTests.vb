@@ -42,4 +42,20 @@ Public Class OutlookTests
         Assert.Null(New DorvaTor.OutlookImporter().GetAllContacts())
     End Sub
 
+    <Fact>
+    Public Sub OpenInOutlookSendsTheMessageThroughOutlook()
+        ' Outlook is taken as installed, in the version its CurVer key names, as an installed Outlook registers.
+        Using key = Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("Outlook.Application\CurVer")
+            key.SetValue("", "Outlook.Application.12")
+        End Using
+
+        Assert.True(New DorvaTor.EmailMessage("Open house", "ann@example.com", "me@example.com", "<p>Sunday</p>", True).OpenInOutlook(True))
+
+        Dim sent As String = File.ReadAllText(Directory.GetFiles(Path.Combine(mstrFolder, "Outlook", "Personal Folders", "Outbox")).Single)
+        Assert.Contains("<To>ann@example.com</To>", sent)
+        Assert.Contains("<Subject>Open house</Subject>", sent)
+        Assert.Contains("<HTMLBody>&lt;p&gt;Sunday&lt;/p&gt;</HTMLBody>", sent)
+        Assert.Contains("<BodyFormat>olFormatHTML</BodyFormat>", sent)
+    End Sub
+
 End Class
