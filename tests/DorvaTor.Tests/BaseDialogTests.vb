@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports System.Windows.Forms
 
 'The add/edit dialogs on dlgBaseDialog: OK runs the dialog's own Save.
@@ -16,6 +17,16 @@ Public Class BaseDialogTests
         Next
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strConfig)
         Return start()
+    End Function
+
+    'The main window's Culture (frmMain.objCulture, a Friend of the default instance), which the data
+    'classes read, pointed at a fresh copy of the shipped database.
+    Friend Shared Function MainWindowDatabase() As String
+        Dim objForms As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim objMain As Object = WithUserFolder(Function() objForms.GetType().GetProperty("frmMain").GetValue(objForms))
+        Dim objCulture As DorvaTor.Culture = GetType(DorvaTor.frmMain).GetField("objCulture", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objMain)
+        objCulture.DatabaseConnString = DatabaseTests.FreshDatabase()
+        Return objCulture.DatabaseConnString
     End Function
 
     <Fact>
@@ -37,6 +48,28 @@ Public Class BaseDialogTests
         Assert.Equal(0.0, objCulture.AccountingSettings.IncomeProvStateTaxRate)
         Assert.Equal("7.5", DorvaTor.Culture.GetTextField("ACCOUNTINGSETTINGS", "KeyValue", "KeyName = ""ExpenseProvStateTaxRate""", objCulture.DatabaseConnString, "", ""))
         Assert.Equal("0", DorvaTor.Culture.GetTextField("ACCOUNTINGSETTINGS", "KeyValue", "KeyName = ""IncomeGSTRate""", objCulture.DatabaseConnString, "", ""))
+    End Sub
+
+    <Fact>
+    Public Sub TemplateGroupDialogAddsAGroupAndRenamesIt()
+        Dim strConnection As String = MainWindowDatabase()
+        Using frm As New DorvaTor.frmTemplateType(DorvaTor.Enumerations.DialogMode.NewRecord)
+            frm.Show()
+            Assert.Equal("Add New Template Group", frm.Text)
+            frm.Controls.Find("txtName", True)(0).Text = "Open house letters"
+            CType(frm.Controls.Find("OK_Button", True)(0), Button).PerformClick()
+            Assert.Equal(DialogResult.OK, frm.DialogResult)
+        End Using
+        Dim strID As String = DorvaTor.Culture.GetTextField("EMAILTEMPLATE_TYPE", "ID", "TemplateType = ""Open house letters""", strConnection, "", "")
+        Assert.NotEqual("", strID)
+
+        Using frm As New DorvaTor.frmTemplateType(DorvaTor.Enumerations.DialogMode.EditRecord, strID)
+            frm.Show()
+            Assert.Equal("Edit Template Group - Open house letters", frm.Text)
+            frm.Controls.Find("txtName", True)(0).Text = "Viewing letters"
+            CType(frm.Controls.Find("OK_Button", True)(0), Button).PerformClick()
+        End Using
+        Assert.Equal("Viewing letters", DorvaTor.Culture.GetTextField("EMAILTEMPLATE_TYPE", "TemplateType", "ID = """ & strID & """", strConnection, "", ""))
     End Sub
 
 End Class

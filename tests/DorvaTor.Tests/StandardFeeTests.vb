@@ -1,22 +1,10 @@
-Imports System.Reflection
-
 'Fees deducted from a commission: the standard fee schedule, unless the listing or client overrides it.
 <Collection("User folder")>
 Public Class StandardFeeTests
 
-    'The main window's Culture (frmMain.objCulture, a Friend of the default instance), which the fee
-    'lookups read, pointed at a fresh copy of the shipped database.
-    Private Shared Function MainWindowDatabase() As String
-        Dim objForms As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Dim objMain As Object = BaseDialogTests.WithUserFolder(Function() objForms.GetType().GetProperty("frmMain").GetValue(objForms))
-        Dim objCulture As DorvaTor.Culture = GetType(DorvaTor.frmMain).GetField("objCulture", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objMain)
-        objCulture.DatabaseConnString = DatabaseTests.FreshDatabase()
-        Return objCulture.DatabaseConnString
-    End Function
-
     <Fact>
     Public Sub CommissionFeesAreTheStandardFeesUnlessOverridden()
-        Dim objData As New DorvaTor.DataAccess(MainWindowDatabase())
+        Dim objData As New DorvaTor.DataAccess(BaseDialogTests.MainWindowDatabase())
         objData.blnExecuteSQL("INSERT INTO STANDARDFEES (ID, FeeName, Amount, IsPercentage) VALUES (""f1"", ""Desk"", 200, False)")
         objData.blnExecuteSQL("INSERT INTO STANDARDFEES (ID, FeeName, Amount, IsPercentage) VALUES (""f2"", ""Franchise"", 10, True)")
         objData.blnExecuteSQL("INSERT INTO CUSTOMER (ID, FirstName) VALUES (""c1"", ""Ann"")")
