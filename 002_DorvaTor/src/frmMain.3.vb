@@ -26,6 +26,7 @@ Partial Public Class frmMain
         End Set
     End Property
 
+
 #End Region
 
 #Region " Shared Events "
