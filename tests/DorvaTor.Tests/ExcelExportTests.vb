@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
 
 ''' <summary>
 ''' Export List to Excel: DorvaTor's ExcelListExporter hands the list SQL to SQLToExcel's Rec2Excel,
@@ -38,7 +40,29 @@ Public Class ExcelExportTests
     End Function
 
     <Fact>
-    Public Sub ExportListWritesTheHeaderAndTheRowsAsRec2ExcelShapesThem()
+    Public Sub ExportToExcelOfTheCountriesListWritesItsRows()
+        Seed("INSERT INTO COUNTRY (ID, Name, Abbreviation) VALUES (?, ?, ?)", {"c1", "  Atlantis  ", "AT"})
+        ' The list managers export on the main window's database.
+        Dim objForms As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim objMain As Object = BaseDialogTests.WithUserFolder(Function() objForms.GetType().GetProperty("frmMain").GetValue(objForms))
+        Dim objCulture As DorvaTor.Culture = GetType(DorvaTor.frmMain).GetField("objCulture", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objMain)
+        objCulture.DatabaseConnString = mstrConnection
+
+        Dim strTitle As String
+        Using frm As New DorvaTor.frmCountryMgr(objCulture)
+            frm.Show()
+            strTitle = frm.Text
+            CType(GetType(DorvaTor.frmListMgrBase).GetProperty("toolExportToExcel", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), ToolStripButton).PerformClick()
+        End Using
+
+        Dim lines As String() = File.ReadAllLines(Path.Combine(mstrFolder, "Book1.txt"))
+        Assert.Equal("Country Name	Abbreviation", lines.SkipWhile(Function(l) l <> "[Cells]").ElementAt(1))
+        Assert.Contains("Atlantis	AT", lines)
+        Assert.Contains("CenterHeader	&""Tahoma,Regular""&14" & strTitle, lines)
+    End Sub
+
+    <Fact>
+    Public Sub ExportWritesTheHeaderAndTheRowsAsRec2ExcelShapesThem()
         Seed("INSERT INTO ACCOUNTINGPERIOD (ID, PeriodName, PeriodDescr, StartDate, EndDate, IsActive) VALUES (?, ?, ?, ?, ?, ?)",
              {"a1", "  Spring  ", DBNull.Value, #3/1/2026#, #5/31/2026#, True},
              {"a2", "Summer", "June to August", #6/1/2026#, #8/31/2026#, False})
