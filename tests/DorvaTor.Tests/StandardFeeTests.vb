@@ -6,7 +6,7 @@ Public Class StandardFeeTests
 
     'The main window's Culture (frmMain.objCulture, a Friend of the default instance), which the fee
     'lookups read, pointed at a fresh copy of the shipped database.
-    Private Shared Function MainWindowDatabase() As String
+    Friend Shared Function MainWindowDatabase() As String
         Dim objForms As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
         Dim objMain As Object = BaseDialogTests.WithUserFolder(Function() objForms.GetType().GetProperty("frmMain").GetValue(objForms))
         Dim objCulture As DorvaTor.Culture = GetType(DorvaTor.frmMain).GetField("objCulture", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objMain)

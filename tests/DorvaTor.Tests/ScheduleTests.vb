@@ -1,0 +1,75 @@
+Imports System.IO
+Imports System.Linq
+Imports Janus.Windows.Schedule
+
+'The calendar jobs that keep appointments in SCHEDULE without a window: RealRemind's schedule items
+'and the Outlook calendar import, read back the way the calendar tab reads them.
+<Collection("User folder")>
+Public Class ScheduleTests
+    Implements IDisposable
+
+    Private ReadOnly mstrConn As String = StandardFeeTests.MainWindowDatabase()
+    Private ReadOnly mstrOutlook As String = Path.Combine(Path.GetTempPath(), "outlook-calendar-" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        Environment.SetEnvironmentVariable("OFFICE_STANDIN_DIR", mstrOutlook)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("OFFICE_STANDIN_DIR", Nothing)
+        If Directory.Exists(mstrOutlook) Then Directory.Delete(mstrOutlook, True)
+    End Sub
+
+    Private Shared Function StoredAppointments() As Janus.Windows.Schedule.Schedule
+        Dim objSchedule As New Janus.Windows.Schedule.Schedule
+        DorvaTor.ScheduleHelper.GetAppointments(objSchedule)
+        Return objSchedule
+    End Function
+
+    <Fact>
+    Public Sub RealRemindReplacesItsScheduleItemAndKeepsThoseOfTypesLeftOut()
+        Dim objData As New DorvaTor.DataAccess(mstrConn)
+        objData.blnExecuteSQL("INSERT INTO CUSTOMER (ID, FirstName, LastName) VALUES (""c1"", ""Ann"", ""Lee"")")
+        objData.blnExecuteSQL("INSERT INTO CUSTOMER_HOME (ID, CustomerID, HomeListingDate) VALUES (""h1"", ""c1"", CDATE(""2026-05-04""))")
+        objData.blnExecuteSQL("INSERT INTO MASTERCLIENTTASKS (ID, Name, RealRemindTypeID, TypeID, Description, PriorityID, SeverityID, IncludeReminder, IncludeScheduleItem) " &
+                              "VALUES (""m1"", ""Put up the sign"", ""a6394ca3-f89a-4de9-82dd-dcdf8e0d8926"", """", ""Listing"", """", """", False, True)")
+        objData.Close()
+
+        DorvaTor.RealRemind.RunRealRemind("c1", mstrConn, True, False, False, False)
+        Dim objApp As ScheduleAppointment = Assert.Single(StoredAppointments().Appointments)
+        Assert.Equal("c1|Listing Date", objApp.Tag)
+        Assert.Equal(#5/4/2026#, objApp.StartTime)
+        Assert.Equal("Put up the sign", objApp.Description)
+
+        ' A second run erases the earlier item before it adds the new one.
+        DorvaTor.RealRemind.RunRealRemind("c1", mstrConn, True, False, False, False)
+        Assert.Single(StoredAppointments().Appointments)
+
+        ' A run that leaves the listing type out does not touch its item.
+        DorvaTor.RealRemind.RunRealRemind("c1", mstrConn, False, False, True, False)
+        Assert.Equal("c1|Listing Date", Assert.Single(StoredAppointments().Appointments).Tag)
+    End Sub
+
+    <Fact>
+    Public Sub OutlookCalendarImportStoresEachAppointmentOnceWithItsPattern()
+        Dim strCalendar As String = Path.Combine(mstrOutlook, "Outlook", "Personal Folders", "Calendar")
+        Directory.CreateDirectory(strCalendar)
+        File.WriteAllText(Path.Combine(strCalendar, "e1.xml"), "<AppointmentItem><Subject>Open house</Subject><Body>Bring signs</Body><Location>12 Elm St</Location><Start>2026-03-04T10:00:00</Start><End>2026-03-04T12:00:00</End></AppointmentItem>")
+        File.WriteAllText(Path.Combine(strCalendar, "e2.xml"), "<AppointmentItem><Subject>Team meeting</Subject><Start>2026-03-02T13:00:00</Start><End>2026-03-02T14:00:00</End><RecurrencePattern>" &
+                          "<RecurrenceType>olRecursWeekly</RecurrenceType><DayOfWeekMask>olMonday</DayOfWeekMask><Interval>1</Interval><PatternStartDate>2026-03-02T00:00:00</PatternStartDate>" &
+                          "<PatternEndDate>2026-03-23T00:00:00</PatternEndDate><NoEndDate>false</NoEndDate><Occurrences>4</Occurrences><StartTime>2026-03-02T13:00:00</StartTime><EndTime>2026-03-02T14:00:00</EndTime><Duration>60</Duration></RecurrencePattern></AppointmentItem>")
+
+        Call New DorvaTor.OutlookCalendarSync().ImportCalendar()
+        Dim objStored As Janus.Windows.Schedule.Schedule = StoredAppointments()
+        Assert.Equal({"e1 Open house 12 Elm St" & vbNewLine & vbNewLine & "Bring signs", "e2 Team meeting "},
+                     objStored.Appointments.Select(Function(a) CStr(a.GetValue("OutlookID")) & " " & a.Text & " " & a.Description).OrderBy(Function(s) s).ToArray())
+        ' The weekly meeting shows on each Monday of its pattern, at its own time.
+        Assert.Equal({#3/2/2026 1:00:00 PM#, #3/9/2026 1:00:00 PM#, #3/16/2026 1:00:00 PM#, #3/23/2026 1:00:00 PM#},
+                     objStored.GetAppointmentsFromRange(New DateRange(#3/1/2026#, #4/30/2026#)).Where(Function(a) a.IsRecurring).Select(Function(a) a.StartTime).ToArray())
+
+        ' Importing again skips what was already imported.
+        Call New DorvaTor.OutlookCalendarSync().ImportCalendar()
+        Assert.Equal(2, StoredAppointments().Appointments.Count)
+    End Sub
+
+End Class
