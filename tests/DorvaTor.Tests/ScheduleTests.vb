@@ -8,7 +8,7 @@ Imports Janus.Windows.Schedule
 Public Class ScheduleTests
     Implements IDisposable
 
-    Private ReadOnly mstrConn As String = StandardFeeTests.MainWindowDatabase()
+    Private ReadOnly mstrConn As String = BaseDialogTests.MainWindowDatabase()
     Private ReadOnly mstrOutlook As String = Path.Combine(Path.GetTempPath(), "outlook-calendar-" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
