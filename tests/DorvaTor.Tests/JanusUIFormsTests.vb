@@ -5,7 +5,76 @@ Imports System.Windows.Forms
 
 ''' <summary>The project's forms that are built from the tab, button bar, explorer bar, combo,
 ''' calendar, panel and wizard controls, driven as a user would.</summary>
+<Collection("User folder")>
 Public Class JanusUIFormsTests
+
+    ' The main window's settings (My.Forms.frmMain.objCulture) come from a fresh copy of the shipped
+    ' database in the user's folder, unless another test already started the main window.
+    Shared Sub New()
+        Dim strConfig As String = IO.Path.Combine(IO.Path.GetTempPath(), "dorvator-janusui-" & Guid.NewGuid().ToString())
+        IO.Directory.CreateDirectory(IO.Path.Combine(strConfig, "DorvaTor"))
+        For Each strFile As String In {"database.mdb", "dorvator.udl"}
+            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, strFile), IO.Path.Combine(strConfig, "DorvaTor", strFile))
+        Next
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strConfig)
+    End Sub
+
+    Private Shared Function MainCulture() As DorvaTor.Culture
+        Dim flags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static Or BindingFlags.Instance
+        Dim forms = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", flags).GetValue(Nothing)
+        Dim main = forms.GetType().GetProperty("frmMain", flags).GetValue(forms)
+        Return DirectCast(main.GetType().GetField("objCulture", flags).GetValue(main), DorvaTor.Culture)
+    End Function
+
+    ' A left click where the explorer bar shows the item with this key.
+    Private Shared Sub ClickTask(bar As Control, key As String)
+        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
+        For y As Integer = 0 To bar.Height Step 3
+            Dim item = bar.GetType().GetMethod("LinkAt", flags).Invoke(bar, {New Point(bar.Width \ 2, y)})
+            If item IsNot Nothing AndAlso CStr(CallByName(item, "Key", CallType.Get)) = key Then
+                bar.GetType().GetMethod("OnMouseClick", flags).Invoke(bar, {New MouseEventArgs(MouseButtons.Left, 1, bar.Width \ 2, y, 0)})
+                Exit Sub
+            End If
+        Next
+        Throw New InvalidOperationException("No task " & key)
+    End Sub
+
+    ' Runs a job that opens modal windows, handing each one, once, to the given answer.
+    Private Shared Sub Answering(answer As Action(Of Form), job As Action)
+        Dim seen As New List(Of Form)
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                                           If f.Modal AndAlso Not seen.Contains(f) Then
+                                               seen.Add(f)
+                                               ' Answered after this tick, so that a window the answer opens gets its turn.
+                                               Dim target As Form = f
+                                               f.BeginInvoke(Sub() answer(target))
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            job()
+        End Using
+    End Sub
+
+    Private Shared Sub Press(form As Form, text As String)
+        For Each b In AllControls(form).OfType(Of Button)()
+            If b.Text.Replace("&", "") = text Then
+                b.PerformClick()
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    Private Shared Iterator Function AllControls(parent As Control) As IEnumerable(Of Control)
+        For Each c As Control In parent.Controls
+            Yield c
+            For Each child In AllControls(c)
+                Yield child
+            Next
+        Next
+    End Function
 
     Private Shared Function FriendMember(target As Object, name As String) As Object
         Dim flags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
@@ -72,6 +141,50 @@ Public Class JanusUIFormsTests
         cboCountry.SelectedValue = "Mexico"
         Assert.Equal("Mexico", cboCountry.Text)
         Assert.Equal("c-mx", objIDs(cboCountry.SelectedIndex))
+    End Sub
+
+    <Fact>
+    Public Sub CountryManagersTasksAddEditAndDeleteARow()
+        Dim objCulture = MainCulture()
+        Dim objData As New DorvaTor.DataAccess(objCulture.DatabaseConnString)
+        Using form As New DorvaTor.frmCountryMgr(objCulture)
+            form.Show()
+            Application.DoEvents()
+            Dim bar = Find(Of Control)(form, "barTasks")
+            Dim grid = Find(Of Janus.Windows.GridEX.GridEX)(form, "gridManage")
+            Dim intRows As Integer = grid.RowCount
+
+            ' Add: the country dialog opens empty; what is typed there becomes a row of the list.
+            ' (Under Mono the OK button's DialogResult closes the dialog before its Click handler
+            ' saves, so the unsaved-changes question comes up too: "No", as the handler saves.)
+            Answering(Sub(dlg)
+                          If TypeOf dlg Is DorvaTor.frmCountry Then
+                              Find(Of TextBox)(dlg, "txtName").Text = "Atlantis"
+                              Find(Of TextBox)(dlg, "txtAbbrev").Text = "AT"
+                              Press(dlg, "OK")
+                          Else
+                              Press(dlg, "No")
+                          End If
+                      End Sub, Sub() ClickTask(bar, "Add"))
+            Assert.True(objData.RecordExists("COUNTRY", "ID", "WHERE Name = ""Atlantis"""))
+            Assert.Equal(intRows + 1, grid.RowCount)
+
+            ' Edit: the dialog opens on the selected row (the list is sorted by name).
+            grid.Row = 0
+            Dim strEdited As String = Nothing
+            Answering(Sub(dlg)
+                          strEdited = Find(Of TextBox)(dlg, "txtName").Text
+                          Press(dlg, "Cancel")
+                      End Sub, Sub() ClickTask(bar, "Edit"))
+            Assert.Equal("Atlantis", strEdited)
+
+            ' Delete: confirmed, the selected row leaves the database and the list.
+            grid.Row = 0
+            Answering(Sub(box) Press(box, "Yes"), Sub() ClickTask(bar, "Delete"))
+            Assert.False(objData.RecordExists("COUNTRY", "ID", "WHERE Name = ""Atlantis"""))
+            Assert.Equal(intRows, grid.RowCount)
+        End Using
+        objData.Close()
     End Sub
 
 End Class
