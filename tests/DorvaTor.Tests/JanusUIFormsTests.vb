@@ -8,15 +8,10 @@ Imports System.Windows.Forms
 <Collection("User folder")>
 Public Class JanusUIFormsTests
 
-    ' The main window's settings (My.Forms.frmMain.objCulture) come from a fresh copy of the shipped
-    ' database in the user's folder, unless another test already started the main window.
+    ' The main window's settings (My.Forms.frmMain.objCulture) come from the shared fresh copy of
+    ' the shipped database in the user's folder.
     Shared Sub New()
-        Dim strConfig As String = IO.Path.Combine(IO.Path.GetTempPath(), "dorvator-janusui-" & Guid.NewGuid().ToString())
-        IO.Directory.CreateDirectory(IO.Path.Combine(strConfig, "DorvaTor"))
-        For Each strFile As String In {"database.mdb", "dorvator.udl"}
-            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, strFile), IO.Path.Combine(strConfig, "DorvaTor", strFile))
-        Next
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strConfig)
+        TestUserFolder.UseFreshCopy()
     End Sub
 
     Private Shared Function MainCulture() As DorvaTor.Culture
