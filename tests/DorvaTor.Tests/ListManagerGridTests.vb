@@ -4,6 +4,7 @@ Imports Janus.Windows.GridEX
 
 ''' <summary>The list managers' grids: rows from the database, the selected row's ID, in-grid edits
 ''' saved through the manager, the tab base's saved layout, and printing the list.</summary>
+<Collection("User folder")>
 Public Class ListManagerGridTests
 
     Private Shared Function FriendMember(ByVal target As Object, ByVal name As String) As Object
@@ -17,13 +18,11 @@ Public Class ListManagerGridTests
         Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
     End Function
 
-    ''' <summary>The program's culture (frmMain.objCulture) pointed at a fresh copy of the shipped database.</summary>
+    ''' <summary>The program's culture (frmMain.objCulture), pointed at a fresh copy of the shipped database.</summary>
     Private Shared Function CultureOnFreshDatabase() As DorvaTor.Culture
-        Dim forms = Type.GetType("DorvaTor.My.MyProject, DorvaTor").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-        Dim main = forms.GetType().GetProperty("frmMain").GetValue(forms)
-        Dim culture = CType(FriendMember(main, "objCulture"), DorvaTor.Culture)
-        culture.DatabaseConnString = DatabaseTests.FreshDatabase()
-        Return culture
+        BaseDialogTests.MainWindowDatabase()
+        Dim forms = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        Return CType(FriendMember(forms.GetType().GetProperty("frmMain").GetValue(forms), "objCulture"), DorvaTor.Culture)
     End Function
 
     Private Shared Function Rows(ByVal connection As String, ByVal sql As String) As List(Of String)
@@ -73,12 +72,12 @@ Public Class ListManagerGridTests
 
             ' A cell typed in the grid goes into the bound row; the manager's save writes it.
             Dim v = View(grid)
-            v.CurrentCell = v.Rows(0).Cells("Priority Code")
+            v.CurrentCell = v.Rows(1).Cells("Priority Code")
             v.BeginEdit(True)
             v.EditingControl.Text = "Right away"
             v.EndEdit()
             CallFriend(frm, "SaveAllData", False)
-            Assert.Equal("Right away", Rows(culture.DatabaseConnString, "SELECT Priority FROM PRIORITY WHERE ID = """ & ids(0) & """")(0))
+            Assert.Equal("Right away", Rows(culture.DatabaseConnString, "SELECT Priority FROM PRIORITY WHERE ID = """ & ids(1) & """")(0))
         End Using
     End Sub
 
