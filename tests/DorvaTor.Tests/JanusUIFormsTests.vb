@@ -182,4 +182,27 @@ Public Class JanusUIFormsTests
         objData.Close()
     End Sub
 
+    <Fact>
+    Public Sub CloseAllOtherTabsLeavesOnlyThePageWhoseMenuWasUsed()
+        Dim objCulture = MainCulture()
+        Using host As New Form With {.Size = New Size(800, 600)}
+            Dim tabs As New Janus.Windows.UI.Tab.UITab With {.Dock = DockStyle.Fill}
+            host.Controls.Add(tabs)
+            Dim notes As New DorvaTor.tabNotes(objCulture.DatabaseConnString)
+            For Each tab As DorvaTor.tabTabBase In {New DorvaTor.tabStartPage(), notes, New DorvaTor.tabStartPage()}
+                tabs.TabPages.Add(tab.TabPage)
+            Next
+            host.Show()
+            Application.DoEvents()
+            Assert.Equal(3, tabs.TabPages.Count)
+
+            ' The menu the notes page's tab header opens.
+            notes.TabPage.ContextMenuStrip.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Close All Other Tabs").PerformClick()
+
+            Assert.Equal(1, tabs.TabPages.Count)
+            Assert.Same(notes.TabPage, tabs.TabPages(0))
+            Assert.Same(notes.TabPage, tabs.SelectedTab)
+        End Using
+    End Sub
+
 End Class
