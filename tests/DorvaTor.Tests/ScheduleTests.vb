@@ -1,9 +1,11 @@
 Imports System.IO
 Imports System.Linq
+Imports System.Reflection
+Imports System.Windows.Forms
 Imports Janus.Windows.Schedule
 
 'The calendar jobs that keep appointments in SCHEDULE without a window: RealRemind's schedule items
-'and the Outlook calendar import, read back the way the calendar tab reads them.
+'and the Outlook calendar import, read back the way the calendar tab reads them; and the timeline tab.
 <Collection("User folder")>
 Public Class ScheduleTests
     Implements IDisposable
@@ -70,6 +72,29 @@ Public Class ScheduleTests
         ' Importing again skips what was already imported.
         Call New DorvaTor.OutlookCalendarSync().ImportCalendar()
         Assert.Equal(2, StoredAppointments().Appointments.Count)
+    End Sub
+
+    <Fact>
+    Public Sub TimelineEntryIsSavedAndShownAgain()
+        Dim objCulture As New DorvaTor.Culture() With {.DatabaseConnString = mstrConn}
+        Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Using objTab As New DorvaTor.tabTimeline(objCulture), objTimer As New Timer With {.Interval = 100}
+            ' The user types the entry into the new-entry window and presses OK.
+            AddHandler objTimer.Tick, Sub()
+                                          For Each objForm As DorvaTor.NewItemForm In Application.OpenForms.OfType(Of DorvaTor.NewItemForm)().ToList()
+                                              objForm.Controls(0).Controls.OfType(Of TextBox)().First().Text = "Listing photos"
+                                              objForm.AcceptButton.PerformClick()
+                                          Next
+                                      End Sub
+            objTimer.Start()
+            CType(GetType(DorvaTor.tabTimeline).GetProperty("toolNewAppointment", flags).GetValue(objTab), ToolStripButton).PerformClick()
+            objTab.SaveTab()
+        End Using
+        Using objTab As New DorvaTor.tabTimeline(objCulture)
+            Dim objItems = CType(GetType(DorvaTor.tabTimeline).GetProperty("Timeline1", flags).GetValue(objTab), Janus.Windows.TimeLine.TimeLine).Items
+            Assert.Equal("Listing photos", Assert.Single(objItems).Text)
+            Assert.Equal({Today, Today.AddMinutes(5)}, {objItems(0).StartTime, objItems(0).EndTime})
+        End Using
     End Sub
 
 End Class
