@@ -44,25 +44,27 @@ Public Class OutlookTests
     End Sub
 
     <Fact>
-    Public Sub ImportCalendarAddsEachOutlookAppointmentToTheScheduleOnce()
+    Public Sub ImportOfADateRangeTakesOnlyTheAppointmentsWithinIt()
         ' The schedule is kept in the main window's database.
         Dim objForms As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
         Dim objMain As Object = BaseDialogTests.WithUserFolder(Function() objForms.GetType().GetProperty("frmMain").GetValue(objForms))
         CType(GetType(DorvaTor.frmMain).GetField("objCulture", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objMain), DorvaTor.Culture).DatabaseConnString = DatabaseTests.FreshDatabase()
-        Feed("Calendar", "a1", "<AppointmentItem><Subject>Showing</Subject><Location>12 Elm St</Location><Start>2026-12-20T10:00:00</Start><End>2026-12-20T11:00:00</End></AppointmentItem>")
-        Feed("Calendar", "a2", "<AppointmentItem><Subject>Team call</Subject><Start>2026-12-21T09:00:00</Start><End>2026-12-21T09:30:00</End><RecurrencePattern><RecurrenceType>olRecursWeekly</RecurrenceType><DayOfWeekMask>olMonday</DayOfWeekMask><Interval>1</Interval><PatternStartDate>2026-12-21T00:00:00</PatternStartDate><PatternEndDate>2027-03-29T00:00:00</PatternEndDate><StartTime>2026-12-21T09:00:00</StartTime><EndTime>2026-12-21T09:30:00</EndTime><Duration>30</Duration></RecurrencePattern></AppointmentItem>")
+        Feed("Calendar", "a1", "<AppointmentItem><Subject>Showing</Subject><Start>2026-12-20T10:00:00</Start><End>2026-12-20T11:00:00</End></AppointmentItem>")
+        Feed("Calendar", "a2", "<AppointmentItem><Subject>Closing</Subject><Start>2027-01-04T09:00:00</Start><End>2027-01-04T09:30:00</End></AppointmentItem>")
 
-        Call New DorvaTor.OutlookCalendarSync().ImportCalendar()
-        Call New DorvaTor.OutlookCalendarSync().ImportCalendar()
+        ' The user picks the date range in the import window and presses Import.
+        Using frm As New DorvaTor.frmImportOutlookCalendar
+            frm.Show()
+            Dim find = Function(name As String) frm.Controls.Find(name, True)(0)
+            CType(find("optImportSelectedRange"), System.Windows.Forms.RadioButton).Checked = True
+            CType(find("dtmStartDate"), Object).Value = #12/1/2026#
+            CType(find("dtmEndDate"), Object).Value = #12/31/2026#
+            CType(find("btnImport"), System.Windows.Forms.Button).PerformClick()
+        End Using
 
         Dim objSchedule As New Janus.Windows.Schedule.Schedule
         DorvaTor.ScheduleHelper.GetAppointments(objSchedule)
-        Dim appointments = objSchedule.Appointments.Cast(Of Janus.Windows.Schedule.ScheduleAppointment)().OrderBy(Function(a) a.StartTime).ToArray
-        Assert.Equal({"Showing", "Team call"}, appointments.Select(Function(a) a.Text))
-        Assert.Equal({"a1", "a2"}, appointments.Select(Function(a) CStr(a.GetValue("OutlookID"))))
-        Assert.StartsWith("12 Elm St", appointments(0).Description)
-        Assert.False(appointments(0).IsRecurring)
-        Assert.Equal(Janus.Windows.Schedule.RecurrenceType.Weekly, appointments(1).RecurrencePattern.RecurrenceType)
+        Assert.Equal("Showing", Assert.Single(objSchedule.Appointments.Cast(Of Janus.Windows.Schedule.ScheduleAppointment)()).Text)
     End Sub
 
     <Fact>
