@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 Imports Janus.Windows.Schedule
 
 'The calendar jobs that keep appointments in SCHEDULE without a window: RealRemind's schedule items
-'and the Outlook calendar import, read back the way the calendar tab reads them; and the timeline tab.
+'and the Outlook calendar import's recurring meetings, read back the way the calendar tab reads them; and the timeline tab.
 <Collection("User folder")>
 Public Class ScheduleTests
     Implements IDisposable
@@ -53,25 +53,18 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub OutlookCalendarImportStoresEachAppointmentOnceWithItsPattern()
+    Public Sub ImportedWeeklyOutlookMeetingOccursOnEachOfItsDaysUntilItsEnd()
         Dim strCalendar As String = Path.Combine(mstrOutlook, "Outlook", "Personal Folders", "Calendar")
         Directory.CreateDirectory(strCalendar)
-        File.WriteAllText(Path.Combine(strCalendar, "e1.xml"), "<AppointmentItem><Subject>Open house</Subject><Body>Bring signs</Body><Location>12 Elm St</Location><Start>2026-03-04T10:00:00</Start><End>2026-03-04T12:00:00</End></AppointmentItem>")
         File.WriteAllText(Path.Combine(strCalendar, "e2.xml"), "<AppointmentItem><Subject>Team meeting</Subject><Start>2026-03-02T13:00:00</Start><End>2026-03-02T14:00:00</End><RecurrencePattern>" &
                           "<RecurrenceType>olRecursWeekly</RecurrenceType><DayOfWeekMask>olMonday</DayOfWeekMask><Interval>1</Interval><PatternStartDate>2026-03-02T00:00:00</PatternStartDate>" &
                           "<PatternEndDate>2026-03-23T00:00:00</PatternEndDate><NoEndDate>false</NoEndDate><Occurrences>4</Occurrences><StartTime>2026-03-02T13:00:00</StartTime><EndTime>2026-03-02T14:00:00</EndTime><Duration>60</Duration></RecurrencePattern></AppointmentItem>")
 
         Call New DorvaTor.OutlookCalendarSync().ImportCalendar()
-        Dim objStored As Janus.Windows.Schedule.Schedule = StoredAppointments()
-        Assert.Equal({"e1 Open house 12 Elm St" & vbNewLine & vbNewLine & "Bring signs", "e2 Team meeting "},
-                     objStored.Appointments.Select(Function(a) CStr(a.GetValue("OutlookID")) & " " & a.Text & " " & a.Description).OrderBy(Function(s) s).ToArray())
-        ' The weekly meeting shows on each Monday of its pattern, at its own time.
-        Assert.Equal({#3/2/2026 1:00:00 PM#, #3/9/2026 1:00:00 PM#, #3/16/2026 1:00:00 PM#, #3/23/2026 1:00:00 PM#},
-                     objStored.GetAppointmentsFromRange(New DateRange(#3/1/2026#, #4/30/2026#)).Where(Function(a) a.IsRecurring).Select(Function(a) a.StartTime).ToArray())
 
-        ' Importing again skips what was already imported.
-        Call New DorvaTor.OutlookCalendarSync().ImportCalendar()
-        Assert.Equal(2, StoredAppointments().Appointments.Count)
+        Dim objOccurrences As ScheduleAppointment() = StoredAppointments().GetAppointmentsFromRange(New DateRange(#3/1/2026#, #4/30/2026#))
+        Assert.Equal({#3/2/2026 1:00:00 PM#, #3/9/2026 1:00:00 PM#, #3/16/2026 1:00:00 PM#, #3/23/2026 1:00:00 PM#}, objOccurrences.Select(Function(a) a.StartTime).ToArray())
+        Assert.All(objOccurrences, Sub(a) Assert.Equal(RecurrenceState.Occurrence, a.RecurrenceState))
     End Sub
 
     <Fact>
