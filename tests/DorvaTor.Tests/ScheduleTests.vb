@@ -34,7 +34,7 @@ Public Class ScheduleTests
         objData.blnExecuteSQL("INSERT INTO CUSTOMER (ID, FirstName, LastName) VALUES (""c1"", ""Ann"", ""Lee"")")
         objData.blnExecuteSQL("INSERT INTO CUSTOMER_HOME (ID, CustomerID, HomeListingDate) VALUES (""h1"", ""c1"", CDATE(""2026-05-04""))")
         objData.blnExecuteSQL("INSERT INTO MASTERCLIENTTASKS (ID, Name, RealRemindTypeID, TypeID, Description, PriorityID, SeverityID, IncludeReminder, IncludeScheduleItem) " &
-                              "VALUES (""m1"", ""Put up the sign"", ""a6394ca3-f89a-4de9-82dd-dcdf8e0d8926"", """", ""Listing"", """", """", False, True)")
+                              "VALUES (""m1"", ""Put up the sign"", ""a6394ca3-f89a-4de9-82dd-dcdf8e0d8926"", """", ""Listing"", """", """", True, True)")
         objData.Close()
 
         DorvaTor.RealRemind.RunRealRemind("c1", mstrConn, True, False, False, False)
@@ -43,9 +43,14 @@ Public Class ScheduleTests
         Assert.Equal(#5/4/2026#, objApp.StartTime)
         Assert.Equal("Put up the sign", objApp.Description)
 
-        ' A second run erases the earlier item before it adds the new one.
+        Assert.Equal(1, DorvaTor.Culture.GetRecordCount("TASK", "ClientID=""c1"" AND MasterTaskID=""m1""", mstrConn))
+        Assert.Equal(1, DorvaTor.Culture.GetRecordCount("REMINDER", "ClientID=""c1"" AND MasterTaskID=""m1""", mstrConn))
+
+        ' A second run erases the earlier task, reminder and item before it adds the new ones.
         DorvaTor.RealRemind.RunRealRemind("c1", mstrConn, True, False, False, False)
         Assert.Single(StoredAppointments().Appointments)
+        Assert.Equal(1, DorvaTor.Culture.GetRecordCount("TASK", "ClientID=""c1""", mstrConn))
+        Assert.Equal(1, DorvaTor.Culture.GetRecordCount("REMINDER", "ClientID=""c1""", mstrConn))
 
         ' A run that leaves the listing type out does not touch its item.
         DorvaTor.RealRemind.RunRealRemind("c1", mstrConn, False, False, True, False)
