@@ -84,6 +84,26 @@ Public Class HtmlEditorFormsTests
     End Sub
 
     <Fact>
+    Public Sub FormatInsertAndEditMenusChangeTheBodyAtTheSelection()
+        Using form As New DorvaTor.frmEmailTemplate(New RefreshCounter, DorvaTor.Enumerations.DialogMode.NewRecord)
+            form.Show()
+            Dim editor = Find(Of HtmlEditorControl)(form, "htmlEditor")
+            editor.InnerHtml = "Sale today"
+            Caret(editor).Select(0, 4)
+            MenuItem(form, "FormatToolStripMenuItem", "BoldToolStripMenuItem").PerformClick()
+            Assert.Equal("<b>Sale</b> today", editor.InnerHtml)
+            Caret(editor).Select(editor.InnerHtml.Length, 0)
+            MenuItem(form, "InsertToolStripMenuItem", "LineToolStripMenuItem").PerformClick()
+            Assert.Equal("<b>Sale</b> today<hr>", editor.InnerHtml)
+            MenuItem(form, "EditToolStripMenuItem", "UndoTypingToolStripMenuItem").PerformClick()
+            MenuItem(form, "EditToolStripMenuItem", "UndoTypingToolStripMenuItem").PerformClick()
+            Assert.Equal("Sale today", editor.InnerHtml)
+            MenuItem(form, "EditToolStripMenuItem", "RedoTypingToolStripMenuItem").PerformClick()
+            Assert.Equal("<b>Sale</b> today", editor.InnerHtml)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FieldPickerInsertsTheChosenFieldIntoTheEditorThatOpenedIt()
         Using form As New DorvaTor.frmEmailTemplate(New RefreshCounter, DorvaTor.Enumerations.DialogMode.NewRecord)
             form.Show()
