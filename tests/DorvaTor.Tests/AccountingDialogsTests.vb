@@ -31,6 +31,10 @@ Public Class AccountingDialogsTests
         End Using
     End Sub
 
+    Private Shared Sub Run(ByVal target As Object, ByVal name As String)
+        target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, Nothing)
+    End Sub
+
     Private Shared Function Text(ByVal table As String, ByVal column As String, ByVal where As String, ByVal connection As String) As String
         Return DorvaTor.Culture.GetTextField(table, column, where, connection, "", "")
     End Function
@@ -41,13 +45,49 @@ Public Class AccountingDialogsTests
         Using frm As New DorvaTor.frmAccountingPeriodMgr(culture)
             frm.Show()
             Application.DoEvents()
-            AnswerDialog(Of DorvaTor.frmAcctPeriod)(New Dictionary(Of String, String) From {{"txtName", "FY 2025"}, {"txtDescr", "Fiscal year"}},
-                                                    Sub() frm.GetType().GetMethod("NewRecord", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, Nothing))
+            AnswerDialog(Of DorvaTor.frmAcctPeriod)(New Dictionary(Of String, String) From {{"txtName", "FY 2025"}, {"txtDescr", "Year"}},
+                                                    Sub() Run(frm, "NewRecord"))
             Dim grid = CType(frm.GetType().GetProperty("gridManage", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(frm), GridEX)
             Assert.Equal(1, grid.RecordCount)
+
+            ' Edit loads the row the grid's hidden first cell names, dates included, and saves it back.
+            grid.Row = 0
+            AnswerDialog(Of DorvaTor.frmAcctPeriod)(New Dictionary(Of String, String) From {{"txtDescr", "Fiscal year"}}, Sub() Run(frm, "EditRecord"))
         End Using
+        Assert.Equal(Date.Today, CDate(Text("ACCOUNTINGPERIOD", "StartDate", "PeriodName = ""FY 2025""", culture.DatabaseConnString)))
         Assert.Equal("Fiscal year", Text("ACCOUNTINGPERIOD", "PeriodDescr", "PeriodName = ""FY 2025""", culture.DatabaseConnString))
         Assert.Equal("False", Text("ACCOUNTINGPERIOD", "IsActive", "PeriodName = ""FY 2025""", culture.DatabaseConnString))
+    End Sub
+
+    <Fact>
+    Public Sub SubAccountManagerAddsUnderItsParentAndEditsTheSelectedRow()
+        Dim culture = CultureOnFreshDatabase()
+        Using frm As New DorvaTor.frmSubAccountMgr(culture, "acct1", "Office")
+            frm.Show()
+            Application.DoEvents()
+            AnswerDialog(Of DorvaTor.frmSubAccount)(New Dictionary(Of String, String) From {{"txtName", "Paper"}, {"txtGLCode", "5100"}}, Sub() Run(frm, "NewRecord"))
+            Dim grid = CType(frm.GetType().GetProperty("gridManage", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(frm), GridEX)
+            Assert.Equal(1, grid.RecordCount)
+            Assert.Equal("acct1", Text("ACCOUNTLEVEL2", "ParentAccountID", "AccountName = ""Paper""", culture.DatabaseConnString))
+
+            ' Edit hands the dialog the parent and the row's ID from the grid's hidden cells.
+            grid.Row = 0
+            AnswerDialog(Of DorvaTor.frmSubAccount)(New Dictionary(Of String, String) From {{"txtName", "Stationery"}}, Sub() Run(frm, "EditRecord"))
+        End Using
+        Assert.Equal("5100", Text("ACCOUNTLEVEL2", "GLCode", "AccountName = ""Stationery""", culture.DatabaseConnString))
+        Assert.Equal("acct1", Text("ACCOUNTLEVEL2", "ParentAccountID", "AccountName = ""Stationery""", culture.DatabaseConnString))
+    End Sub
+
+    <Fact>
+    Public Sub MailingListImportAddsAListThroughItsDialog()
+        Dim culture = CultureOnFreshDatabase()
+        Using frm As New DorvaTor.frmImportMailingList(New ArrayList())
+            frm.Show()
+            Application.DoEvents()
+            AnswerDialog(Of DorvaTor.frmMailingList)(New Dictionary(Of String, String) From {{"txtName", "Buyers"}, {"txtDescr", "Open house visitors"}},
+                                                     Sub() CType(frm.Controls.Find("btnOpenMailingLists", True)(0), Button).PerformClick())
+        End Using
+        Assert.Equal("Open house visitors", Text("MAILINGLIST", "Description", "Name = ""Buyers""", culture.DatabaseConnString))
     End Sub
 
 End Class
