@@ -20,12 +20,12 @@ Public Class DesignerResourcesTests
         "frmTemplateType", "frmTemplateTypeMgr", "frmWizard", "tabEmail", "tabFormEditor", "tabNotes",
         "tabSchedule", "tabSearch", "tabStartPage", "tabTabBase", "tabTimeline", "toolbarSchedule"}
 
-    'A plain value for each argument the constructors take: the program's own Culture, a new record,
-    'empty text, and objects made the same way through their shortest constructor.
+    'A plain value for each argument the constructors take: the program's own Culture and its database,
+    'a new record, empty text, and objects made the same way through their shortest constructor.
     Private Shared Function Argument(ByVal p As ParameterInfo, ByVal objCulture As DorvaTor.Culture) As Object
         Dim t As Type = If(p.ParameterType.IsByRef, p.ParameterType.GetElementType(), p.ParameterType)
         If t Is GetType(DorvaTor.Culture) Then Return objCulture
-        If t Is GetType(String) Then Return ""
+        If t Is GetType(String) Then Return If(p.Name.Contains("Connection"), objCulture.DatabaseConnString, "")
         If t Is GetType(DorvaTor.Enumerations.DialogMode) Then Return DorvaTor.Enumerations.DialogMode.NewRecord
         If t.IsValueType Then Return Activator.CreateInstance(t)
         If t.IsAbstract OrElse t.IsInterface Then Return Nothing
