@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 
 ''' <summary>
 ''' Outlook jobs through the program's own classes, over the Outlook stand-in: its folder (named by
@@ -40,6 +41,30 @@ Public Class OutlookTests
     Public Sub GetAllContactsOfAnEmptyFolderIsNothing()
         ' frmImportOutlookContacts tells the user there are no contacts when it gets Nothing.
         Assert.Null(New DorvaTor.OutlookImporter().GetAllContacts())
+    End Sub
+
+    <Fact>
+    Public Sub ImportOfADateRangeTakesOnlyTheAppointmentsWithinIt()
+        ' The schedule is kept in the main window's database.
+        Dim objForms As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim objMain As Object = BaseDialogTests.WithUserFolder(Function() objForms.GetType().GetProperty("frmMain").GetValue(objForms))
+        CType(GetType(DorvaTor.frmMain).GetField("objCulture", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objMain), DorvaTor.Culture).DatabaseConnString = DatabaseTests.FreshDatabase()
+        Feed("Calendar", "a1", "<AppointmentItem><Subject>Showing</Subject><Start>2026-12-20T10:00:00</Start><End>2026-12-20T11:00:00</End></AppointmentItem>")
+        Feed("Calendar", "a2", "<AppointmentItem><Subject>Closing</Subject><Start>2027-01-04T09:00:00</Start><End>2027-01-04T09:30:00</End></AppointmentItem>")
+
+        ' The user picks the date range in the import window and presses Import.
+        Using frm As New DorvaTor.frmImportOutlookCalendar
+            frm.Show()
+            Dim find = Function(name As String) frm.Controls.Find(name, True)(0)
+            CType(find("optImportSelectedRange"), System.Windows.Forms.RadioButton).Checked = True
+            CType(find("dtmStartDate"), Object).Value = #12/1/2026#
+            CType(find("dtmEndDate"), Object).Value = #12/31/2026#
+            CType(find("btnImport"), System.Windows.Forms.Button).PerformClick()
+        End Using
+
+        Dim objSchedule As New Janus.Windows.Schedule.Schedule
+        DorvaTor.ScheduleHelper.GetAppointments(objSchedule)
+        Assert.Equal("Showing", Assert.Single(objSchedule.Appointments.Cast(Of Janus.Windows.Schedule.ScheduleAppointment)()).Text)
     End Sub
 
     <Fact>
