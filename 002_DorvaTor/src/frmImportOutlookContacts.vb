@@ -113,7 +113,8 @@ Public Class frmImportOutlookContacts
         Dim strData As New System.Text.StringBuilder
         Dim arrCol As ArrayList = New ArrayList
         arrCol = objOutlook.GetAllContacts
-        If arrCol.Count = 0 Then
+        ' An empty Contacts folder gives Nothing.
+        If arrCol Is Nothing OrElse arrCol.Count = 0 Then
             MessageBox.Show("No Contact Items found in Outlook", "No Contacts Found", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return Nothing
         End If

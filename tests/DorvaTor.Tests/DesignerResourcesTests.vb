@@ -49,7 +49,9 @@ Public Class DesignerResourcesTests
             Dim t As Type = asm.GetType("DorvaTor." & strName)
             If t Is Nothing Then Continue For 'not in the build yet
             Try
-                Dim obj As Control = DirectCast(Create(t, objCulture), Control)
+                'A window may tell of an empty source as it opens (frmImportOutlookContacts).
+                Dim obj As Control = Nothing
+                DatabaseTests.AnsweringMessageBoxes(Sub() obj = DirectCast(Create(t, objCulture), Control))
                 Dim frm As Form = TryCast(obj, Form)
                 If frm Is Nothing Then
                     frm = New Form()

@@ -35,4 +35,14 @@ Public Class ImportContactsTests
         Assert.Equal({"Ann Lee Leeds 555-0101 ", "Bob Ray   bob@example.com"},
             From r In objRows.Rows.Cast(Of DataRow)() Select String.Join(" ", r.ItemArray.Select(Function(v) DorvaTor.DataAccess.DBNz(v))))
     End Sub
+
+    <Fact>
+    Public Sub OutlookImportOfAnEmptyContactsFolderTellsTheUserAndOpensEmpty()
+        BaseDialogTests.MainWindowDatabase()
+        Dim frm As DorvaTor.frmImportOutlookContacts = Nothing
+        Assert.Equal(1, DatabaseTests.AnsweringMessageBoxes(Sub() frm = New DorvaTor.frmImportOutlookContacts))
+        Using frm
+            Assert.Equal(0, CType(frm.Controls.Find("lstSourceContacts", True)(0), System.Windows.Forms.ListView).Items.Count)
+        End Using
+    End Sub
 End Class
