@@ -1,0 +1,65 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class tabCommission
+    Inherits DorvaTor.tabTabBase
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents tabMain As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents gridMain As Janus.Windows.GridEX.GridEX
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.tabMain = New Janus.Windows.UI.Tab.UITabPage
+        Me.gridMain = New Janus.Windows.GridEX.GridEX
+        Me.tabMain.SuspendLayout()
+        CType(Me.gridMain, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'tabMain
+        '
+        Me.tabMain.Controls.Add(Me.gridMain)
+        Me.tabMain.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tabMain.Key = "Commission"
+        Me.tabMain.Location = New System.Drawing.Point(27, 13)
+        Me.tabMain.Name = "tabMain"
+        Me.tabMain.PanelFormatStyle.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.tabMain.Size = New System.Drawing.Size(571, 479)
+        Me.tabMain.TabIndex = 1
+        Me.tabMain.Tag = "Commission"
+        Me.tabMain.Text = "Commission"
+        Me.tabMain.ToolTipText = "Commission"
+        '
+        'gridMain
+        '
+        Me.gridMain.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.[False]
+        Me.gridMain.ContextMenuStrip = Me.rightClick
+        Me.gridMain.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.gridMain.GroupByBoxVisible = True
+        Me.gridMain.Name = "gridMain"
+        Me.gridMain.SelectionMode = Janus.Windows.GridEX.SelectionMode.MultipleSelection
+        Me.gridMain.TabIndex = 0
+        '
+        'tabCommission
+        '
+        Me.Controls.Add(Me.tabMain)
+        Me.Name = "tabCommission"
+        Me.Size = New System.Drawing.Size(571, 479)
+        Me.tabMain.ResumeLayout(False)
+        Me.tabMain.PerformLayout()
+        CType(Me.gridMain, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class
