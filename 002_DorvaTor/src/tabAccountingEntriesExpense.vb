@@ -16,7 +16,7 @@ Public Class tabAccountingEntriesExpense
         Header.CenterText = "Expense Entries"
         Footer.CenterText = "© Torsavex Software Development."
         tabMain.ContextMenuStrip = tabRightClick
-        SingularName = "Expense Entry"
+        SingularName = "Expense Record"
         RefreshGrid(True)
     End Sub
 

@@ -15,7 +15,7 @@ Public Class tabAccountingEntriesIncome
         Header.CenterText = "Income Entries"
         Footer.CenterText = "© Torsavex Software Development."
         tabMain.ContextMenuStrip = tabRightClick
-        SingularName = "Income Entry"
+        SingularName = "Income Record"
         RefreshGrid(True)
     End Sub
 
