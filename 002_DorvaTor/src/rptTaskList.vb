@@ -69,7 +69,7 @@ Public Class rptTaskList
         strSQL.Append("TASK.Description as [Description], PRIORITY.Priority ")
         strSQL.Append("FROM ((TASK LEFT JOIN CUSTOMER ON TASK.ClientID = CUSTOMER.ID) LEFT JOIN TASKTYPE ON TASK.TypeID = TASKTYPE.ID) INNER JOIN PRIORITY ON TASK.PriorityID = PRIORITY.ID ")
 
-        strTaskTypeSpecificSQL = GetTaskTypeSpecificSQL()
+        strTaskTypeSpecificSQL = GetTaskTypeSpecificSQL(mTaskType)
         strSQL.Append(strTaskTypeSpecificSQL)
 
         ' The task-type filter may already have opened a WHERE clause, so each branch below starts
@@ -123,18 +123,19 @@ Public Class rptTaskList
     ''' <summary>
     ''' Returns either an empty string or a clause that begins with WHERE; the empty check in
     ''' RefreshDataReader depends on this. Task types are matched by their literal TypeName, so a
-    ''' renamed type drops out of its group.
+    ''' renamed type drops out of its group. The names are in parentheses, so that a condition
+    ''' added with AND holds for each of them. The task tabs use it too.
     ''' </summary>
-    Private Function GetTaskTypeSpecificSQL() As String
-        Select Case mTaskType
+    Friend Shared Function GetTaskTypeSpecificSQL(ByVal TaskType As Enumerations.TaskTypeGroups) As String
+        Select Case TaskType
             Case Enumerations.TaskTypeGroups.All
                 Return ""
             Case Enumerations.TaskTypeGroups.AppointmentsAndMeetings
-                Return "WHERE TASKTYPE.TypeName = 'Appointment' Or TASKTYPE.TypeName = 'Visit' Or TASKTYPE.TypeName = 'Meet' Or TASKTYPE.TypeName = 'Property Viewing' Or TASKTYPE.TypeName = 'Open House' "
+                Return "WHERE (TASKTYPE.TypeName = 'Appointment' Or TASKTYPE.TypeName = 'Visit' Or TASKTYPE.TypeName = 'Meet' Or TASKTYPE.TypeName = 'Property Viewing' Or TASKTYPE.TypeName = 'Open House') "
             Case Enumerations.TaskTypeGroups.EmailsToSend
                 Return "WHERE TASKTYPE.TypeName = 'Email To' "
             Case Enumerations.TaskTypeGroups.PaperworkAndMailings
-                Return "WHERE TASKTYPE.TypeName = 'Paperwork To' Or TASKTYPE.TypeName = 'Paperwork From' Or TASKTYPE.TypeName = 'Letter To' Or TASKTYPE.TypeName = 'Letter From' Or TASKTYPE.TypeName = 'Fax To' Or TASKTYPE.TypeName = 'Fax From' "
+                Return "WHERE (TASKTYPE.TypeName = 'Paperwork To' Or TASKTYPE.TypeName = 'Paperwork From' Or TASKTYPE.TypeName = 'Letter To' Or TASKTYPE.TypeName = 'Letter From' Or TASKTYPE.TypeName = 'Fax To' Or TASKTYPE.TypeName = 'Fax From') "
             Case Enumerations.TaskTypeGroups.PhoneCallsToMake
                 Return "WHERE TASKTYPE.TypeName = 'Call To' "
             Case Else

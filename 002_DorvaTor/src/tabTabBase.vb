@@ -611,6 +611,67 @@ Public Class tabTabBase
 
 #End Region
 
+  ''' <summary>
+  ''' Fills a list tab's grid with the rows of a query (its "?" marks take argValues in order),
+  ''' hides the ID column and shows the record count. The user's grouping, sort and filter are
+  ''' remembered before the refresh and put back after it.
+  ''' </summary>
+  Protected Sub FillGrid(ByVal grid As GridEX, ByVal argSQL As String, ByVal argSingularDescriptorText As String, ByVal ParamArray argValues() As Object)
+    Dim strSort As String = Nothing
+    If grid.RootTable.Columns.Count > 0 Then
+      RememberGroups(grid)
+      RememberFilters(grid)
+      SaveSortColumnToConfigFile(strSort, grid)
+    End If
+
+    grid.ClearStructure()
+    grid.SetDataBinding(QueryTable(argSQL, argValues), "")
+    grid.RetrieveStructure()
+    grid.RootTable.Columns("ID").Visible = False
+    RestoreGroups(grid)
+    InitializeSortColumnFromConfigFile(strSort, grid)
+    RestoreFilters(grid)
+    ShowRecordCount(grid, argSingularDescriptorText, m_colFilterConditions.Count > 0)
+  End Sub
+
+  ''' <summary>
+  ''' The ID (hidden first column) of each selected record row.
+  ''' </summary>
+  Protected Function SelectedIDs(ByVal grid As GridEX) As List(Of String)
+    Dim colIDs As New List(Of String)
+    For Each objItem As GridEXSelectedItem In grid.SelectedItems
+      If objItem.RowType = RowType.Record Then colIDs.Add(objItem.GetRow.Cells("ID").Text)
+    Next
+    Return colIDs
+  End Function
+
+  ''' <summary>
+  ''' "LastName, FirstName" of a client, for the caption of a client's own list.
+  ''' </summary>
+  ''' <summary>
+  ''' The rows of a query whose "?" marks take argValues in order.
+  ''' </summary>
+  Protected Shared Function QueryTable(ByVal argSQL As String, ByVal ParamArray argValues() As Object) As DataTable
+    Dim objTable As New DataTable
+    Using cn As New Data.OleDb.OleDbConnection(frmMain.objCulture.DatabaseConnString)
+      Dim objAdapter As New Data.OleDb.OleDbDataAdapter() With {.SelectCommand = New Data.OleDb.OleDbCommand(argSQL, cn)}
+      For Each objValue As Object In argValues
+        objAdapter.SelectCommand.Parameters.AddWithValue("?", objValue)
+      Next
+      objAdapter.Fill(objTable)
+    End Using
+    Return objTable
+  End Function
+
+  Protected Shared Function ClientName(ByVal argClientID As String) As String
+    Using cn As New Data.OleDb.OleDbConnection(frmMain.objCulture.DatabaseConnString)
+      cn.Open()
+      Dim objCommand As New Data.OleDb.OleDbCommand("SELECT LastName & ', ' & FirstName FROM CUSTOMER WHERE ID = ?", cn)
+      objCommand.Parameters.AddWithValue("?", argClientID)
+      Return DataAccess.DBNz(objCommand.ExecuteScalar())
+    End Using
+  End Function
+
   Public Sub SelectAll(ByRef grid As GridEX)
 
     'Select all rows in the grid

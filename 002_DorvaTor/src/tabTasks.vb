@@ -1,0 +1,224 @@
+Imports System.Data.OleDb
+Imports System.Text
+Imports Janus.Windows.Schedule
+
+''' <summary>
+''' A list of the open tasks (TASK rows) of one task type group, for every client or for one. A
+''' task is edited in the appointment form through its calendar entry (the appointment whose Key
+''' is the task's ID); Mark Complete moves it to the Completed Tasks list.
+''' </summary>
+Public Class tabTasks
+    Inherits tabTabBase
+
+    Private ReadOnly mTaskGroup As Enumerations.TaskTypeGroups
+    Private ReadOnly mstrClientID As String
+    Private ReadOnly mblnCompleted As Boolean
+
+    Public Overrides ReadOnly Property TabPage() As Janus.Windows.UI.Tab.UITabPage
+        Get
+            Return tabMain
+        End Get
+    End Property
+
+    Public Sub New(ByVal TaskGroup As Enumerations.TaskTypeGroups, ByVal clientID As String)
+        Me.New(TaskGroup, clientID, False)
+    End Sub
+
+    ''' <summary>
+    ''' The page key is the one ScheduleHelper.RefreshTasksTabs looks for; a client's list adds
+    ''' the client's name, so that it gets a page of its own.
+    ''' </summary>
+    Protected Sub New(ByVal TaskGroup As Enumerations.TaskTypeGroups, ByVal clientID As String, ByVal Completed As Boolean)
+        InitializeComponent()
+        mTaskGroup = TaskGroup
+        mstrClientID = If(clientID, "")
+        mblnCompleted = Completed
+
+        Dim strCaption As String = "Completed Tasks"
+        If Not Completed Then
+            Select Case TaskGroup
+                Case Enumerations.TaskTypeGroups.AppointmentsAndMeetings
+                    strCaption = "Appointments && Meetings"
+                Case Enumerations.TaskTypeGroups.PhoneCallsToMake
+                    strCaption = "Phone Calls To Make"
+                Case Enumerations.TaskTypeGroups.EmailsToSend
+                    strCaption = "Emails To Send"
+                Case Enumerations.TaskTypeGroups.PaperworkAndMailings
+                    strCaption = "Paperwork && Mailings"
+                Case Else
+                    strCaption = "Task List"
+            End Select
+        End If
+        If mstrClientID <> "" Then strCaption &= " - " & ClientName(mstrClientID)
+        tabMain.Key = strCaption
+        tabMain.Tag = strCaption
+        tabMain.Text = strCaption
+        tabMain.ToolTipText = strCaption
+        lblTitle.Text = strCaption.Replace("&&", "&")
+        toolNew.Visible = Not Completed
+        toolComplete.Visible = Not Completed
+
+        Header.CenterText = lblTitle.Text
+        Header.LeftText = Format(Now, "MMMM-dd-yyyy hh:mm:ss tt")
+        Footer.CenterText = Application.ProductName
+
+        tabMain.ContextMenuStrip = tabRightClick
+        gridTasks.ContextMenuStrip = rightClick
+
+        RefreshGrid(True)
+    End Sub
+
+    Public Overrides Sub RefreshGrid(Optional ByVal argResetColumns As Boolean = False)
+        Dim sbSQL As New StringBuilder
+        sbSQL.Append("SELECT TASK.ID AS [ID], TASK.DueDate AS [Due Date], TASK.Name AS [Task Name], TASKTYPE.TypeName AS [Type], ")
+        sbSQL.Append("CUSTOMER.LastName & ', ' & CUSTOMER.FirstName AS [Client], PRIORITY.Priority AS [Priority], TASK.Description AS [Description] ")
+        sbSQL.Append("FROM ((TASK LEFT JOIN CUSTOMER ON TASK.ClientID = CUSTOMER.ID) LEFT JOIN TASKTYPE ON TASK.TypeID = TASKTYPE.ID) LEFT JOIN PRIORITY ON TASK.PriorityID = PRIORITY.ID ")
+        Dim strTypeSQL As String = rptTaskList.GetTaskTypeSpecificSQL(mTaskGroup)
+        sbSQL.Append(strTypeSQL)
+        sbSQL.Append(If(strTypeSQL = "", "WHERE ", "AND ") & "TASK.Complete = " & If(mblnCompleted, "True", "False") & " ")
+        If mstrClientID <> "" Then
+            sbSQL.Append("AND TASK.ClientID = ? ")
+        End If
+        sbSQL.Append("ORDER BY TASK.DueDate;")
+
+        If mstrClientID = "" Then
+            ListSQL = sbSQL.ToString()
+            FillGrid(gridTasks, sbSQL.ToString(), "Task")
+        Else
+            ' The export takes SQL alone, with no place for the client's ID.
+            ListSQL = ""
+            FillGrid(gridTasks, sbSQL.ToString(), "Task", mstrClientID)
+        End If
+    End Sub
+
+    Public Overrides Sub RefreshTab()
+        RefreshGrid()
+    End Sub
+
+    Public Overrides Function DoRightClick() As Boolean
+        Return SelectedIDs(gridTasks).Count > 0
+    End Function
+
+#Region "New, edit, complete, delete"
+
+    ''' <summary>
+    ''' Marks the selected tasks complete (their calendar entries are struck out), which moves
+    ''' them from the open lists to Completed Tasks.
+    ''' </summary>
+    Public Sub CompleteTasks()
+        Dim colIDs As List(Of String) = SelectedIDs(gridTasks)
+        If colIDs.Count = 0 Then Exit Sub
+        For Each strID As String In colIDs
+            ExecuteCommand("UPDATE TASK SET Complete = True, LastUpdatedDate = ? WHERE ID = ?", Now, strID)
+            ScheduleHelper.MarkAppointmentComplete(strID)
+        Next
+        RefreshTaskLists()
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the selected tasks with their reminders and calendar entries.
+    ''' </summary>
+    Public Overrides Sub DeleteTab()
+        Dim colIDs As List(Of String) = SelectedIDs(gridTasks)
+        If colIDs.Count = 0 Then Exit Sub
+        If MessageBox.Show("Really delete the " & colIDs.Count & " selected task(s), with their reminders and calendar entries?", _
+                           "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
+            Exit Sub
+        End If
+
+        Dim objSchedule As Janus.Windows.Schedule.Schedule = LoadSchedule()
+        For Each strID As String In colIDs
+            Dim objTask As New Task(frmMain.objCulture)
+            objTask.ObjectID = strID
+            objTask.Delete()
+            ExecuteCommand("DELETE FROM REMINDER WHERE TaskID = ?", strID)
+            ScheduleHelper.DeleteAppointmentByID(objSchedule, strID)
+        Next
+        If ScheduleHelper.ScheduleExists() Then ScheduleHelper.SaveSchedule(objSchedule)
+        RefreshTaskLists()
+        ScheduleHelper.RefreshRemindersTabs()
+    End Sub
+
+#End Region
+
+    Public Overrides Sub PrintTab()
+        PrintTabBase(lblTitle.Text, gridTasks, Header, Footer)
+    End Sub
+
+    Public Overrides Sub ExportTab()
+        ExportToExcel()
+    End Sub
+
+    Public Overrides Sub SelectAllRecords()
+        SelectAll(gridTasks)
+    End Sub
+
+    ''' <summary>
+    ''' This list and every other open task list, the completed one and the dashboard.
+    ''' </summary>
+    Private Sub RefreshTaskLists()
+        RefreshGrid()
+        For Each objTab As tabTabBase In frmMain.tabBaseCollection.Values
+            If objTab IsNot Me AndAlso (TypeOf objTab Is tabTasks OrElse TypeOf objTab Is tabDashboard) Then objTab.RefreshMe()
+        Next
+    End Sub
+
+    Private Shared Function LoadSchedule() As Janus.Windows.Schedule.Schedule
+        Dim objSchedule As New Janus.Windows.Schedule.Schedule
+        If ScheduleHelper.ScheduleExists() Then ScheduleHelper.GetAppointments(objSchedule)
+        Return objSchedule
+    End Function
+
+    Private Shared Function TaskRow(ByVal argID As String) As DataRow
+        Dim objTable As DataTable = QueryTable("SELECT TASK.*, TASKTYPE.TypeName FROM TASK LEFT JOIN TASKTYPE ON TASK.TypeID = TASKTYPE.ID WHERE TASK.ID = ?", argID)
+        If objTable.Rows.Count = 0 Then Return Nothing
+        Return objTable.Rows(0)
+    End Function
+
+    Private Shared Sub ExecuteCommand(ByVal argSQL As String, ByVal ParamArray argValues() As Object)
+        Using cn As New OleDbConnection(frmMain.objCulture.DatabaseConnString)
+            cn.Open()
+            Dim objCommand As New OleDbCommand(argSQL, cn)
+            For Each objValue As Object In argValues
+                objCommand.Parameters.AddWithValue("?", objValue)
+            Next
+            objCommand.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Function CategoryOfGroup() As Enumerations.AppointmentCategories
+        Select Case mTaskGroup
+            Case Enumerations.TaskTypeGroups.AppointmentsAndMeetings
+                Return Enumerations.AppointmentCategories.AppointmentsMeetings
+            Case Enumerations.TaskTypeGroups.PhoneCallsToMake
+                Return Enumerations.AppointmentCategories.PhoneCallsToMake
+            Case Enumerations.TaskTypeGroups.EmailsToSend
+                Return Enumerations.AppointmentCategories.EmailsToSend
+            Case Enumerations.TaskTypeGroups.PaperworkAndMailings
+                Return Enumerations.AppointmentCategories.PaperworkMailings
+            Case Else
+                Return Enumerations.AppointmentCategories.None
+        End Select
+    End Function
+
+    Private Sub toolComplete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolComplete.Click
+        CompleteTasks()
+    End Sub
+
+    Private Sub toolDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolDelete.Click
+        DeleteTab()
+    End Sub
+
+    Private Sub toolRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolRefresh.Click
+        RefreshTab()
+    End Sub
+
+    Private Sub toolPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolPrint.Click
+        PrintTab()
+    End Sub
+
+    Private Sub toolExportToExcel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolExportToExcel.Click
+        ExportTab()
+    End Sub
+
+End Class

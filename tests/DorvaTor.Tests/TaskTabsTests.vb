@@ -1,0 +1,132 @@
+Imports System.Windows.Forms
+Imports Janus.Windows.GridEX
+
+''' <summary>The main window's task, reminder, document and dashboard tabs: the rows each one lists
+''' from the program's database, and completing a task.</summary>
+<Collection("User folder")>
+Public Class TaskTabsTests
+
+    Private Const CALLTO As String = "a42e2bdd-aa93-4579-bb4e-b43459cceea3"
+    Private Const EMAILTO As String = "a358ded7-8af9-4f1b-a919-8991c381cc32"
+    Private Const VISIT As String = "b707a0ba-c6e0-4e97-ab8b-f31315789c5b"
+
+    Private Shared Sub Run(ByVal connection As String, ByVal ParamArray statements() As String)
+        Dim data As New DorvaTor.DataAccess(connection)
+        For Each statement In statements
+            data.blnExecuteSQL(statement)
+        Next
+        data.Close()
+    End Sub
+
+    Private Shared Function AddTask(ByVal id As String, ByVal name As String, ByVal typeID As String, ByVal due As Date, ByVal complete As Boolean, Optional ByVal clientID As String = "") As String
+        Return "INSERT INTO TASK (ID, Name, ClientID, TypeID, DueDate, Complete) VALUES (""" & id & """, """ & name & """, """ & clientID & """, """ & typeID & """, CDATE(""" & due.ToString("yyyy-MM-dd HH:mm") & """), " & complete & ")"
+    End Function
+
+    ''' <summary>The texts of one column, top to bottom.</summary>
+    Private Shared Function Column(ByVal grid As GridEX, ByVal key As String) As String()
+        Dim list As New List(Of String)
+        For i As Integer = 0 To grid.RowCount - 1
+            grid.Row = i
+            list.Add(grid.SelectedItems(0).GetRow.Cells(key).Text)
+        Next
+        Return list.ToArray()
+    End Function
+
+    Private Shared Function Grid(ByVal tab As DorvaTor.tabTabBase) As GridEX
+        Return tab.TabPage.Controls.OfType(Of GridEX)().First()
+    End Function
+
+    <Fact>
+    Public Sub PhoneCallsTabListsOnlyTheOpenTasksOfThatTypeGroup()
+        Dim conn = BaseDialogTests.MainWindowDatabase()
+        Run(conn, AddTask("t1", "Call the bank", CALLTO, Today, False),
+                  AddTask("t2", "Send the offer", EMAILTO, Today, False),
+                  AddTask("t3", "Called the notary", CALLTO, Today, True))
+        Using tab As New DorvaTor.tabTasks(DorvaTor.Enumerations.TaskTypeGroups.PhoneCallsToMake, "")
+            Assert.Equal("Phone Calls To Make", tab.TabPage.Key)
+            Assert.Equal({"Call the bank"}, Column(Grid(tab), "Task Name"))
+            Assert.StartsWith("1 Task.", Grid(tab).BuiltInTexts(GridEXBuiltInText.Grouping))
+        End Using
+    End Sub
+
+    ''' <summary>A group of several task types leaves out a completed task of any of them, not only
+    ''' of the last type named.</summary>
+    <Fact>
+    Public Sub AppointmentsTabLeavesOutACompletedVisit()
+        Dim conn = BaseDialogTests.MainWindowDatabase()
+        Run(conn, AddTask("t1", "Visited the house", VISIT, Today, True),
+                  AddTask("t2", "Visit the condo", VISIT, Today, False))
+        Using tab As New DorvaTor.tabTasks(DorvaTor.Enumerations.TaskTypeGroups.AppointmentsAndMeetings, "")
+            Assert.Equal({"Visit the condo"}, Column(Grid(tab), "Task Name"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MarkCompleteMovesATaskToTheCompletedTasksTab()
+        Dim conn = BaseDialogTests.MainWindowDatabase()
+        Run(conn, AddTask("t1", "Call the bank", CALLTO, Today, False),
+                  AddTask("t2", "Sent the offer", EMAILTO, Today.AddDays(-1), True))
+        Using open As New DorvaTor.tabTasks(DorvaTor.Enumerations.TaskTypeGroups.All, ""), done As New DorvaTor.tabTasksCompleted("")
+            Assert.Equal("Task List", open.TabPage.Key)
+            Assert.Equal("Completed Tasks", done.TabPage.Key)
+            Assert.Equal({"Call the bank"}, Column(Grid(open), "Task Name"))
+            Assert.Equal({"Sent the offer"}, Column(Grid(done), "Task Name"))
+
+            Grid(open).Row = 0
+            open.CompleteTasks()
+            done.RefreshMe()
+            Assert.Equal(0, Grid(open).RecordCount)
+            Assert.Equal({"Sent the offer", "Call the bank"}, Column(Grid(done), "Task Name"))
+        End Using
+        Assert.True(DorvaTor.Culture.GetBooleanField("TASK", "Complete", "ID = ""t1""", conn))
+    End Sub
+
+    <Fact>
+    Public Sub DocumentsTabOfAClientListsItsDocumentLinks()
+        Dim conn = BaseDialogTests.MainWindowDatabase()
+        Run(conn, "INSERT INTO CUSTOMER (ID, FirstName, LastName) VALUES (""c1"", ""Ann"", ""Lee"")",
+                  "INSERT INTO CUSTOMER (ID, FirstName, LastName) VALUES (""c2"", ""Bob"", ""Kay"")",
+                  "INSERT INTO DOCLINK (ID, FilePath, FileName, Description, ClientID) VALUES (""d1"", ""/docs/offer.pdf"", ""offer.pdf"", ""Offer"", ""c1"")",
+                  "INSERT INTO DOCLINK (ID, FilePath, FileName, Description, ClientID) VALUES (""d2"", ""/docs/deed.pdf"", ""deed.pdf"", ""Deed"", ""c2"")")
+        Using tab As New DorvaTor.tabDocuments("c1")
+            Assert.Equal("Documents - Lee, Ann", tab.TabPage.Key)
+            Assert.Equal({"offer.pdf"}, Column(Grid(tab), "File Name"))
+            Assert.Equal({"/docs/offer.pdf"}, Column(Grid(tab), "Location"))
+        End Using
+        Using tab As New DorvaTor.tabDocuments("")
+            Assert.Equal("Documents", tab.TabPage.Key)
+            Assert.Equal({"deed.pdf", "offer.pdf"}, Column(Grid(tab), "File Name"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DashboardListsTheOpenTasksDueByToday()
+        Dim conn = BaseDialogTests.MainWindowDatabase()
+        Run(conn, AddTask("t1", "Call the bank", CALLTO, Today.AddDays(-1), False),
+                  AddTask("t2", "Send the offer", EMAILTO, Today.AddDays(7), False),
+                  AddTask("t3", "Called the notary", CALLTO, Today.AddDays(-2), True),
+                  "INSERT INTO REMINDER (ID, Title, DisplayDate, Displayed) VALUES (""r1"", ""Call back"", CDATE(""2026-01-01""), False)")
+        Using tab As New DorvaTor.tabDashboard()
+            Assert.Equal("Dashboard", tab.TabPage.Key)
+            Assert.Equal({"Call the bank"}, Column(Grid(tab), "Task Name"))
+            Dim summary = tab.TabPage.Controls.Find("lblSummary", True)(0).Text
+            Assert.Contains("Open tasks: 2, 1 due today or overdue", summary)
+            Assert.Contains("Reminders not yet shown: 1", summary)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RemindersTabListsTheRemindersAndDeletesTheSelectedOne()
+        Dim conn = BaseDialogTests.MainWindowDatabase()
+        Run(conn, "INSERT INTO REMINDER (ID, Title, DisplayDate) VALUES (""r1"", ""Call back"", CDATE(""2026-01-02""))",
+                  "INSERT INTO REMINDER (ID, Title, DisplayDate) VALUES (""r2"", ""Renew listing"", CDATE(""2026-01-01""))")
+        Using tab As New DorvaTor.tabReminders()
+            Assert.Equal("Reminders", tab.TabPage.Key)
+            Assert.Equal({"Renew listing", "Call back"}, Column(Grid(tab), "Title"))
+            Grid(tab).Row = 0
+            Assert.Equal(1, DatabaseTests.AnsweringMessageBoxes(Sub() tab.DeleteTab(), "Yes"))
+            Assert.Equal({"Call back"}, Column(Grid(tab), "Title"))
+        End Using
+    End Sub
+
+End Class
