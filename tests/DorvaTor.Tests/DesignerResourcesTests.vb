@@ -28,7 +28,12 @@ Public Class DesignerResourcesTests
         If t Is GetType(String) Then Return If(p.Name.Contains("Connection"), objCulture.DatabaseConnString, "")
         If t Is GetType(DorvaTor.Enumerations.DialogMode) Then Return DorvaTor.Enumerations.DialogMode.NewRecord
         If t.IsValueType Then Return Activator.CreateInstance(t)
-        If t.IsAbstract OrElse t.IsInterface Then Return Nothing
+        If t.IsInterface Then
+            'A control the form hosts (tabFormEditor's IContract): a class of the interface's own assembly.
+            Dim tImplementation As Type = t.Assembly.GetTypes().FirstOrDefault(Function(c) c.IsClass AndAlso Not c.IsAbstract AndAlso t.IsAssignableFrom(c))
+            Return If(tImplementation Is Nothing, Nothing, Create(tImplementation, objCulture))
+        End If
+        If t.IsAbstract Then Return Nothing
         Return Create(t, objCulture)
     End Function
 
