@@ -138,6 +138,8 @@ Partial Public Class frmListing
             objHomeInfo = Nothing
             Return False
         End If
+        ' The commission rows and the photos below belong to the listing just saved.
+        mobjObjectID = objHomeInfo.ObjectID
 
         ' The commission is saved only when custom rates are in use. The standard rates need no
         ' per-listing record.
@@ -496,6 +498,60 @@ Partial Public Class frmListing
 
         argGridUI.RootTable.FormatConditions.Add(f)
 
+    End Sub
+
+    ''' <summary>
+    ''' Fills the listing's commission control from its stored LISTING_COMMISSION row when the
+    ''' override is on, or from the culture defaults when it is off, then recalculates. If the
+    ''' reader is Nothing, the control is left as it was.
+    ''' </summary>
+    Private Sub LoadClientCommissionTable(ByVal argObjectId As String)
+        If mblnUseCustomCommission Then
+            Dim objListingCom As New Listing_Commission(frmMain.objCulture)
+            Dim dr As System.Data.IDataReader = objListingCom.GetChildRecord("ListingID", argObjectId)
+            If dr Is Nothing Then Exit Sub
+            ' If several rows come back, the last one read wins.
+            Do While dr.Read
+                objListingCom.CurrencyTiered = DataAccess.DBNz(dr("CurrencyTiered"))
+                objListingCom.CurrencyFlat = DataAccess.DBNz(dr("CurrencyFlat"))
+                objListingCom.FixedRate = CDbl(dr("FixedRate"))
+                objListingCom.FlatFee = CDbl(dr("FlatFee"))
+                objListingCom.IsFixedRate = CBool(dr("IsFixedRate"))
+                objListingCom.IsFlatFee = CBool(dr("IsFlatFee"))
+                objListingCom.IsTiered = CBool(dr("IsTiered"))
+                objListingCom.ObjectID = DataAccess.DBNz(dr("ID"))
+                objListingCom.Tier1Ceiling = CDbl(dr("Tier1Ceiling"))
+                objListingCom.Tier1Rate = CDbl(dr("Tier1Rate"))
+                objListingCom.Tier2Rate = CDbl(dr("Tier2Rate"))
+            Loop
+            dr.Close()
+            Me.PopulateCommissionUI(Me.ListingCommissionCtl, objListingCom)
+        Else
+            Me.PopulateCommissionUI(Me.ListingCommissionCtl, frmMain.objCulture.CommissionDefaults)
+        End If
+        RefreshCommissionCalculations()
+    End Sub
+
+    ''' <summary>
+    ''' Replaces the listing's LISTING_HOMEPHOTOS rows with one row per photo in the gallery, in
+    ''' gallery order. The photos stay where they are; the rows hold their paths.
+    ''' </summary>
+    Private Sub SaveImages(ByVal argListingID As String)
+        Using objConnection As New OleDb.OleDbConnection(frmMain.objCulture.DatabaseConnString)
+            objConnection.Open()
+            Using objCommand As New OleDb.OleDbCommand("DELETE FROM LISTING_HOMEPHOTOS WHERE ListingID = ?", objConnection)
+                objCommand.Parameters.AddWithValue("?", argListingID)
+                objCommand.ExecuteNonQuery()
+            End Using
+            For Each strPath As String In homePhotos.Images
+                Using objCommand As New OleDb.OleDbCommand("INSERT INTO LISTING_HOMEPHOTOS (ID, ListingID, ImageFilePath) VALUES (?, ?, ?)", objConnection)
+                    objCommand.Parameters.AddWithValue("?", Guid.NewGuid.ToString)
+                    objCommand.Parameters.AddWithValue("?", argListingID)
+                    objCommand.Parameters.AddWithValue("?", strPath)
+                    objCommand.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
     End Sub
 
     Private Sub ListingCommissionCtl_CommissionParametersChangedEvent() Handles ListingCommissionCtl.CommissionParametersChangedEvent

@@ -516,6 +516,222 @@ Partial Public Class frmSettings
         mobjCulture.SaveSettingToDatabase("DefaultPropertyType", mobjCulture.DefaultPropertyType.ToString, "")
     End Sub
 
+    Private Sub SaveGeneralSettingsTab()
+        mobjCulture.UserName = txtName.Text
+        mobjCulture.UserAddress = txtAddress.Text
+        mobjCulture.UserCity = txtCity.Text
+        mobjCulture.UserPostCode = txtPostCode.Text
+        mobjCulture.UserEmail = txtEmail.Text
+        mobjCulture.UserTelephone = txtTelephone.Text
+        mobjCulture.UserFax = txtFax.Text
+        mobjCulture.UserCellular = txtCellular.Text
+        mobjCulture.UserCountry = cboCountryUser.SelectedIndex
+        mobjCulture.UserCountryAsText = cboCountryUser.Text
+        mobjCulture.UserProvince = cboProvStateUser.SelectedIndex
+        mobjCulture.UserProvinceAsText = cboProvStateUser.Text
+        mobjCulture.SuppressSaveWarnings = optSuppressSaveYes.Checked
+        mobjCulture.SuppressDashboardOnStartup = optSuppressWelcomeYes.Checked
+
+        mobjCulture.SaveSettingToDatabase(Culture.USERNAME_KEY, mobjCulture.UserName)
+        mobjCulture.SaveSettingToDatabase(Culture.USERADDRESS_KEY, mobjCulture.UserAddress)
+        mobjCulture.SaveSettingToDatabase(Culture.USERCITY_KEY, mobjCulture.UserCity)
+        mobjCulture.SaveSettingToDatabase(Culture.USERPOSTCODE_KEY, mobjCulture.UserPostCode)
+        mobjCulture.SaveSettingToDatabase(Culture.USEREMAIL_KEY, mobjCulture.UserEmail)
+        mobjCulture.SaveSettingToDatabase(Culture.USERTELEPHONE_KEY, mobjCulture.UserTelephone)
+        mobjCulture.SaveSettingToDatabase(Culture.USERFAX_KEY, mobjCulture.UserFax)
+        mobjCulture.SaveSettingToDatabase(Culture.USERCELLULAR_KEY, mobjCulture.UserCellular)
+        mobjCulture.SaveSettingToDatabase(Culture.USERCOUNTRY_KEY, mobjCulture.UserCountry.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.USERCOUNTRYASTEXT_KEY, mobjCulture.UserCountryAsText)
+        mobjCulture.SaveSettingToDatabase(Culture.USERPROVINCE_KEY, mobjCulture.UserProvince.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.USERPROVINCEASTEXT_KEY, mobjCulture.UserProvinceAsText)
+        mobjCulture.SaveSettingToDatabase(Culture.SUPPRESSSAVEWARNINGS_KEY, mobjCulture.SuppressSaveWarnings.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.SUPPRESSSTARTPAGE_KEY, mobjCulture.SuppressDashboardOnStartup.ToString)
+    End Sub
+
+    Private Sub SaveLocalSettingsTab()
+        mobjCulture.DefaultCity = txtDefaultCity.Text
+        mobjCulture.DefaultCountry = cboCountry.SelectedIndex
+        mobjCulture.DefaultProvinceState = cboProvState.SelectedIndex
+        If optPostCodeUSA.Checked Then
+            mobjCulture.PostCodeMask = Culture.USPOSTCODEMASK
+        ElseIf optPostCodeCanada.Checked Then
+            mobjCulture.PostCodeMask = Culture.CDNPOSTCODEMASK
+        Else
+            mobjCulture.PostCodeMask = txtCustomPostCodeMask.Text
+        End If
+        If optTelephoneStyleNorthAm.Checked Then
+            mobjCulture.TelephoneMask = Culture.NTHAMERICAN_TELEPHONE_MASK
+        Else
+            mobjCulture.TelephoneMask = txtCustomTelMask.Text
+        End If
+
+        mobjCulture.SaveSettingToDatabase(Culture.DEFAULTCITY_KEY, mobjCulture.DefaultCity)
+        mobjCulture.SaveSettingToDatabase(Culture.DEFAULTCOUNTRY_KEY, mobjCulture.DefaultCountry.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.DEFAULTPROVINCE_KEY, mobjCulture.DefaultProvinceState.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.POSTCODEMASK_KEY, mobjCulture.PostCodeMask)
+        mobjCulture.SaveSettingToDatabase(Culture.TELEPHONEMASK_KEY, mobjCulture.TelephoneMask)
+    End Sub
+
+    Private Sub SaveEmailTab()
+        If optOutlook.Checked Then
+            mobjCulture.MailSendMethod = MailSendMethod.Outlook
+        ElseIf optSMTP.Checked Then
+            mobjCulture.MailSendMethod = MailSendMethod.SMTP
+        Else
+            mobjCulture.MailSendMethod = MailSendMethod.Other
+        End If
+        mobjCulture.SMTPOutServerName = txtSMTPOutServer.Text
+        mobjCulture.SMTPPort = CInt(txtSMTPPort.Text)
+        mobjCulture.EmailFromAddressDefault = txtSendAddress.Text
+        mobjCulture.EmailNameDefault = txtSendName.Text
+        mobjCulture.EmailSubjectDefault = txtSubject.Text
+
+        ' The method is stored by name, as Culture reads it back with [Enum].Parse.
+        mobjCulture.SaveSettingToDatabase(Culture.MAILSENDMETHOD_KEY, mobjCulture.MailSendMethod.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.SMTPOUTSERVER_KEY, mobjCulture.SMTPOutServerName)
+        mobjCulture.SaveSettingToDatabase(Culture.SMTPPORT_KEY, mobjCulture.SMTPPort.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.EMAILFROMADDRESSDEFAULT_KEY, mobjCulture.EmailFromAddressDefault)
+        mobjCulture.SaveSettingToDatabase(Culture.EMAILNAMEDEFAULT_KEY, mobjCulture.EmailNameDefault)
+        mobjCulture.SaveSettingToDatabase(Culture.EMAILSUBJECTDEFAULT_KEY, mobjCulture.EmailSubjectDefault)
+    End Sub
+
+    ''' <summary>
+    ''' The calculation flags and rates go to CULTURE; the default rates of the rates control go to
+    ''' the one COMMISSION_CONFIG row, which CommissionRates.PopulateDefaults reads back.
+    ''' </summary>
+    Private Sub SaveCommissionTab()
+        mobjCulture.CommissionCalcsIncludeTax = chkCommissionIsTaxable.Checked
+        mobjCulture.CommissionCalcsIncludeExpenses = chkIncludeExpenses.Checked
+        mobjCulture.CommissionCalcsIncludeStandardFees = chkIncludeStandardFees.Checked
+        mobjCulture.CommissionCalcsIncludeGST = chkCommissionIncludeGST.Checked
+        mobjCulture.CommissionCalcsIncludeStateProvTax = chkCommissionIncludesProvStateTax.Checked
+        mobjCulture.CommissionTaxRateDefault = CDbl(txtCommissionTaxRate.Text)
+        mobjCulture.CommissionGSTRate = CDbl(txtCommissionGSTRate.Text)
+        mobjCulture.CommissionStateProvTaxRate = CDbl(txtCommissionProvStateTaxRate.Text)
+
+        mobjCulture.SaveSettingToDatabase(Culture.COMMISSIONCALCSINCLUDETAXES_KEY, mobjCulture.CommissionCalcsIncludeTax.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.COMMISSIONINCLUDESEXPENSES_KEY, mobjCulture.CommissionCalcsIncludeExpenses.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.COMMISSIONINCLUDESSTDFEES_KEY, mobjCulture.CommissionCalcsIncludeStandardFees.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.COMMISSIONCALCSINCLUDEGST_KEY, mobjCulture.CommissionCalcsIncludeGST.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.COMMISSIONCALCSINCLUDESTATEPROVTAX_KEY, mobjCulture.CommissionCalcsIncludeStateProvTax.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.COMMISSIONTAXRATEDEFAULT_KEY, mobjCulture.CommissionTaxRateDefault.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.COMMISSIONGSTRATE_KEY, mobjCulture.CommissionGSTRate.ToString)
+        mobjCulture.SaveSettingToDatabase(Culture.COMMISSIONSTATEPROVTAXRATE_KEY, mobjCulture.CommissionStateProvTaxRate.ToString)
+
+        With mobjCulture.CommissionDefaults
+            .IsTiered = CommissionRatesCtl.optTieredRate.Checked
+            .IsFixedRate = CommissionRatesCtl.optFixedRate.Checked
+            .IsFlatFee = CommissionRatesCtl.optFlatRate.Checked
+            .Tier1Ceiling = CDbl(CommissionRatesCtl.txtTier1Ceiling.Text)
+            .Tier1Rate = CDbl(CommissionRatesCtl.txtTier1Rate.Text)
+            .Tier2Rate = CDbl(CommissionRatesCtl.txtTier2Rate.Text)
+            .FixedRate = CDbl(CommissionRatesCtl.txtFixedRate.Text)
+            .FlatFee = CDbl(CommissionRatesCtl.txtFlatRateFee.Text)
+            ' The currencies are stored as item indexes, as PopulateDefaults reads them.
+            .CurrencyFlat = CommissionRatesCtl.cboFlatRateFee.SelectedIndex.ToString
+            .CurrencyTiered = CommissionRatesCtl.cboCommissionCurrency.SelectedIndex.ToString
+            Using objConnection As New OleDb.OleDbConnection(mobjCulture.DatabaseConnString)
+                Using objCommand As New OleDb.OleDbCommand("UPDATE COMMISSION_CONFIG SET IsTiered = ?, IsFixedRate = ?, IsFlatFee = ?, Tier1Ceiling = ?, Tier1Rate = ?, Tier2Rate = ?, FixedRate = ?, FlatFee = ?, CurrencyFlat = ?, CurrencyTiered = ?", objConnection)
+                    For Each objValue As Object In New Object() {.IsTiered, .IsFixedRate, .IsFlatFee, .Tier1Ceiling, .Tier1Rate, .Tier2Rate, .FixedRate, .FlatFee, .CurrencyFlat, .CurrencyTiered}
+                        objCommand.Parameters.AddWithValue("?", objValue)
+                    Next
+                    objConnection.Open()
+                    objCommand.ExecuteNonQuery()
+                End Using
+            End Using
+        End With
+        CommissionRatesCtl.IsDirty = False
+    End Sub
+
+    Private Sub SaveCustomFieldsTab()
+        mobjCulture.CustomFields.Text1 = txtText1.Text
+        mobjCulture.CustomFields.Text2 = txtText2.Text
+        mobjCulture.CustomFields.Text3 = txtText3.Text
+        mobjCulture.CustomFields.Text4 = txtText4.Text
+        mobjCulture.CustomFields.Text5 = txtText5.Text
+        mobjCulture.CustomFields.Date1 = txtDate1.Text
+        mobjCulture.CustomFields.Date2 = txtDate2.Text
+        mobjCulture.CustomFields.Date3 = txtDate3.Text
+
+        mobjCulture.SaveSettingToDatabase(Culture.TEXT1FIELD_KEY, txtText1.Text)
+        mobjCulture.SaveSettingToDatabase(Culture.TEXT2FIELD_KEY, txtText2.Text)
+        mobjCulture.SaveSettingToDatabase(Culture.TEXT3FIELD_KEY, txtText3.Text)
+        mobjCulture.SaveSettingToDatabase(Culture.TEXT4FIELD_KEY, txtText4.Text)
+        mobjCulture.SaveSettingToDatabase(Culture.TEXT5FIELD_KEY, txtText5.Text)
+        mobjCulture.SaveSettingToDatabase(Culture.DATE1FIELD_KEY, txtDate1.Text)
+        mobjCulture.SaveSettingToDatabase(Culture.DATE2FIELD_KEY, txtDate2.Text)
+        mobjCulture.SaveSettingToDatabase(Culture.DATE3FIELD_KEY, txtDate3.Text)
+
+        ' The custom fields tab shows these captions as its column headers.
+        frmMain.RefreshTab("Custom")
+    End Sub
+
+    ''' <summary>
+    ''' The choice lives in the user's settings, which Culture reads at start; a network file is
+    ''' reached through the UDL file, which is rewritten when the file changes. The new database is
+    ''' opened at the next start.
+    ''' </summary>
+    Private Sub SaveNetworkTab()
+        If optUseNetworkDatabase.Checked = mblnIsNetworkDB AndAlso mstrNetworkDatabasePath = mstrOldNetworkDatabasePath Then Exit Sub
+        If optUseNetworkDatabase.Checked Then
+            NetworkDatabase.UpdateUDLConnString(mstrNetworkDatabasePath, Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\" & Culture.DORVATORSETTINGSFOLDERNAME & "\" & Culture.UDLFILE)
+        End If
+        mobjCulture.UseNetworkDB = optUseNetworkDatabase.Checked
+        mobjCulture.NetworkDBPath = mstrNetworkDatabasePath
+        My.Settings.UseNetworkDatabase = optUseNetworkDatabase.Checked
+        My.Settings.NetworkDBPath = mstrNetworkDatabasePath
+        My.Settings.Save()
+        MessageBox.Show("The database change takes effect the next time DorvaTor Accelerator starts.", "Database Changed", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        If SaveSettings() Then
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
+            Me.Close()
+        End If
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A change made after the form has loaded marks its tab for saving.
+    ''' </summary>
+    Private Sub GeneralTab_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtName.TextChanged, txtAddress.TextChanged, txtCity.TextChanged, txtPostCode.TextChanged, txtEmail.TextChanged, txtTelephone.TextChanged, txtFax.TextChanged, txtCellular.TextChanged, cboCountryUser.SelectedItemChanged, cboProvStateUser.SelectedItemChanged, optSuppressSaveYes.CheckedChanged, optSuppressWelcomeYes.CheckedChanged
+        If mblnFormDoneLoading Then mblnGeneralSettingsTabIsDirty = True
+    End Sub
+
+    Private Sub ScheduleTab_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtmStartTime.ValueChanged, dtmEndTime.ValueChanged, optDay.CheckedChanged, optWeek.CheckedChanged, optWorkWeek.CheckedChanged, optMonth.CheckedChanged
+        If mblnFormDoneLoading Then mblnScheduleTabIsDirty = True
+    End Sub
+
+    Private Sub LocalSettingsTab_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDefaultCity.TextChanged, cboCountry.SelectedItemChanged, cboProvState.SelectedItemChanged, optPostCodeUSA.CheckedChanged, optPostCodeCanada.CheckedChanged, optPostCodeOther.CheckedChanged, txtCustomPostCodeMask.TextChanged, optTelephoneStyleNorthAm.CheckedChanged, optTelephoneStyleOther.CheckedChanged, txtCustomTelMask.TextChanged
+        txtCustomPostCodeMask.Enabled = optPostCodeOther.Checked
+        txtCustomTelMask.Enabled = optTelephoneStyleOther.Checked
+        If mblnFormDoneLoading Then mblnLocalSettingsTabIsDirty = True
+    End Sub
+
+    Private Sub EmailTab_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optOutlook.CheckedChanged, optSMTP.CheckedChanged, txtSMTPOutServer.TextChanged, txtSMTPPort.TextChanged, txtSendAddress.TextChanged, txtSendName.TextChanged, txtSubject.TextChanged
+        If mblnFormDoneLoading Then mblnEmailTabIsDirty = True
+    End Sub
+
+    Private Sub CommissionTab_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCommissionIsTaxable.CheckedChanged, chkIncludeExpenses.CheckedChanged, chkIncludeStandardFees.CheckedChanged, chkCommissionIncludeGST.CheckedChanged, chkCommissionIncludesProvStateTax.CheckedChanged, txtCommissionTaxRate.TextChanged, txtCommissionGSTRate.TextChanged, txtCommissionProvStateTaxRate.TextChanged
+        txtCommissionTaxRate.Enabled = chkCommissionIsTaxable.Checked
+        txtCommissionGSTRate.Enabled = chkCommissionIncludeGST.Checked
+        txtCommissionProvStateTaxRate.Enabled = chkCommissionIncludesProvStateTax.Checked
+        If mblnFormDoneLoading Then mblnCommissionTabIsDirty = True
+    End Sub
+
+    Private Sub ClientDefaultsTab_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboType.SelectedIndexChanged, cboPayFreq.SelectedIndexChanged, cboPropertyType.SelectedIndexChanged, cboHomeStyle.SelectedIndexChanged, cboHeatType.SelectedIndexChanged, cboACType.SelectedIndexChanged, cboBasementType.SelectedIndexChanged, cboParking.SelectedIndexChanged, cboLegalRelationship.SelectedIndexChanged, cboGeneralCondition.SelectedIndexChanged
+        If mblnFormDoneLoading Then mblnClientsPropertyDefaultsIsDirty = True
+    End Sub
+
+    Private Sub CustomFieldsTab_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtText1.TextChanged, txtText2.TextChanged, txtText3.TextChanged, txtText4.TextChanged, txtText5.TextChanged, txtDate1.TextChanged, txtDate2.TextChanged, txtDate3.TextChanged
+        If mblnFormDoneLoading Then mblnCustomFieldsTabIsDirty = True
+    End Sub
+
 #End Region
 
 End Class
