@@ -7,7 +7,7 @@ Imports Janus.Windows.GridEX
 <Collection("User folder")>
 Public Class AccountingDialogsTests
 
-    Private Shared Function CultureOnFreshDatabase() As DorvaTor.Culture
+    Friend Shared Function CultureOnFreshDatabase() As DorvaTor.Culture
         BaseDialogTests.MainWindowDatabase()
         Dim forms = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
         Dim main = forms.GetType().GetProperty("frmMain").GetValue(forms)
