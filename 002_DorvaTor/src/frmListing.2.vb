@@ -14,6 +14,161 @@ Partial Public Class frmListing
 
 #End Region
 
+    ''' <summary>
+    ''' Opens a new listing of the given client, or the listing argListingID. Without a client the
+    ''' dialog shows its client picker. The lists are filled first, then the record or the default
+    ''' values, and only then the loading flag, as in frmClientsV2.
+    ''' </summary>
+    Public Sub New(ByVal argMode As Enumerations.DialogMode, ByVal argClientID As String, Optional ByVal argListingID As String = Nothing)
+        MyBase.New(argMode, "Property Listing")
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+        AddHandler Me.Closing, AddressOf Form_Closing
+
+        mobjClientID = argClientID
+        mblnShowClientUI = String.IsNullOrEmpty(argClientID)
+        cboClient.Visible = mblnShowClientUI
+        lblClient.Visible = mblnShowClientUI
+        btnNewClient.Visible = mblnShowClientUI
+        PopulateComboBoxes()
+
+        If argMode = Enumerations.DialogMode.NewRecord Then
+            cboPropertyType.SelectedIndex = frmMain.objCulture.DefaultPropertyType
+            cboHomeStyle.SelectedIndex = frmMain.objCulture.DefaultHomeStyle
+            cboHeatType.SelectedIndex = frmMain.objCulture.DefaultHeatingType
+            cboACType.SelectedIndex = frmMain.objCulture.DefaultAirConditioning
+            cboBasementType.SelectedIndex = frmMain.objCulture.DefaultBasementType
+            cboParking.SelectedIndex = frmMain.objCulture.DefaultParkingType
+            cboLegalRelationship.SelectedIndex = frmMain.objCulture.DefaultLegalRelationship
+            cboGeneralCondition.SelectedIndex = frmMain.objCulture.DefaultPropertyCondition
+            txtCity.Text = frmMain.objCulture.DefaultCity
+            txtPostCode.Mask = frmMain.objCulture.PostCodeMask
+        Else
+            mobjObjectID = argListingID
+            PopulateData(argListingID)
+        End If
+        ListingCommissionCtl.Enabled = chkOverride.Checked
+
+        mblnCommissionReadyToCalculate = True
+        LoadClientCommissionTable(mobjObjectID)
+        mblnDoneLoading = True
+    End Sub
+
+    Private Sub PopulateComboBoxes()
+        Dim objBO As New BusinessObject(frmMain.objCulture, "CUSTOMER_HOME", frmMain.objCulture.DatabaseConnString)
+        Dim strConn As String = frmMain.objCulture.DatabaseConnString
+        mobjPropertyTypeIDs = New ArrayList : mobjHomeStyleTypeIDs = New ArrayList : mobjHeatTypeIDs = New ArrayList
+        mobjAirCondTypeIDs = New ArrayList : mobjBasementTypeIDs = New ArrayList : mobjParkingTypeIDs = New ArrayList
+        mobjLegalRelationshipIDs = New ArrayList : mobjRegionIDs = New ArrayList : mobjNeighbourhoodIDs = New ArrayList
+        mobjCountryIDs = New ArrayList : mobjProvinceIDs = New ArrayList : mobjClientIDs = New ArrayList : mobjDoubleEndedClientIDs = New ArrayList
+
+        objBO.InitListUI("SELECT ID, PROPERTYTYPE FROM PROPERTYTYPE ORDER BY PROPERTYTYPE.PROPERTYTYPE;", "PROPERTYTYPE", cboPropertyType, mobjPropertyTypeIDs, strConn, False)
+        objBO.InitListUI("SELECT ID, HOMESTYLE FROM HOMESTYLE ORDER BY HOMESTYLE.HOMESTYLE;", "HOMESTYLE", cboHomeStyle, mobjHomeStyleTypeIDs, strConn, False)
+        objBO.InitListUI("SELECT ID, HEATTYPE FROM HEATTYPE ORDER BY HEATTYPE.HEATTYPE;", "HEATTYPE", cboHeatType, mobjHeatTypeIDs, strConn, False)
+        objBO.InitListUI("SELECT ID, AIRCONDTYPE FROM AIRCONDTYPE ORDER BY AIRCONDTYPE.AIRCONDTYPE;", "AIRCONDTYPE", cboACType, mobjAirCondTypeIDs, strConn, False)
+        objBO.InitListUI("SELECT ID, BASEMENTTYPE FROM BASEMENTTYPE ORDER BY BASEMENTTYPE.BASEMENTTYPE;", "BASEMENTTYPE", cboBasementType, mobjBasementTypeIDs, strConn, False)
+        objBO.InitListUI("SELECT ID, PARKINGTYPE FROM PARKINGTYPE ORDER BY PARKINGTYPE.PARKINGTYPE;", "PARKINGTYPE", cboParking, mobjParkingTypeIDs, strConn, False)
+        objBO.InitListUI("SELECT ID, LEGALRELATIONSHIP FROM LEGALRELATIONSHIP ORDER BY LEGALRELATIONSHIP.LEGALRELATIONSHIP;", "LEGALRELATIONSHIP", cboLegalRelationship, mobjLegalRelationshipIDs, strConn, False)
+        objBO.InitListUI("SELECT ID, NeighbourhoodLevel1Name FROM NEIGHBOURHOOD_LEVEL1 ORDER BY NeighbourhoodLevel1Name;", "NeighbourhoodLevel1Name", cboRegion, mobjRegionIDs, strConn, False)
+        objBO.InitListUI("SELECT ID, NeighbourhoodLevel2Name FROM NEIGHBOURHOOD_LEVEL2 ORDER BY NeighbourhoodLevel2Name;", "NeighbourhoodLevel2Name", cboNeighbourhood, mobjNeighbourhoodIDs, strConn, False)
+        objBO.InitListUI("SELECT ID, NAME FROM COUNTRY ORDER BY COUNTRY.NAME;", "NAME", cboCountry, mobjCountryIDs, strConn, False)
+        objBO.InitListUI("SELECT ID, (ABBREVIATION & ' - ' & NAME) AS [PROV] FROM PROVINCE ORDER BY PROVINCE.ABBREVIATION;", "PROV", cboProvState, mobjProvinceIDs, strConn, False)
+        objBO.InitListUI("SELECT ID, LastName & ', ' & FirstName As ClientName FROM CUSTOMER ORDER BY LastName, FirstName;", "ClientName", cboClient, mobjClientIDs, strConn, False)
+        objBO.InitListUI("SELECT ID, LastName & ', ' & FirstName As ClientName FROM CUSTOMER ORDER BY LastName, FirstName;", "ClientName", cboDoubleEndedClient, mobjDoubleEndedClientIDs, strConn, False)
+        objBO = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Shows the CUSTOMER_HOME row and its photos. Each lookup is selected by the position of its
+    ''' ID in the list, so an ID that is no longer listed leaves the box empty.
+    ''' </summary>
+    Private Sub PopulateData(ByVal argListingID As String)
+        Dim objHomeInfo As New Client_HomeInfo(frmMain.objCulture)
+        Dim dr As System.Data.OleDb.OleDbDataReader = objHomeInfo.GetRecord(argListingID)
+        If dr Is Nothing Then Exit Sub
+        If dr.Read Then
+            mobjClientID = DataAccess.DBNz(dr("CustomerID"))
+            If mblnShowClientUI Then cboClient.SelectedIndex = mobjClientIDs.IndexOf(mobjClientID)
+            cboRegion.SelectedIndex = mobjRegionIDs.IndexOf(DataAccess.DBNz(dr("RegionID")))
+            cboNeighbourhood.SelectedIndex = mobjNeighbourhoodIDs.IndexOf(DataAccess.DBNz(dr("NeighbourhoodID")))
+            cboHomeStyle.SelectedIndex = mobjHomeStyleTypeIDs.IndexOf(DataAccess.DBNz(dr("HomeStyleID")))
+            cboHeatType.SelectedIndex = mobjHeatTypeIDs.IndexOf(DataAccess.DBNz(dr("HeatTypeID")))
+            cboACType.SelectedIndex = mobjAirCondTypeIDs.IndexOf(DataAccess.DBNz(dr("ACTypeID")))
+            cboBasementType.SelectedIndex = mobjBasementTypeIDs.IndexOf(DataAccess.DBNz(dr("BasementTypeID")))
+            cboParking.SelectedIndex = mobjParkingTypeIDs.IndexOf(DataAccess.DBNz(dr("ParkingTypeID")))
+            cboLegalRelationship.SelectedIndex = mobjLegalRelationshipIDs.IndexOf(DataAccess.DBNz(dr("LegalRelationshipID")))
+            cboPropertyType.SelectedIndex = mobjPropertyTypeIDs.IndexOf(DataAccess.DBNz(dr("PropertyTypeID")))
+            cboCountry.SelectedIndex = mobjCountryIDs.IndexOf(DataAccess.DBNz(dr("CountryID")))
+            cboProvState.SelectedIndex = mobjProvinceIDs.IndexOf(DataAccess.DBNz(dr("ProvStateID")))
+            cboDoubleEndedClient.SelectedIndex = mobjDoubleEndedClientIDs.IndexOf(DataAccess.DBNz(dr("DoubleEndedClientID")))
+            cboGeneralCondition.SelectedItem = DataAccess.DBNz(dr("Condition"))
+            cboPlanningToSell.SelectedItem = DataAccess.DBNz(dr("PlanningToSell"))
+            txtYearBuilt.Text = DataAccess.DBNz(dr("YearBuilt"))
+            txtSquareFootage.Text = DataAccess.DBNz(dr("SquareFootage"))
+            txtNumBedrooms.Text = DataAccess.DBNz(dr("NumBedrooms"))
+            txtNumFullBathrooms.Text = DataAccess.DBNz(dr("NumFullBath"))
+            txtNumHalfBathrooms.Text = DataAccess.DBNz(dr("NumHalfBath"))
+            txtMovingTo.Text = DataAccess.DBNz(dr("MovingTo"))
+            txtLotSize.Text = DataAccess.DBNz(dr("LotSize"))
+            txtMLSNumHome.Text = DataAccess.DBNz(dr("MLSNumbers"))
+            txtHomeSaleNotes.Text = DataAccess.DBNz(dr("HomeSaleNotes"))
+            txtSalePrice.Text = DataAccess.DBNz(dr("HomeSalePrice"))
+            txtListingPrice.Text = DataAccess.DBNz(dr("ListingPrice"))
+            txtAddress1.Text = DataAccess.DBNz(dr("Address"))
+            txtCity.Text = DataAccess.DBNz(dr("City"))
+            txtPostCode.Mask = DataAccess.DBNz(dr("PostCodeMask"))
+            txtPostCode.Text = DataAccess.DBNz(dr("PostCode"))
+            mstrNextOpenHouseTaskID = DataAccess.DBNz(dr("NextOpenHouseTaskID"))
+            mstrNextShowingTaskID = DataAccess.DBNz(dr("NextShowingTaskID"))
+            chkPrimaryResidence.Checked = CBool(dr("PrimaryResidence"))
+            chkCurrentlyListed.Checked = CBool(dr("CurrentlyListed"))
+            chkCurrentlySold.Checked = CBool(dr("CurrentlySold"))
+            chkDoubleEnded.Checked = CBool(dr("IsDoubleEnded"))
+            chkRealRemindListingDate.Checked = CBool(dr("RealRemindListingDate"))
+            chkRealRemindDateofSale.Checked = CBool(dr("RealRemindSaleDate"))
+            chkRealRemindPossessionDate.Checked = CBool(dr("RealRemindPossessionDate"))
+            chkOverride.Checked = CBool(dr("UseCustomCommission"))
+            optOverrideStdFees.Checked = CBool(dr("OverrideStandardFees"))
+            optUseStandardFees.Checked = Not optOverrideStdFees.Checked
+            If Not IsDBNull(dr("HomeListingDate")) Then cboListingDate.Value = CDate(dr("HomeListingDate"))
+            If Not IsDBNull(dr("ListingExpiryDate")) Then cboListingExpiryDate.Value = CDate(dr("ListingExpiryDate"))
+            If Not IsDBNull(dr("HomeSaleDate")) Then cboSaleDate.Value = CDate(dr("HomeSaleDate"))
+            If Not IsDBNull(dr("PossessionDate")) Then cboPossessionDate.Value = CDate(dr("PossessionDate"))
+        End If
+        dr.Close()
+
+        Dim arrPhotos As New ArrayList
+        dr = New DataAccess(frmMain.objCulture.DatabaseConnString).blnExecuteSQL("SELECT ImageFilePath FROM LISTING_HOMEPHOTOS WHERE ListingID = """ & Replace(argListingID, """", """""") & """;", False)
+        If dr IsNot Nothing Then
+            Do While dr.Read
+                arrPhotos.Add(DataAccess.DBNz(dr("ImageFilePath")))
+            Loop
+            dr.Close()
+        End If
+        homePhotos.Images = arrPhotos
+        homePhotos.LoadImages()
+    End Sub
+
+    ''' <summary>
+    ''' A new listing is inserted, an existing one updated. Once saved, the dialog is clean, so
+    ''' closing it asks nothing.
+    ''' </summary>
+    Protected Overrides Function Save() As Boolean
+        If Mode = Enumerations.DialogMode.NewRecord Then
+            Save = SaveListing()
+        Else
+            Save = ReSave()
+        End If
+        If Save Then mblnDirty = False
+    End Function
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        If Save() Then
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
+            Me.Close()
+        End If
+    End Sub
+
     Private Function ValidateNumericFields() As Boolean
 
         For Each txbTextBox As TextBox In New TextBox() {txtSquareFootage, txtNumBedrooms, txtNumFullBathrooms, _
