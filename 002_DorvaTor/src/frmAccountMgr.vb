@@ -13,11 +13,13 @@ Public Class frmAccountMgr
                    "ACCOUNTLEVEL1.Description, ACCOUNTLEVEL1.GLCode AS [GL Code] FROM ACCOUNTLEVEL1 LEFT JOIN ACCOUNTTYPE " & _
                    "ON ACCOUNTLEVEL1.AccountTypeID = ACCOUNTTYPE.ID ORDER BY ACCOUNTLEVEL1.AccountName", _
                    "Manage the income and expense Accounts that accounting entries are filed under. Each Account can hold Sub-Accounts.")
+        ClipboardSlot = "ClipboardAcct"
         ListSQL = "SELECT ACCOUNTLEVEL1.AccountName AS [Account Name], ACCOUNTTYPE.Type AS [Account Type], ACCOUNTLEVEL1.Description, " & _
                   "ACCOUNTLEVEL1.GLCode AS [GL Code] FROM ACCOUNTLEVEL1 LEFT JOIN ACCOUNTTYPE ON ACCOUNTLEVEL1.AccountTypeID = ACCOUNTTYPE.ID " & _
                   "ORDER BY ACCOUNTLEVEL1.AccountName"
         barTasks.Groups("groupTasks").Items.AddRange(New Janus.Windows.ExplorerBar.ExplorerBarItem() { _
-            New Janus.Windows.ExplorerBar.ExplorerBarItem With {.Key = "SubAccounts", .Text = "Sub-Accounts of this Account"}})
+            New Janus.Windows.ExplorerBar.ExplorerBarItem With {.Key = "SubAccounts", .Text = "Sub-Accounts of this Account",
+            .Icon = barTasks.Groups("groupTasks").Items("Edit").Icon}})
     End Sub
 
     Protected Overrides Function NewBusinessObject() As BusinessObject

@@ -15,6 +15,7 @@ Public Class frmContactMgr
         MyBase.New(argCulture, "Contact", "Contacts", "SELECT ID, " & COLUMNS, _
                    "Manage your other contacts: suppliers, lawyers, inspectors and so on. Type in a cell to change it.")
         gridManage.AllowEdit = InheritableBoolean.True
+        ClipboardSlot = "ClipboardOtherContacts"
         ListSQL = "SELECT " & COLUMNS
     End Sub
 

@@ -16,6 +16,12 @@ Public Class frmGridListMgrBase
     Private m_dataAdapter As OleDbDataAdapter
     Private mstrGridSQL As String
 
+    ''' <summary>
+    ''' The name of the ApplicationClipboard property that Copy and Paste keep this manager's
+    ''' copied row ID in; Nothing leaves Copy and Paste without action.
+    ''' </summary>
+    Protected ClipboardSlot As String
+
     Public Sub New()
         MyBase.New()
         InitializeComponent()
@@ -91,6 +97,35 @@ Public Class frmGridListMgrBase
     Friend Overrides Function DoRightClick() As Boolean
         Return SelectedID() IsNot Nothing
     End Function
+
+    Friend Overrides Sub Copy()
+        If ClipboardSlot Is Nothing OrElse SelectedID() Is Nothing Then Exit Sub
+        CallByName(frmMain.objCulture.ApplicationClipboardObject, ClipboardSlot, CallType.Let, SelectedID())
+    End Sub
+
+    ''' <summary>
+    ''' Saves a copy of the copied row under a new ID, if that row still exists.
+    ''' </summary>
+    Friend Overrides Sub Paste()
+        If ClipboardSlot Is Nothing Then Exit Sub
+        Dim strID As String = CStr(CallByName(frmMain.objCulture.ApplicationClipboardObject, ClipboardSlot, CallType.Get))
+        If strID Is Nothing Then Exit Sub
+
+        Dim objRecord As BusinessObject = NewBusinessObject()
+        If objRecord.RecordExists(strID) Then
+            objRecord.ObjectID = strID
+            Try
+                objRecord.CopyRow()
+            Catch ex As Exception
+                MessageBox.Show("An error occurred while attempting to paste this record: " & ex.Message, _
+                                "Cannot Paste Record", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
+        Else
+            MessageBox.Show("Cannot paste record because the source record no longer exists.", _
+                            "Source Record Not Found", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+        RefreshList()
+    End Sub
 
     Friend Overrides Sub DeleteRecord()
         If gridManage.SelectedItems.Count = 0 Then Exit Sub

@@ -8,6 +8,7 @@ Public Class frmMailingListMgr
     Public Sub New(ByRef argCulture As Culture)
         MyBase.New(argCulture, "Mailing List", "Mailing Lists", "SELECT ID, Name AS [Mailing List], Description FROM MAILINGLIST ORDER BY Name", _
                    "Manage the mailing lists that imported email addresses are kept in.")
+        ClipboardSlot = "ClipboardMailingList"
         ListSQL = "SELECT Name AS [Mailing List], Description FROM MAILINGLIST ORDER BY Name"
     End Sub
 

@@ -16,6 +16,7 @@ Public Class frmMasterClientTasksMgr
     Public Sub New(ByRef argCulture As Culture)
         MyBase.New(argCulture, "RealRemind Task", "RealRemind Tasks", "SELECT MASTERCLIENTTASKS.ID, " & COLUMNS, _
                    "Manage the tasks that RealRemind creates for a client on a listing, sale, possession or purchase date.")
+        ClipboardSlot = "ClipboardMasterClientTask"
         ListSQL = "SELECT " & COLUMNS
     End Sub
 

@@ -14,6 +14,7 @@ Public Class frmNeighbourhoodLevel1Mgr
         MyBase.New(argCulture, "Region", "Regions", "SELECT ID, " & COLUMNS, _
                    "Manage the regions that listings are placed in. Type in a cell to change it.")
         gridManage.AllowEdit = InheritableBoolean.True
+        ClipboardSlot = "ClipboardRegion"
         ListSQL = "SELECT " & COLUMNS
     End Sub
 

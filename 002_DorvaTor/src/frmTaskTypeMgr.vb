@@ -10,6 +10,7 @@ Public Class frmTaskTypeMgr
         MyBase.New(argCulture, "Task Type", "Task Types", "SELECT ID, TypeName AS [Task Type] FROM TASKTYPE ORDER BY TypeName", _
                    "Manage the types that tasks, reminders and calendar items are sorted by. Type over a name to change it.")
         gridManage.AllowEdit = InheritableBoolean.True
+        ClipboardSlot = "ClipboardTaskType"
         ListSQL = "SELECT TypeName AS [Task Type] FROM TASKTYPE ORDER BY TypeName"
     End Sub
 

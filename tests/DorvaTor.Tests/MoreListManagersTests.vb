@@ -78,6 +78,24 @@ Public Class MoreListManagersTests
     End Sub
 
     <Fact>
+    Public Sub MailingListManagerPastesACopyOfTheCopiedListWhileItStillExists()
+        Using frm = Open(Of DorvaTor.frmMailingListMgr)()
+            Execute("INSERT INTO MAILINGLIST (ID, Name, Description) VALUES (""m1"", ""Buyers"", ""Open house"")")
+            Run(frm, "RefreshList")
+            Grid(frm).Row = 0
+            Run(frm, "Copy")
+            Run(frm, "Paste")
+            Assert.Equal(2, Grid(frm).RecordCount)
+            Assert.Equal(2, CInt(DorvaTor.Culture.GetRecordCount("MAILINGLIST", "Description = ""Open house""", mstrConnection)))
+
+            ' Once the copied list is deleted, Paste says so and adds nothing.
+            Execute("DELETE FROM MAILINGLIST WHERE ID = ""m1""")
+            Assert.Equal(1, DatabaseTests.AnsweringMessageBoxes(Sub() Run(frm, "Paste")))
+            Assert.Equal(1, Grid(frm).RecordCount)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ContactManagerSavesACellTypedInTheGridWhenTheCloseIsAnsweredYes()
         Dim frm = Open(Of DorvaTor.frmContactMgr)()
         Execute("INSERT INTO CONTACTS (ID, ContactName, Telephone) VALUES (""k1"", ""Bob Inspector"", ""555-0100"")")
