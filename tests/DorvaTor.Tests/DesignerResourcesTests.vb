@@ -28,12 +28,9 @@ Public Class DesignerResourcesTests
         If t Is GetType(String) Then Return If(p.Name.Contains("Connection"), objCulture.DatabaseConnString, "")
         If t Is GetType(DorvaTor.Enumerations.DialogMode) Then Return DorvaTor.Enumerations.DialogMode.NewRecord
         If t.IsValueType Then Return Activator.CreateInstance(t)
-        If t.IsInterface Then
-            'A control the form hosts (tabFormEditor's IContract): a class of the interface's own assembly.
-            Dim tImplementation As Type = t.Assembly.GetTypes().FirstOrDefault(Function(c) c.IsClass AndAlso Not c.IsAbstract AndAlso t.IsAssignableFrom(c))
-            Return If(tImplementation Is Nothing, Nothing, Create(tImplementation, objCulture))
-        End If
-        If t.IsAbstract Then Return Nothing
+        'tabFormEditor shows the contract editor it is handed, as the main window hands it one.
+        If t Is GetType(FormsContracts.IContract) Then Return New FormsContracts.CondoSchedule(objCulture.DatabaseConnString)
+        If t.IsAbstract OrElse t.IsInterface Then Return Nothing
         Return Create(t, objCulture)
     End Function
 
