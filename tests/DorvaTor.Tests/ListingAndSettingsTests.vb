@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Windows.Forms
 
-'The Options window (frmSettings) and the start's database update dialog.
+'The listing dialog (frmListing), the Options window (frmSettings) and the start's database update dialog.
 'The Options tests point the user's folder (XDG_CONFIG_HOME) elsewhere.
 <Collection("User folder")>
 Public Class ListingAndSettingsTests
@@ -76,6 +76,65 @@ Public Class ListingAndSettingsTests
         Assert.Equal(1, intBoxes)
         Assert.True(blnOpen)
         Assert.NotEqual("Not saved", New DorvaTor.Culture().UserName)
+    End Sub
+
+    <Fact>
+    Public Sub ListingIsSavedWithItsCommissionRowAndPhotoAndReopensWithThem()
+        Dim strConnection As String = BaseDialogTests.MainWindowDatabase()
+        Dim strPhoto As String = Path.Combine(Path.GetTempPath(), "listset-front-" & Guid.NewGuid().ToString() & ".png")
+        Using bmp As New Bitmap(8, 8)
+            bmp.Save(strPhoto, Imaging.ImageFormat.Png)
+        End Using
+
+        Using frm As New DorvaTor.frmListing(DorvaTor.Enumerations.DialogMode.NewRecord, "client-9")
+            frm.Show()
+            Find(Of TextBox)(frm, "txtMLSNumHome").Text = "MLS 4411"
+            Find(Of CheckBox)(frm, "chkCurrentlyListed").Checked = True
+            Find(Of TextBox)(frm, "txtListingPrice").Text = "200000"
+            Find(Of CheckBox)(frm, "chkOverride").Checked = True
+            Find(Of RadioButton)(frm, "optFixedRate").Checked = True
+            Find(Of TextBox)(frm, "txtFixedRate").Text = "2.5"
+            Find(Of DorvaTor.ImageGallery)(frm, "homePhotos").AddImage(strPhoto)
+            Find(Of Button)(frm, "btnOK").PerformClick()
+            Assert.Equal(DialogResult.OK, frm.DialogResult)
+        End Using
+
+        Dim strListingID As String = DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "ID", "MLSNumbers = ""MLS 4411""", strConnection, "", "")
+        Assert.Equal("client-9", DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "CustomerID", "ID = """ & strListingID & """", strConnection, "", ""))
+        Assert.Equal("2.5", DorvaTor.Culture.GetTextField("LISTING_COMMISSION", "FixedRate", "ListingID = """ & strListingID & """", strConnection, "", ""))
+        Assert.Equal(strPhoto, DorvaTor.Culture.GetTextField("LISTING_HOMEPHOTOS", "ImageFilePath", "ListingID = """ & strListingID & """", strConnection, "", ""))
+
+        ' Reopened, the listing shows its own rates (not the defaults) and its photo.
+        Using frm As New DorvaTor.frmListing(DorvaTor.Enumerations.DialogMode.EditRecord, "client-9", strListingID)
+            frm.Show()
+            Assert.True(Find(Of RadioButton)(frm, "optFixedRate").Checked)
+            Assert.Equal("2.5", Find(Of TextBox)(frm, "txtFixedRate").Text)
+            Assert.Equal(New ArrayList From {strPhoto}, Find(Of DorvaTor.ImageGallery)(frm, "homePhotos").Images)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ListingSavedAgainUpdatesItsRowAndReplacesItsPhotoRows()
+        Dim strConnection As String = BaseDialogTests.MainWindowDatabase()
+        Using frm As New DorvaTor.frmListing(DorvaTor.Enumerations.DialogMode.NewRecord, "client-8")
+            frm.Show()
+            Find(Of TextBox)(frm, "txtMLSNumHome").Text = "MLS 5500"
+            Find(Of DorvaTor.ImageGallery)(frm, "homePhotos").AddImage("/photos/one.jpg")
+            Find(Of Button)(frm, "btnOK").PerformClick()
+        End Using
+        Dim strListingID As String = DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "ID", "MLSNumbers = ""MLS 5500""", strConnection, "", "")
+
+        Using frm As New DorvaTor.frmListing(DorvaTor.Enumerations.DialogMode.EditRecord, "client-8", strListingID)
+            frm.Show()
+            Find(Of TextBox)(frm, "txtAddress1").Text = "12 Elm St"
+            Find(Of DorvaTor.ImageGallery)(frm, "homePhotos").AddImage("/photos/two.jpg")
+            Find(Of Button)(frm, "btnOK").PerformClick()
+            Assert.Equal(DialogResult.OK, frm.DialogResult)
+        End Using
+
+        Assert.Equal("12 Elm St", DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "Address", "ID = """ & strListingID & """", strConnection, "", ""))
+        Assert.Equal(1L, DorvaTor.Culture.GetRecordCount("CUSTOMER_HOME", "MLSNumbers = ""MLS 5500""", strConnection))
+        Assert.Equal(2L, DorvaTor.Culture.GetRecordCount("LISTING_HOMEPHOTOS", "ListingID = """ & strListingID & """", strConnection))
     End Sub
 
     <Fact>
