@@ -56,6 +56,14 @@ Namespace My
                 Return CType(Me("DorvaTor_AppUpdateSvc_AppUpdate"), String)
             End Get
         End Property
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8732/Licensing.asmx")> _
+        Public ReadOnly Property DorvaTor_LicensingWebSvc_LicenseService() As String
+            Get
+                Return CType(Me("DorvaTor_LicensingWebSvc_LicenseService"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
