@@ -732,6 +732,67 @@ Partial Public Class frmSettings
         If mblnFormDoneLoading Then mblnCustomFieldsTabIsDirty = True
     End Sub
 
+    ''' <summary>
+    ''' A country chosen after loading lists its own provinces or states, as the Init methods do.
+    ''' </summary>
+    Private Sub cboCountry_SelectedItemChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCountryUser.SelectedItemChanged, cboCountry.SelectedItemChanged
+        If Not mblnFormDoneLoading Then Exit Sub
+        Dim objBO As New BusinessObject(frmMain.objCulture, "CUSTOMER", frmMain.objCulture.DatabaseConnString)
+        If sender Is cboCountryUser Then
+            objBO.InitListUI("SELECT ID, (ABBREVIATION & ' - ' & NAME) AS [PROV] FROM PROVINCE WHERE COUNTRYID = """ & mobjUserCountryIDs(cboCountryUser.SelectedIndex).ToString & """ ORDER BY PROVINCE.ABBREVIATION;", "PROV", cboProvStateUser, mobjUserProvinceIDs, frmMain.objCulture.DatabaseConnString, True)
+        Else
+            objBO.InitListUI("SELECT ID, (ABBREVIATION & ' - ' & NAME) AS [PROV] FROM PROVINCE WHERE COUNTRYID = """ & mobjCountryIDs(cboCountry.SelectedIndex).ToString & """ ORDER BY PROVINCE.ABBREVIATION;", "PROV", cboProvState, mobjProvinceIDs, frmMain.objCulture.DatabaseConnString, True)
+        End If
+        objBO = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Each slot holds one image: Add is open only while the slot is empty. SaveLogosAndPhotos
+    ''' writes the slots on OK.
+    ''' </summary>
+    Private Sub btnAddImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddAgentPhoto.Click, btnAddLogo.Click
+        If openImageFile.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
+        If sender Is btnAddAgentPhoto Then
+            imgAgentPhoto.AddImage(openImageFile.FileName)
+            btnAddAgentPhoto.Enabled = False
+        Else
+            imgCompanyLogo.AddImage(openImageFile.FileName)
+            btnAddLogo.Enabled = False
+        End If
+    End Sub
+
+    Private Sub btnDeleteImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteAgentPhoto.Click, btnDeleteLogo.Click
+        If sender Is btnDeleteAgentPhoto Then
+            imgAgentPhoto.DeleteImage(imgAgentPhoto.SelectedImage)
+            btnAddAgentPhoto.Enabled = (imgAgentPhoto.Images.Count = 0)
+        Else
+            imgCompanyLogo.DeleteImage(imgCompanyLogo.SelectedImage)
+            btnAddLogo.Enabled = (imgCompanyLogo.Images.Count = 0)
+        End If
+    End Sub
+
+    Private Sub btnZoomImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnZoomAgentPhoto.Click, btnZoomLogo.Click
+        Dim frm As frmImageViewer
+        If sender Is btnZoomAgentPhoto Then
+            frm = New frmImageViewer(imgAgentPhoto.SelectedImage)
+        Else
+            frm = New frmImageViewer(imgCompanyLogo.SelectedImage)
+        End If
+        frm.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Points the Network tab at an existing shared database file; SaveNetworkTab writes it.
+    ''' </summary>
+    Private Sub btnSelectExistingNetworkDBFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectExistingNetworkDBFile.Click
+        If dlgOpenNetworkedDBFile.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
+        mstrNetworkDatabasePath = dlgOpenNetworkedDBFile.FileName
+        lblNetworkDBPath.Text = mstrNetworkDatabasePath
+        ToolTip1.SetToolTip(lblNetworkDBPath, mstrNetworkDatabasePath)
+        lblNetworkDBPath.Visible = True
+        optUseNetworkDatabase.Checked = True
+    End Sub
+
 #End Region
 
 End Class

@@ -12,8 +12,12 @@ Public Class ListingAndSettingsTests
 
     'Opens the Options window on a Culture of a fresh user folder, lets the job change it, presses OK
     'and returns the message boxes shown.
-    Private Shared Function OptionsWindow(ByVal change As Action(Of Form), ByRef objCulture As DorvaTor.Culture) As Integer
-        BaseDialogTests.MainWindowDatabase()
+    Private Shared Function OptionsWindow(ByVal change As Action(Of Form), ByRef objCulture As DorvaTor.Culture, Optional ByVal lists() As String = Nothing) As Integer
+        Dim objLists As New DorvaTor.DataAccess(BaseDialogTests.MainWindowDatabase())
+        For Each strSQL As String In If(lists, New String() {})
+            objLists.blnExecuteSQL(strSQL)
+        Next
+        objLists.Close()
         objCulture = BaseDialogTests.WithUserFolder(Function() New DorvaTor.Culture())
         Dim intBoxes As Integer
         Using frm As New DorvaTor.frmSettings(objCulture)
@@ -59,6 +63,21 @@ Public Class ListingAndSettingsTests
         Assert.Equal(2.5, objNew.CommissionDefaults.FixedRate)
         Assert.Equal(5.0, objNew.CommissionGSTRate)
         Assert.Equal("LL 000", objNew.PostCodeMask)
+    End Sub
+
+    <Fact>
+    Public Sub OptionsWindowListsTheProvincesOfTheCountryChosen()
+        Dim objCulture As DorvaTor.Culture = Nothing
+        OptionsWindow(Sub(frm)
+                          Dim cboCountry As ComboBox = Find(Of ComboBox)(frm, "cboCountryUser")
+                          cboCountry.SelectedIndex = cboCountry.FindStringExact("Mexico")
+                          Dim cboProvince As ComboBox = Find(Of ComboBox)(frm, "cboProvStateUser")
+                          Assert.Equal(New String() {"", "JA - Jalisco"}, cboProvince.Items.Cast(Of Object).Select(Function(o) cboProvince.GetItemText(o)).ToArray())
+                          cboProvince.SelectedIndex = 1
+                      End Sub, objCulture, {"INSERT INTO COUNTRY (ID, Name, Abbreviation) VALUES (""mx"", ""Mexico"", ""MX"")",
+                                            "INSERT INTO PROVINCE (ID, Name, Abbreviation, CountryID) VALUES (""ja"", ""Jalisco"", ""JA"", ""mx"")"})
+
+        Assert.Equal("JA - Jalisco", New DorvaTor.Culture().UserProvinceAsText)
     End Sub
 
     <Fact>
