@@ -1,0 +1,140 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+
+'The client window (frmClientsV2), opened as the documents window opens it, on the main window's
+'database.
+<Collection("User folder")>
+Public Class ClientWindowTests
+
+    Private Shared Function Find(Of T As Control)(ByVal frm As Form, ByVal strName As String) As T
+        Return DirectCast(frm.Controls.Find(strName, True)(0), T)
+    End Function
+
+    Private Shared Function ClientWindow(ByVal argMode As DorvaTor.Enumerations.DialogMode, ByVal strClientID As String) As DorvaTor.frmClientsV2
+        Dim objForms As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim objMain As DorvaTor.frmMain = objForms.GetType().GetProperty("frmMain").GetValue(objForms)
+        Return New DorvaTor.frmClientsV2(Nothing, argMode, objMain.tabBaseCollection, strClientID, False)
+    End Function
+
+    'The text of one column in each row the grid shows, top down.
+    Private Shared Function Column(ByVal frm As Form, ByVal strGrid As String, ByVal strColumn As String) As List(Of String)
+        Dim objGrid As Janus.Windows.GridEX.GridEX = Find(Of Janus.Windows.GridEX.GridEX)(frm, strGrid)
+        Dim lstTexts As New List(Of String)
+        For intRow As Integer = 0 To objGrid.RowCount - 1
+            objGrid.Row = intRow
+            lstTexts.Add(objGrid.SelectedItems(0).GetRow().Cells(strColumn).Text)
+        Next
+        Return lstTexts
+    End Function
+
+    'Saves a new client from the window, with a purchase at 100000 and its own rate of 5% on it, and
+    'returns the client's ID.
+    Private Shared Function SavedBuyer(ByVal strConn As String, Optional ByVal blnOverrideStandardFees As Boolean = False) As String
+        Using frm As DorvaTor.frmClientsV2 = ClientWindow(DorvaTor.Enumerations.DialogMode.NewRecord, Nothing)
+            frm.Show()
+            Find(Of TextBox)(frm, "txtFirstName").Text = "Bea"
+            Find(Of TextBox)(frm, "txtLastName").Text = "Buyer"
+            Find(Of CheckBox)(frm, "chkIsPurchased").Checked = True
+            Find(Of TextBox)(frm, "txtPurchasePrice").Text = "100000"
+            Find(Of CheckBox)(frm, "chkOverridePurchase").Checked = True
+            Find(Of RadioButton)(frm, "optFixedRate").Checked = True
+            Find(Of TextBox)(frm, "txtFixedRate").Text = "5"
+            Find(Of RadioButton)(frm, "optOverrideStdFees").Checked = blnOverrideStandardFees
+            DatabaseTests.AnsweringMessageBoxes(Sub() Find(Of Button)(frm, "OK_Button").PerformClick())
+        End Using
+        Return DorvaTor.Culture.GetTextField("CUSTOMER", "ID", "LastName = ""Buyer""", strConn, "", "")
+    End Function
+
+    'Runs the job while a timer answers the first window of type T that it opens.
+    Private Shared Sub AnsweringWindow(Of T As Form)(ByVal answer As Action(Of T), ByVal job As Action)
+        Using objTimer As New Timer() With {.Interval = 100}
+            AddHandler objTimer.Tick, Sub()
+                                          Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                          If frm Is Nothing Then Return
+                                          objTimer.Stop()
+                                          answer(frm)
+                                      End Sub
+            objTimer.Start()
+            job()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewClientFromTheDocumentWindowReachesCustomerAndTheDocumentLink()
+        Dim strConn As String = BaseDialogTests.MainWindowDatabase()
+        Dim strFile As String = System.IO.Path.GetTempFileName()
+        Using frm As New DorvaTor.frmDocuments(Nothing, DorvaTor.Enumerations.DialogMode.NewRecord)
+            frm.Show()
+            AnsweringWindow(Of DorvaTor.frmClientsV2)(Sub(frmClient)
+                                                          Find(Of TextBox)(frmClient, "txtFirstName").Text = "Ann"
+                                                          Find(Of TextBox)(frmClient, "txtLastName").Text = "O""Hara"
+                                                          Find(Of Button)(frmClient, "OK_Button").PerformClick()
+                                                      End Sub,
+                                                      Sub() Find(Of Button)(frm, "btnNewClient").PerformClick())
+            Dim cboClient As ComboBox = Find(Of ComboBox)(frm, "cboClient")
+            cboClient.SelectedIndex = cboClient.FindStringExact("O""Hara, Ann")
+            Find(Of TextBox)(frm, "txtFileName").Text = strFile
+            Find(Of Button)(frm, "OK_Button").PerformClick()
+            Assert.Equal(DialogResult.OK, frm.DialogResult)
+        End Using
+        Dim strID As String = DorvaTor.Culture.GetTextField("CUSTOMER", "ID", "LastName = ""O""""Hara"" AND FirstName = ""Ann""", strConn, "", "")
+        Assert.NotEqual("", strID)
+        Assert.Equal(strID, DorvaTor.Culture.GetTextField("DOCLINK", "ClientID", "FilePath = """ & strFile & """", strConn, "", ""))
+    End Sub
+
+    <Fact>
+    Public Sub ExistingClientShowsTheStandardFeesAndTheRemunerationLessThem()
+        Dim strConn As String = BaseDialogTests.MainWindowDatabase()
+        Dim objData As New DorvaTor.DataAccess(strConn)
+        objData.blnExecuteSQL("INSERT INTO STANDARDFEES (ID, FeeName, Amount, IsPercentage) VALUES (""f1"", ""Desk"", 200, False)")
+        objData.blnExecuteSQL("INSERT INTO STANDARDFEES (ID, FeeName, Amount, IsPercentage) VALUES (""f2"", ""Franchise"", 10, True)")
+        objData.Close()
+        Dim strID As String = SavedBuyer(strConn)
+
+        Using frm As DorvaTor.frmClientsV2 = ClientWindow(DorvaTor.Enumerations.DialogMode.EditRecord, strID)
+            frm.Show()
+            Assert.Equal("Edit Client - Bea Buyer", frm.Text)
+            Assert.Equal({"Desk", "Franchise"}, Column(frm, "gridFees", "Fee"))
+            ' 5% of 100000 is 5000; the fees are 200 plus 10% of 5000.
+            Dim lstRows As List(Of String) = Column(frm, "gridCommissionPurchase", "Description")
+            Dim lstAmounts As List(Of String) = Column(frm, "gridCommissionPurchase", "Amount")
+            Assert.Equal(5000.0, CDbl(lstAmounts(lstRows.IndexOf("Gross Remuneration"))))
+            Assert.Equal(700.0, CDbl(lstAmounts(lstRows.IndexOf("Less Fees"))))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExistingClientEditedInTheWindowIsSavedOverItsRow()
+        Dim strConn As String = BaseDialogTests.MainWindowDatabase()
+        Dim strID As String = SavedBuyer(strConn)
+        Using frm As DorvaTor.frmClientsV2 = ClientWindow(DorvaTor.Enumerations.DialogMode.EditRecord, strID)
+            frm.Show()
+            Find(Of TextBox)(frm, "txtCity").Text = "Springfield"
+            Assert.Equal(0, DatabaseTests.AnsweringMessageBoxes(Sub() Find(Of Button)(frm, "OK_Button").PerformClick()))
+        End Using
+        Assert.Equal("Springfield", DorvaTor.Culture.GetTextField("CUSTOMER", "City", "ID = """ & strID & """", strConn, "", ""))
+        Assert.Equal(1.0, DorvaTor.Culture.GetNumericField("CUSTOMER", "COUNT(*) AS N", "LastName = ""Buyer""", strConn, "N"))
+    End Sub
+
+    <Fact>
+    Public Sub ClientOverridingTheStandardFeesHasItsOwnFeesDeducted()
+        Dim strConn As String = BaseDialogTests.MainWindowDatabase()
+        Dim objData As New DorvaTor.DataAccess(strConn)
+        objData.blnExecuteSQL("INSERT INTO STANDARDFEES (ID, FeeName, Amount, IsPercentage) VALUES (""f1"", ""Desk"", 200, False)")
+        Dim strID As String = SavedBuyer(strConn, True)
+        objData.blnExecuteSQL("INSERT INTO PURCHASEFEES (ID, ClientID, FeeName, Amount, IsPercentage) VALUES (""p1"", """ & strID & """, ""Referral"", 50, False)")
+        objData.Close()
+
+        Using frm As DorvaTor.frmClientsV2 = ClientWindow(DorvaTor.Enumerations.DialogMode.EditRecord, strID)
+            frm.Show()
+            Assert.True(Find(Of RadioButton)(frm, "optOverrideStdFees").Checked)
+            ' The standard fees are listed struck out, and the label tells why.
+            Assert.Equal({"Desk"}, Column(frm, "gridFees", "Fee"))
+            Assert.Equal(Janus.Windows.GridEX.TriState.True, Find(Of Janus.Windows.GridEX.GridEX)(frm, "gridFees").RowFormatStyle.FontStrikeout)
+            Assert.Contains("own fees", Find(Of LinkLabel)(frm, "lblFeesDisabled").Text)
+            Dim lstRows As List(Of String) = Column(frm, "gridCommissionPurchase", "Description")
+            Assert.Equal(50.0, CDbl(Column(frm, "gridCommissionPurchase", "Amount")(lstRows.IndexOf("Less Fees"))))
+        End Using
+    End Sub
+
+End Class
