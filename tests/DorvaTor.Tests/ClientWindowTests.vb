@@ -16,15 +16,15 @@ Public Class ClientWindowTests
         Return New DorvaTor.frmClientsV2(Nothing, argMode, objMain.tabBaseCollection, strClientID, False)
     End Function
 
-    'The text of one column in each row the grid shows, top down.
-    Private Shared Function Column(ByVal frm As Form, ByVal strGrid As String, ByVal strColumn As String) As List(Of String)
+    'The value of one column in each row the grid shows, top down.
+    Private Shared Function Column(ByVal frm As Form, ByVal strGrid As String, ByVal strColumn As String) As List(Of Object)
         Dim objGrid As Janus.Windows.GridEX.GridEX = Find(Of Janus.Windows.GridEX.GridEX)(frm, strGrid)
-        Dim lstTexts As New List(Of String)
+        Dim lstValues As New List(Of Object)
         For intRow As Integer = 0 To objGrid.RowCount - 1
             objGrid.Row = intRow
-            lstTexts.Add(objGrid.SelectedItems(0).GetRow().Cells(strColumn).Text)
+            lstValues.Add(objGrid.SelectedItems(0).GetRow().Cells(strColumn).Value)
         Next
-        Return lstTexts
+        Return lstValues
     End Function
 
     'Saves a new client from the window, with a purchase at 100000 and its own rate of 5% on it, and
@@ -94,12 +94,12 @@ Public Class ClientWindowTests
         Using frm As DorvaTor.frmClientsV2 = ClientWindow(DorvaTor.Enumerations.DialogMode.EditRecord, strID)
             frm.Show()
             Assert.Equal("Edit Client - Bea Buyer", frm.Text)
-            Assert.Equal({"Desk", "Franchise"}, Column(frm, "gridFees", "Fee"))
+            Assert.Equal(New Object() {"Desk", "Franchise"}, Column(frm, "gridFees", "Fee"))
             ' 5% of 100000 is 5000; the fees are 200 plus 10% of 5000.
-            Dim lstRows As List(Of String) = Column(frm, "gridCommissionPurchase", "Description")
-            Dim lstAmounts As List(Of String) = Column(frm, "gridCommissionPurchase", "Amount")
-            Assert.Equal(5000.0, CDbl(lstAmounts(lstRows.IndexOf("Gross Remuneration"))))
-            Assert.Equal(700.0, CDbl(lstAmounts(lstRows.IndexOf("Less Fees"))))
+            Dim lstRows As List(Of Object) = Column(frm, "gridCommissionPurchase", "Description")
+            Dim lstAmounts As List(Of Object) = Column(frm, "gridCommissionPurchase", "Amount")
+            Assert.Equal(5000.0, lstAmounts(lstRows.IndexOf("Gross Remuneration")))
+            Assert.Equal(700.0, lstAmounts(lstRows.IndexOf("Less Fees")))
         End Using
     End Sub
 
@@ -129,11 +129,11 @@ Public Class ClientWindowTests
             frm.Show()
             Assert.True(Find(Of RadioButton)(frm, "optOverrideStdFees").Checked)
             ' The standard fees are listed struck out, and the label tells why.
-            Assert.Equal({"Desk"}, Column(frm, "gridFees", "Fee"))
+            Assert.Equal(New Object() {"Desk"}, Column(frm, "gridFees", "Fee"))
             Assert.Equal(Janus.Windows.GridEX.TriState.True, Find(Of Janus.Windows.GridEX.GridEX)(frm, "gridFees").RowFormatStyle.FontStrikeout)
             Assert.Contains("own fees", Find(Of LinkLabel)(frm, "lblFeesDisabled").Text)
-            Dim lstRows As List(Of String) = Column(frm, "gridCommissionPurchase", "Description")
-            Assert.Equal(50.0, CDbl(Column(frm, "gridCommissionPurchase", "Amount")(lstRows.IndexOf("Less Fees"))))
+            Dim lstRows As List(Of Object) = Column(frm, "gridCommissionPurchase", "Description")
+            Assert.Equal(50.0, Column(frm, "gridCommissionPurchase", "Amount")(lstRows.IndexOf("Less Fees")))
         End Using
     End Sub
 
