@@ -360,7 +360,9 @@ Public Class GridEX
     ''' <summary>Builds the view's columns from the table's columns, then its rows.</summary>
     Friend Sub BuildView()
         mLoading = True
+        ' A new structure has new columns: the filter row and its cells are made again for them.
         mFilterRow = Nothing
+        mFilterView.Columns.Clear()
         Try
             mView.Rows.Clear()
             mView.Columns.Clear()

@@ -14,7 +14,7 @@ Public Class JanusUIFormsTests
         TestUserFolder.UseFreshCopy()
     End Sub
 
-    Private Shared Function MainCulture() As DorvaTor.Culture
+    Friend Shared Function MainCulture() As DorvaTor.Culture
         Dim flags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Static Or BindingFlags.Instance
         Dim forms = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", flags).GetValue(Nothing)
         Dim main = forms.GetType().GetProperty("frmMain", flags).GetValue(forms)
