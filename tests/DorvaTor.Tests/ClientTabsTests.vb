@@ -88,6 +88,32 @@ Public Class ClientTabsTests
     End Sub
 
     <Fact>
+    Public Sub EditOpensTheClientWindowOnTheListingsClientAndItsOkReloadsTheTab()
+        ' The client window reads the dates and lists of a client it saved.
+        Run(TwoClients(), "UPDATE CUSTOMER SET DateOfBirth = CDATE(""1970-01-01""), CreateDate = Now(), LastUpdatedDate = Now(), Salary = 0, " &
+            "TypeID = (SELECT MIN(ID) FROM CUSTOMERTYPE), CountryID = (SELECT MIN(ID) FROM COUNTRY), PayFrequencyID = (SELECT MIN(ID) FROM PAYFREQ) WHERE ID = ""c2""",
+            "INSERT INTO CUSTOMER_HOME (ID, CustomerID, Address, CurrentlySold) VALUES (""h3"", ""c2"", ""3 Sold Rd"", True)")
+        Using sold As New DorvaTor.tabSold(False), form As Form = Host(sold)
+            Grid(sold).Row = 0
+            Dim shownName As String = Nothing
+            Using timer As New Timer() With {.Interval = 200}
+                AddHandler timer.Tick, Sub()
+                                           For Each f In Application.OpenForms.OfType(Of DorvaTor.frmClientsV2)().ToList()
+                                               Dim lastName = f.Controls.Find("txtLastName", True)(0)
+                                               shownName = lastName.Text
+                                               lastName.Text = "Kerr-Hall"
+                                               CType(f.Controls.Find("OK_Button", True)(0), Button).PerformClick()
+                                           Next
+                                       End Sub
+                timer.Start()
+                DatabaseTests.AnsweringMessageBoxes(Sub() sold.EditTab(), "OK")
+            End Using
+            Assert.Equal("Kerr", shownName)
+            Assert.Equal(New String() {"Kerr-Hall, Bob"}, Shown(sold, "Client"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ContactHistoryTabListsTheHistoryTheClientRecorded()
         TwoClients()
         DorvaTor.Client.RecordHistoryItem("c2", "Called about the open house", DorvaTor.Enumerations.ClientHistoryActions.LeftVoiceMail)
