@@ -1,32 +1,12 @@
 ''' <summary>
-''' The Contact History tab: every client's contact history (CLIENTHISTORY), newest first.
-''' Open/Edit or a double-click opens the client window on the row's client, Delete deletes the
-''' selected history items.
+''' The Contact History tab: every client's contact history (CLIENTHISTORY), newest first. Edit
+''' opens the row's client; Delete deletes history items.
 ''' </summary>
 Public Class tabContactHistory
-    Inherits tabTabBase
-
-    Private m_objGrid As ClientTabGrid
+    Inherits tabClientList
 
     Public Sub New()
-        MyBase.New()
-        InitializeComponent()
-
-        Header.CenterText = "Contact History"
-        Footer.CenterText = "© Torsavex Software Development."
-        tabMain.ContextMenuStrip = tabRightClick
-
-        m_objGrid = New ClientTabGrid(Me, gridMain, "Contact")
-        RefreshGrid()
-    End Sub
-
-    Public Overrides ReadOnly Property TabPage() As Janus.Windows.UI.Tab.UITabPage
-        Get
-            Return tabMain
-        End Get
-    End Property
-
-    Public Overrides Sub RefreshTab()
+        MyBase.New("Contact History", "Contact History", "Contact", "ClientID", False)
         RefreshGrid()
     End Sub
 
@@ -37,31 +17,15 @@ Public Class tabContactHistory
         sbSQL.Append("FROM CUSTOMER INNER JOIN CLIENTHISTORY ON CUSTOMER.ID = CLIENTHISTORY.ChildRecID ")
         sbSQL.Append("ORDER BY CLIENTHISTORY.DateEntered DESC;")
         ListSQL = sbSQL.ToString
-        m_objGrid.Load(ListSQL)
+        LoadRows(ListSQL)
     End Sub
 
-    Public Overrides Sub EditTab()
-        m_objGrid.EditClient("ClientID")
+    ''' <summary>History items have no window of their own: the program records them.</summary>
+    Public Overrides Sub NewRecord()
     End Sub
 
-    Public Overrides Sub DeleteTab()
-        m_objGrid.DeleteSelected(New BusinessObject(frmMain.objCulture, "CLIENTHISTORY", frmMain.objCulture.DatabaseConnString))
-    End Sub
-
-    Public Overrides Sub PrintTab()
-        PrintTabBase(Header.CenterText, gridMain, Header, Footer)
-    End Sub
-
-    Public Overrides Sub ExportTab()
-        ExportToExcel()
-    End Sub
-
-    Public Overrides Sub SelectAllRecords()
-        SelectAll(gridMain)
-    End Sub
-
-    Public Overrides Function DoRightClick() As Boolean
-        Return m_objGrid.HasSelectedRecord()
+    Protected Overrides Function RecordObject() As BusinessObject
+        Return New BusinessObject(frmMain.objCulture, "CLIENTHISTORY", frmMain.objCulture.DatabaseConnString)
     End Function
 
 End Class

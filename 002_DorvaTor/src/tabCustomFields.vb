@@ -1,33 +1,13 @@
 ''' <summary>
 ''' The Custom tab: every client with its custom fields (CUSTOMFIELDS), the columns captioned with
-''' the names set for them in the culture. Open/Edit or a double-click opens the custom fields window
-''' on the row's client (New for a client with none yet), Delete clears the selected clients'
-''' custom fields.
+''' the names set for them in the culture. Edit opens the custom fields window on the row's client
+''' (New for a client with none yet); Delete clears the selected clients' custom fields.
 ''' </summary>
 Public Class tabCustomFields
-    Inherits tabTabBase
-
-    Private m_objGrid As ClientTabGrid
+    Inherits tabClientList
 
     Public Sub New()
-        MyBase.New()
-        InitializeComponent()
-
-        Header.CenterText = "Custom Fields"
-        Footer.CenterText = "© Torsavex Software Development."
-        tabMain.ContextMenuStrip = tabRightClick
-
-        m_objGrid = New ClientTabGrid(Me, gridMain, "Client")
-        RefreshGrid()
-    End Sub
-
-    Public Overrides ReadOnly Property TabPage() As Janus.Windows.UI.Tab.UITabPage
-        Get
-            Return tabMain
-        End Get
-    End Property
-
-    Public Overrides Sub RefreshTab()
+        MyBase.New("Custom", "Custom Fields", "Client", "ClientID", False)
         RefreshGrid()
     End Sub
 
@@ -39,7 +19,7 @@ Public Class tabCustomFields
         sbSQL.Append("FROM CUSTOMER LEFT JOIN CUSTOMFIELDS ON CUSTOMER.ID = CUSTOMFIELDS.ClientID ")
         sbSQL.Append("ORDER BY CUSTOMER.LastName, CUSTOMER.FirstName;")
         ListSQL = sbSQL.ToString
-        m_objGrid.Load(ListSQL)
+        LoadRows(ListSQL)
 
         With frmMain.objCulture.CustomFields
             gridMain.RootTable.Columns("Text1").Caption = .Text1
@@ -55,9 +35,9 @@ Public Class tabCustomFields
 
     ''' <summary>A client with no custom fields yet gets them new; the window reloads the tab on an edit.</summary>
     Public Overrides Sub EditTab()
-        Dim colClientIDs As List(Of String) = m_objGrid.SelectedValues("ClientID")
+        Dim colClientIDs As List(Of String) = SelectedValues("ClientID")
         If colClientIDs.Count = 0 Then Exit Sub
-        Dim strID As String = m_objGrid.SelectedValues("ID")(0)
+        Dim strID As String = SelectedValues("ID")(0)
         If strID = "" Then
             Dim frmNew As New frmCustomFields(Me, Enumerations.DialogMode.NewRecord, colClientIDs(0))
             If frmNew.ShowDialog() = DialogResult.OK Then RefreshGrid()
@@ -67,24 +47,8 @@ Public Class tabCustomFields
         End If
     End Sub
 
-    Public Overrides Sub DeleteTab()
-        m_objGrid.DeleteSelected(New CustomFields(frmMain.objCulture))
-    End Sub
-
-    Public Overrides Sub PrintTab()
-        PrintTabBase(Header.CenterText, gridMain, Header, Footer)
-    End Sub
-
-    Public Overrides Sub ExportTab()
-        ExportToExcel()
-    End Sub
-
-    Public Overrides Sub SelectAllRecords()
-        SelectAll(gridMain)
-    End Sub
-
-    Public Overrides Function DoRightClick() As Boolean
-        Return m_objGrid.HasSelectedRecord()
+    Protected Overrides Function RecordObject() As BusinessObject
+        Return New CustomFields(frmMain.objCulture)
     End Function
 
 End Class

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class tabCustomFields
+Partial Class tabClientList
     Inherits DorvaTor.tabTabBase
 
     'Form overrides dispose to clean up the component list.
@@ -15,30 +15,45 @@ Partial Class tabCustomFields
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents tabMain As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents splitMain As System.Windows.Forms.SplitContainer
     Friend WithEvents gridMain As Janus.Windows.GridEX.GridEX
+    Friend WithEvents txtPreview As System.Windows.Forms.TextBox
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.tabMain = New Janus.Windows.UI.Tab.UITabPage
+        Me.splitMain = New System.Windows.Forms.SplitContainer
         Me.gridMain = New Janus.Windows.GridEX.GridEX
+        Me.txtPreview = New System.Windows.Forms.TextBox
         Me.tabMain.SuspendLayout()
+        Me.splitMain.Panel1.SuspendLayout()
+        Me.splitMain.Panel2.SuspendLayout()
+        Me.splitMain.SuspendLayout()
         CType(Me.gridMain, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'tabMain
         '
-        Me.tabMain.Controls.Add(Me.gridMain)
+        Me.tabMain.Controls.Add(Me.splitMain)
         Me.tabMain.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.tabMain.Key = "Custom"
         Me.tabMain.Location = New System.Drawing.Point(0, 0)
         Me.tabMain.Name = "tabMain"
         Me.tabMain.Size = New System.Drawing.Size(760, 480)
         Me.tabMain.TabIndex = 1
-        Me.tabMain.Tag = "Custom"
-        Me.tabMain.Text = "Custom Fields"
-        Me.tabMain.ToolTipText = "Custom Fields"
+        '
+        'splitMain
+        '
+        Me.splitMain.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.splitMain.Location = New System.Drawing.Point(0, 0)
+        Me.splitMain.Name = "splitMain"
+        Me.splitMain.Orientation = System.Windows.Forms.Orientation.Horizontal
+        Me.splitMain.Panel1.Controls.Add(Me.gridMain)
+        Me.splitMain.Panel2.Controls.Add(Me.txtPreview)
+        Me.splitMain.Size = New System.Drawing.Size(760, 480)
+        Me.splitMain.SplitterDistance = 340
+        Me.splitMain.TabIndex = 0
         '
         'gridMain
         '
@@ -53,15 +68,29 @@ Partial Class tabCustomFields
         Me.gridMain.Name = "gridMain"
         Me.gridMain.SelectionMode = Janus.Windows.GridEX.SelectionMode.MultipleSelection
         Me.gridMain.SelectedFormatStyle.BackColor = System.Drawing.Color.LightBlue
-        Me.gridMain.Size = New System.Drawing.Size(760, 480)
+        Me.gridMain.Size = New System.Drawing.Size(760, 340)
         Me.gridMain.TabIndex = 0
         '
-        'tabCustomFields
+        'txtPreview
+        '
+        Me.txtPreview.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.txtPreview.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.txtPreview.Multiline = True
+        Me.txtPreview.Name = "txtPreview"
+        Me.txtPreview.ReadOnly = True
+        Me.txtPreview.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtPreview.TabIndex = 1
+        '
+        'tabClientList
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.Controls.Add(Me.tabMain)
-        Me.Name = "tabCustomFields"
+        Me.Name = "tabClientList"
         Me.tabMain.ResumeLayout(False)
+        Me.splitMain.Panel1.ResumeLayout(False)
+        Me.splitMain.Panel2.ResumeLayout(False)
+        Me.splitMain.Panel2.PerformLayout()
+        Me.splitMain.ResumeLayout(False)
         CType(Me.gridMain, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
