@@ -156,6 +156,48 @@ Public Class ListingAndSettingsTests
         Assert.Equal(2L, DorvaTor.Culture.GetRecordCount("LISTING_HOMEPHOTOS", "ListingID = """ & strListingID & """", strConnection))
     End Sub
 
+    'The update check asks the update service that the settings name (this machine); here a listener
+    'on that address answers as the service would, offering a newer, optional version.
+    <Fact>
+    Public Sub UpdateCheckShowsTheNewVersionsNotesAndLaterDownloadsNothing()
+        Dim objSettings As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Dim strSetting As String = objSettings.DorvaTor_AppUpdateSvc_AppUpdate
+        Dim objListener As New System.Net.HttpListener()
+        objListener.Prefixes.Add(strSetting.Substring(0, strSetting.LastIndexOf("/"c) + 1))
+        objListener.Start()
+        Dim strRequest As String = ""
+        objListener.BeginGetContext(Sub(ar)
+                                        Dim ctx = objListener.EndGetContext(ar)
+                                        strRequest = New StreamReader(ctx.Request.InputStream).ReadToEnd()
+                                        Dim bytes = Text.Encoding.UTF8.GetBytes("<?xml version=""1.0"" encoding=""utf-8""?><soap:Envelope xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body>" &
+                                            "<GetNextVersionAvailableResponse xmlns=""http://www.torsavex.com/""><GetNextVersionAvailableResult>99.0.0.0</GetNextVersionAvailableResult>" &
+                                            "<MandatoryUpdateFlag>false</MandatoryUpdateFlag><ReleaseNotes>Faster search</ReleaseNotes></GetNextVersionAvailableResponse></soap:Body></soap:Envelope>")
+                                        ctx.Response.ContentType = "text/xml; charset=utf-8"
+                                        ctx.Response.OutputStream.Write(bytes, 0, bytes.Length)
+                                        ctx.Response.Close()
+                                    End Sub, Nothing)
+        Dim objInstaller As New DorvaTor.AutoUpdateInstaller(New Version(1, 0, 0, 0))
+        objInstaller.TargetDestinationPath = Path.Combine(Path.GetTempPath(), "listset-UPDATESETUP-" & Guid.NewGuid().ToString() & ".EXE")
+        Dim strNotes As String = Nothing
+        Using objTimer As New Timer() With {.Interval = 100}
+            AddHandler objTimer.Tick, Sub()
+                                          For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                              If TypeOf frm Is DorvaTor.frmAutoUpdateNotes Then
+                                                  strNotes = Find(Of TextBox)(frm, "txtReleaseNotes").Text
+                                                  Find(Of Button)(frm, "btnLater").PerformClick()
+                                              End If
+                                          Next
+                                      End Sub
+            objTimer.Start()
+            GetType(DorvaTor.AutoUpdateInstaller).GetMethod("GetNextVersion", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(objInstaller, Nothing)
+        End Using
+        objListener.Close()
+
+        Assert.Contains("<CurrentVersion>1.0.0.0</CurrentVersion>", strRequest)
+        Assert.Equal("Faster search", strNotes)
+        Assert.False(File.Exists(objInstaller.TargetDestinationPath))
+    End Sub
+
     <Fact>
     Public Sub UpdateDialogRunsTheUpdateFileOnceAndDeletesIt()
         Dim strConnection As String = DatabaseTests.FreshDatabase()
