@@ -59,6 +59,26 @@ Public Class tabDocuments
         Return SelectedIDs(gridDocuments).Count > 0
     End Function
 
+    Public Overrides Sub NewRecord()
+        Dim frm As New frmDocuments(Me, Enumerations.DialogMode.NewRecord)
+        frm.ShowDialog()
+        RefreshGrid()
+    End Sub
+
+    Public Overrides Sub NewTab()
+        NewRecord()
+    End Sub
+
+    ''' <summary>
+    ''' The dialog refreshes this tab itself when it saves an edit.
+    ''' </summary>
+    Public Overrides Sub EditTab()
+        Dim colIDs As List(Of String) = SelectedIDs(gridDocuments)
+        If colIDs.Count = 0 Then Exit Sub
+        Dim frm As New frmDocuments(Me, Enumerations.DialogMode.EditRecord, colIDs(0))
+        frm.ShowDialog()
+    End Sub
+
     Public Overrides Sub DeleteTab()
         Dim colIDs As List(Of String) = SelectedIDs(gridDocuments)
         If colIDs.Count = 0 Then Exit Sub
@@ -84,6 +104,18 @@ Public Class tabDocuments
 
     Public Overrides Sub SelectAllRecords()
         SelectAll(gridDocuments)
+    End Sub
+
+    Private Sub gridDocuments_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles gridDocuments.RowDoubleClick
+        EditTab()
+    End Sub
+
+    Private Sub toolNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolNew.Click
+        NewRecord()
+    End Sub
+
+    Private Sub toolEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolEdit.Click
+        EditTab()
     End Sub
 
     Private Sub toolDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolDelete.Click

@@ -102,6 +102,60 @@ Public Class tabTasks
 #Region "New, edit, complete, delete"
 
     ''' <summary>
+    ''' A new appointment in the calendar that creates a task, in this list's category.
+    ''' </summary>
+    Public Overrides Sub NewRecord()
+        If mblnCompleted Then Exit Sub
+        Dim objSchedule As Janus.Windows.Schedule.Schedule = LoadSchedule()
+        Dim datStart As Date = Now.Date.AddHours(Now.Hour + 1)
+        Dim objAppointment As New ScheduleAppointment(datStart, datStart.AddMinutes(30))
+        objAppointment.SetValue("Category", CategoryOfGroup())
+        Dim frm As New AppointmentForm
+        frm.chkCreateTask.Checked = True
+        If frm.CreateAppointmentForm(objSchedule, datStart, objAppointment.Duration, objAppointment, True) = DialogResult.OK Then
+            ScheduleHelper.SaveSchedule(objSchedule)
+        End If
+        RefreshTaskLists()
+    End Sub
+
+    Public Overrides Sub NewTab()
+        NewRecord()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the appointment form on the task's calendar entry. A task that has none (made by
+    ''' RealRemind, say) gets one at its due date, carrying its name, client and category.
+    ''' </summary>
+    Public Overrides Sub EditTab()
+        Dim colIDs As List(Of String) = SelectedIDs(gridTasks)
+        If colIDs.Count = 0 Then Exit Sub
+        Dim strID As String = colIDs(0)
+
+        Dim objSchedule As Janus.Windows.Schedule.Schedule = LoadSchedule()
+        Dim objAppointment As ScheduleAppointment
+        If objSchedule.Appointments.Contains(strID) Then
+            objAppointment = objSchedule.Appointments(strID)
+        Else
+            Dim objRow As DataRow = TaskRow(strID)
+            If objRow Is Nothing Then Exit Sub
+            Dim datDue As Date = If(IsDBNull(objRow("DueDate")), Now, CDate(objRow("DueDate")))
+            objAppointment = New ScheduleAppointment(datDue, datDue.AddMinutes(30))
+            objAppointment.Key = strID
+            objAppointment.Text = DataAccess.DBNz(objRow("Name"))
+            objAppointment.Description = DataAccess.DBNz(objRow("Description"))
+            objAppointment.SetValue("TaskID", strID)
+            objAppointment.SetValue("ClientID", DataAccess.DBNz(objRow("ClientID")))
+            objAppointment.SetValue("Category", ScheduleHelper.GetScheduleCategory(DataAccess.DBNz(objRow("TypeName"))))
+        End If
+
+        Dim frm As New AppointmentForm
+        If frm.CreateAppointmentForm(objSchedule, objAppointment.StartTime, objAppointment.Duration, objAppointment, False) = DialogResult.OK Then
+            ScheduleHelper.SaveSchedule(objSchedule)
+        End If
+        RefreshTaskLists()
+    End Sub
+
+    ''' <summary>
     ''' Marks the selected tasks complete (their calendar entries are struck out), which moves
     ''' them from the open lists to Completed Tasks.
     ''' </summary>
@@ -200,6 +254,18 @@ Public Class tabTasks
                 Return Enumerations.AppointmentCategories.None
         End Select
     End Function
+
+    Private Sub gridTasks_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles gridTasks.RowDoubleClick
+        EditTab()
+    End Sub
+
+    Private Sub toolNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolNew.Click
+        NewRecord()
+    End Sub
+
+    Private Sub toolEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolEdit.Click
+        EditTab()
+    End Sub
 
     Private Sub toolComplete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolComplete.Click
         CompleteTasks()

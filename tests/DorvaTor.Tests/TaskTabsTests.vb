@@ -36,6 +36,31 @@ Public Class TaskTabsTests
         Return tab.TabPage.Controls.OfType(Of GridEX)().First()
     End Function
 
+    'Runs the job while a timer answers the first window of type T that it opens.
+    Private Shared Sub AnsweringWindow(Of T As Form)(ByVal answer As Action(Of T), ByVal job As Action)
+        Using timer As New Timer() With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                       If frm Is Nothing Then Return
+                                       timer.Stop()
+                                       answer(frm)
+                                   End Sub
+            timer.Start()
+            job()
+        End Using
+    End Sub
+
+    Private Shared Function Find(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
+        Return CType(frm.Controls.Find(name, True)(0), T)
+    End Function
+
+    'Changes the appointment form's subject and clicks its Save and Close.
+    Private Shared Sub SaveAppointmentAs(ByVal frm As DorvaTor.AppointmentForm, ByVal subject As String)
+        Find(Of TextBox)(frm, "txtSubject").Text = subject
+        Dim bar = Find(Of ToolBar)(frm, "toolBar1")
+        GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(bar, {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
+    End Sub
+
     <Fact>
     Public Sub PhoneCallsTabListsOnlyTheOpenTasksOfThatTypeGroup()
         Dim conn = BaseDialogTests.MainWindowDatabase()
@@ -96,6 +121,61 @@ Public Class TaskTabsTests
         Using tab As New DorvaTor.tabDocuments("")
             Assert.Equal("Documents", tab.TabPage.Key)
             Assert.Equal({"deed.pdf", "offer.pdf"}, Column(Grid(tab), "File Name"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewOnThePhoneCallsTabMakesAPhoneCallTaskWithItsCalendarEntry()
+        Dim conn = BaseDialogTests.MainWindowDatabase()
+        Using tab As New DorvaTor.tabTasks(DorvaTor.Enumerations.TaskTypeGroups.PhoneCallsToMake, "")
+            Dim created As Boolean
+            AnsweringWindow(Of DorvaTor.AppointmentForm)(Sub(frm)
+                                                             created = Find(Of CheckBox)(frm, "chkCreateTask").Checked And Find(Of RadioButton)(frm, "rdbPhoneCallsToMake").Checked
+                                                             SaveAppointmentAs(frm, "Call the bank")
+                                                         End Sub, Sub() tab.NewRecord())
+            Assert.True(created)
+            Assert.Equal({"Call the bank"}, Column(Grid(tab), "Task Name"))
+        End Using
+        Dim id = DorvaTor.Culture.GetTextField("TASK", "ID", "Name = ""Call the bank"" AND TypeID = """ & CALLTO & """", conn, "", "")
+        Dim calendar As New Janus.Windows.Schedule.Schedule
+        DorvaTor.ScheduleHelper.GetAppointments(calendar)
+        Assert.Equal("Call the bank", calendar.Appointments(id).Text)
+    End Sub
+
+    ''' <summary>A task made without the calendar (by RealRemind, say) is edited in the appointment
+    ''' form too, and keeps its type.</summary>
+    <Fact>
+    Public Sub EditOpensTheAppointmentFormOnATaskAndSavesItsNewName()
+        Dim conn = BaseDialogTests.MainWindowDatabase()
+        Run(conn, AddTask("t1", "Call the bank", CALLTO, Today.AddHours(9), False))
+        Using tab As New DorvaTor.tabTasks(DorvaTor.Enumerations.TaskTypeGroups.PhoneCallsToMake, "")
+            Dim shown As String = Nothing
+            Grid(tab).Row = 0
+            AnsweringWindow(Of DorvaTor.AppointmentForm)(Sub(frm)
+                                                             shown = Find(Of TextBox)(frm, "txtSubject").Text
+                                                             SaveAppointmentAs(frm, "Call the bank again")
+                                                         End Sub, Sub() tab.EditTab())
+            Assert.Equal("Call the bank", shown)
+            Assert.Equal({"Call the bank again"}, Column(Grid(tab), "Task Name"))
+        End Using
+        Assert.Equal(CALLTO, DorvaTor.Culture.GetTextField("TASK", "TypeID", "ID = ""t1""", conn, "", ""))
+    End Sub
+
+    <Fact>
+    Public Sub EditOfADocumentLinkSavesTheDialogAndReloadsTheTab()
+        Dim conn = BaseDialogTests.MainWindowDatabase()
+        Dim file = System.IO.Path.GetTempFileName()
+        Run(conn, "INSERT INTO DOCLINK (ID, FilePath, FileName, Description, DocTypeID) VALUES (""d1"", """ & file & """, ""offer.pdf"", ""Offer"", ""9275b3f7-e4a6-4503-87c8-d3b45f7091aa"")")
+        Using tab As New DorvaTor.tabDocuments("")
+            Grid(tab).Row = 0
+            Dim shown As String = Nothing
+            AnsweringWindow(Of DorvaTor.frmDocuments)(Sub(frm)
+                                                          shown = Find(Of TextBox)(frm, "txtFileName").Text
+                                                          Find(Of TextBox)(frm, "txtDescr").Text = "Signed offer"
+                                                          Find(Of Button)(frm, "OK_Button").PerformClick()
+                                                      End Sub, Sub() tab.EditTab())
+            Assert.Equal(file, shown)
+            Assert.Equal({"Signed offer"}, Column(Grid(tab), "Description"))
         End Using
     End Sub
 
