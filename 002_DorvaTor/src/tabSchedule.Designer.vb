@@ -90,7 +90,6 @@ Partial Class tabSchedule
         '
         'toolbarObject
         '
-        Me.toolbarObject.BackColor = System.Drawing.Color.Transparent
         Me.toolbarObject.Dock = System.Windows.Forms.DockStyle.None
         Me.toolbarObject.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolNewAppointment, Me.toolShare, Me.toolManageSchedules, Me.ToolStripSeparator1, Me.toolDayView, Me.toolWorkWeekView, Me.toolWeekView, Me.toolMonthView, Me.ToolStripSeparator2, Me.toolPrev, Me.toolNext, Me.toolRefresh, Me.toolPrint})
         Me.toolbarObject.Location = New System.Drawing.Point(116, 4)
