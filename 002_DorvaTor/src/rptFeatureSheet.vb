@@ -140,7 +140,7 @@ Public Class rptFeatureSheet
             Exit Sub
         End If
         txtAddress.Text = mobjDR("Address").ToString
-        txtCity.Text = Trim(mobjDR("City").ToString & ", " & mobjDR("Prov").ToString & "  " & mobjDR("PostCode").ToString)
+        txtCity.Text = Trim(Join(New String() {mobjDR("City").ToString, mobjDR("Prov").ToString}.Where(Function(s) s <> "").ToArray(), ", ") & "  " & mobjDR("PostCode").ToString)
         txtListPrice.Text = If(IsDBNull(mobjDR("List Price")), "", Format(mobjDR("List Price"), "C"))
         txtMLSNum.Text = If(mobjDR("MLS #").ToString = "", "", "MLS# " & mobjDR("MLS #").ToString)
         For Each objFeature As KeyValuePair(Of String, DataDynamics.ActiveReports.TextBox) In mobjFeatures

@@ -25,6 +25,9 @@ Public MustInherit Class ContractEditor
     Protected ReadOnly ConnectionString As String
     Private ReadOnly m_colFields As New List(Of System.Windows.Forms.TextBox)
     Private ReadOnly m_colDefaults As New Dictionary(Of System.Windows.Forms.TextBox, String)
+    ' The heading shown above a field, and the one waiting for the next field.
+    Private ReadOnly m_colHeadings As New Dictionary(Of System.Windows.Forms.TextBox, String)
+    Private m_strHeading As String
     Private m_intTop As Integer = 8
 
     Protected Sub New(ByVal title As String, ByVal connString As String)
@@ -45,6 +48,7 @@ Public MustInherit Class ContractEditor
         m_intTop += 8
         Controls.Add(New System.Windows.Forms.Label With {.Text = text, .Font = New Font(Font, FontStyle.Bold), .Location = New Point(8, m_intTop), .AutoSize = True})
         m_intTop += 22
+        m_strHeading = text
     End Sub
 
     Protected Sub AddField(ByVal key As String, ByVal caption As String, Optional ByVal defaultValue As String = "")
@@ -53,6 +57,8 @@ Public MustInherit Class ContractEditor
         Controls.Add(txtField)
         m_colFields.Add(txtField)
         m_colDefaults(txtField) = defaultValue
+        If m_strHeading IsNot Nothing Then m_colHeadings(txtField) = m_strHeading
+        m_strHeading = Nothing
         m_intTop += 26
     End Sub
 
@@ -102,13 +108,18 @@ Public MustInherit Class ContractEditor
         Return value.ToString().Trim()
     End Function
 
-    ''' <summary>The contract as a report: its title, then each field's caption and text.</summary>
+    ''' <summary>The contract as a report: its title, then each field's caption and text under its heading.</summary>
     Public Function GetReport() As Report.ActiveReport3 Implements IContract.GetReport
         Dim rptContract As New Report.ActiveReport3()
         Dim objHeader As New Report.ReportHeader()
         objHeader.Controls.Add(New Report.Label With {.Text = Title, .Font = New Font("Arial", 14, FontStyle.Bold), .Location = New PointF(0, 0), .Size = New SizeF(6.5!, 0.35!)})
         Dim sngTop As Single = 0.5!
         For Each txtField As System.Windows.Forms.TextBox In m_colFields
+            Dim strHeading As String = Nothing
+            If m_colHeadings.TryGetValue(txtField, strHeading) Then
+                objHeader.Controls.Add(New Report.Label With {.Text = strHeading, .Font = New Font("Arial", 11, FontStyle.Bold), .Location = New PointF(0, sngTop + 0.1!), .Size = New SizeF(6.5!, 0.25!)})
+                sngTop += 0.35!
+            End If
             objHeader.Controls.Add(New Report.Label With {.Text = CStr(txtField.Tag), .Location = New PointF(0, sngTop), .Size = New SizeF(2.0!, 0.22!)})
             objHeader.Controls.Add(New Report.Label With {.Text = txtField.Text, .Location = New PointF(2.0!, sngTop), .Size = New SizeF(4.5!, 0.22!)})
             sngTop += 0.25!

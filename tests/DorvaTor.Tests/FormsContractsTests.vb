@@ -7,6 +7,11 @@ Imports System.Windows.Forms
 <Collection("User folder")>
 Public Class FormsContractsTests
 
+    Shared Sub New()
+        'The main window's culture starts in the shared fresh user's folder, and makes its Pdf folder there.
+        TestUserFolder.UseFreshCopy()
+    End Sub
+
     'A client (with a province) and the home the client lists, under new IDs; returns the client's ID.
     Private Shared Function AddListedClient(ByVal strConnection As String, ByVal lastName As String) As String
         Dim strID As String = Guid.NewGuid().ToString()
@@ -88,6 +93,23 @@ Public Class FormsContractsTests
         End Using
     End Sub
 
+    'In the PDF forms window: picks the form, the seller's and the buyer's rows (by last name, where
+    'given) and whom the user represents, then generates the form.
+    Private Shared Sub Generate(ByVal frm As Form, ByVal formName As String, ByVal sellerLastName As String, ByVal buyerLastName As String, ByVal representSeller As Boolean, ByVal representBuyer As Boolean)
+        ClickItem(Find(Of Janus.Windows.ButtonBar.ButtonBar)(frm, "buttonbarMain"), formName)
+        For Each objPick In {New With {.Grid = "gridSellers", .Last = sellerLastName}, New With {.Grid = "gridBuyers", .Last = buyerLastName}}
+            Dim grid As Janus.Windows.GridEX.GridEX = Find(Of Janus.Windows.GridEX.GridEX)(frm, objPick.Grid)
+            For intRow As Integer = 0 To If(objPick.Last Is Nothing, -1, grid.RowCount - 1)
+                grid.Row = intRow
+                If grid.SelectedItems(0).GetRow.Cells("Last").Text = objPick.Last Then Exit For
+            Next
+        Next
+        Find(Of CheckBox)(frm, "chkRepresentSeller").Checked = representSeller
+        Find(Of CheckBox)(frm, "chkRepresentBuyer").Checked = representBuyer
+        'No PDF viewer here: the program's Process.Start of the saved file may end in its message box.
+        DatabaseTests.AnsweringMessageBoxes(Sub() Find(Of Button)(frm, "btnOK").PerformClick())
+    End Sub
+
     <Fact>
     Public Sub PdfFormsSaveTheSellerBrokerageAgreementIntoTheUsersPdfFolder()
         Dim strConnection As String = DatabaseTests.ProgramDatabase()
@@ -98,19 +120,10 @@ Public Class FormsContractsTests
         Using frm As New DorvaTor.frmPDFViewer()
             frm.Show()
             Application.DoEvents()
-            ClickItem(Find(Of Janus.Windows.ButtonBar.ButtonBar)(frm, "buttonbarMain"), "Seller Brokerage Agreement")
-            Dim grid As Janus.Windows.GridEX.GridEX = Find(Of Janus.Windows.GridEX.GridEX)(frm, "gridSellers")
+            Generate(frm, "Seller Brokerage Agreement", strLastName, Nothing, True, False)
             Assert.False(Find(Of Janus.Windows.GridEX.GridEX)(frm, "gridBuyers").Enabled)
-            For intRow As Integer = 0 To grid.RowCount - 1
-                grid.Row = intRow
-                If grid.SelectedItems(0).GetRow.Cells("Last").Text = strLastName Then Exit For
-            Next
-            Find(Of CheckBox)(frm, "chkRepresentSeller").Checked = True
-            'No PDF viewer here: the program's Process.Start of the saved file may end in its message box.
-            DatabaseTests.AnsweringMessageBoxes(Sub() Find(Of Button)(frm, "btnOK").PerformClick())
 
-            Dim strFile As String = Directory.GetFiles(strFolder, "SellerBrokerageAgreement*.pdf").Single()
-            Dim strText As String = PdfText(strFile)
+            Dim strText As String = PdfText(Directory.GetFiles(strFolder, "SellerBrokerageAgreement*.pdf").Single())
             Assert.Contains("(Ada " & strLastName & ") Tj", strText)
             Assert.Contains("(Regina) Tj", strText)
             Assert.Contains("(Prairie Realty) Tj", strText)
@@ -119,6 +132,29 @@ Public Class FormsContractsTests
         End Using
         'Closing the window clears its PDFs from the folder.
         Assert.Empty(Directory.GetFiles(strFolder))
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseContractTakesTheBuyerAndSellerAndOnlyTheSideTheUserRepresents()
+        Dim strConnection As String = DatabaseTests.ProgramDatabase()
+        Dim strSeller As String = "Seller" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim strBuyer As String = "Buyer" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        AddListedClient(strConnection, strSeller)
+        AddListedClient(strConnection, strBuyer)
+        JanusUIFormsTests.MainCulture().UserName = "Prairie Realty"
+        Using frm As New DorvaTor.frmPDFViewer()
+            frm.Show()
+            Application.DoEvents()
+            Generate(frm, "Purchase Contract (2007)", strSeller, strBuyer, False, True)
+
+            Dim strText As String = PdfText(Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "/DorvaTor/Pdf", "PurchaseContract2007*.pdf").Single())
+            Assert.True(strText.IndexOf("(Ada " & strSeller & ") Tj") < strText.IndexOf("(Seller's Brokerage) Tj"), strText)
+            Assert.True(strText.IndexOf("(Ada " & strBuyer & ") Tj") > strText.IndexOf("(Buyer) Tj"), strText)
+            'The agent's brokerage stands once, on the buyer's side.
+            Assert.True(strText.IndexOf("(Prairie Realty) Tj") > strText.IndexOf("(Buyer's Brokerage) Tj"), strText)
+            Assert.Equal(strText.IndexOf("(Prairie Realty) Tj"), strText.LastIndexOf("(Prairie Realty) Tj"))
+            Find(Of Button)(frm, "btnCancel").PerformClick()
+        End Using
     End Sub
 
     <Fact>
