@@ -71,19 +71,13 @@ Public Class CalendarTabTests
         Assert.Equal(2, strText.Split({"BEGIN:VEVENT"}, StringSplitOptions.None).Length - 1)
     End Sub
 
-    <Fact>
-    Public Sub NewAllDayAppointmentHidesTheTimesAndIsSavedAtMidnightOfItsDay()
-        Dim blnTimesShown As Boolean = True
-        Dim strCaption As String = ""
-        Using objTab As New DorvaTor.tabSchedule(mobjCulture), objTimer As New Timer With {.Interval = 100}
-            'The user types a subject, ticks "All day event" and presses Save and Close.
+    'New Appointment on the tab: the user fills in the appointment window and presses Save and Close.
+    Private Shared Sub EnterNewAppointment(ByVal objTab As DorvaTor.tabSchedule, ByVal fill As Action(Of DorvaTor.AppointmentForm))
+        Using objTimer As New Timer With {.Interval = 100}
             AddHandler objTimer.Tick, Sub()
                                           For Each objForm As DorvaTor.AppointmentForm In Application.OpenForms.OfType(Of DorvaTor.AppointmentForm)().ToList()
                                               objTimer.Stop()
-                                              Part(Of TextBox)(objForm, "txtSubject").Text = "Open house"
-                                              Part(Of CheckBox)(objForm, "chkAllDayEvent").Checked = True
-                                              blnTimesShown = Part(Of Control)(objForm, "jsccStartTime").Visible Or Part(Of Control)(objForm, "jsccEndTime").Visible
-                                              strCaption = objForm.Text
+                                              fill(objForm)
                                               Dim objBar As ToolBar = Part(Of ToolBar)(objForm, "toolBar1")
                                               Dim objSave As ToolBarButton = objBar.Buttons.Cast(Of ToolBarButton)().First(Function(b) b.Text = "Save and Close")
                                               GetType(ToolBar).GetMethod("OnButtonClick", Members).Invoke(objBar, {New ToolBarButtonClickEventArgs(objSave)})
@@ -91,6 +85,20 @@ Public Class CalendarTabTests
                                       End Sub
             objTimer.Start()
             objTab.NewAppointment()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewAllDayAppointmentHidesTheTimesAndIsSavedAtMidnightOfItsDay()
+        Dim blnTimesShown As Boolean = True
+        Dim strCaption As String = ""
+        Using objTab As New DorvaTor.tabSchedule(mobjCulture)
+            EnterNewAppointment(objTab, Sub(objForm)
+                                            Part(Of TextBox)(objForm, "txtSubject").Text = "Open house"
+                                            Part(Of CheckBox)(objForm, "chkAllDayEvent").Checked = True
+                                            blnTimesShown = Part(Of Control)(objForm, "jsccStartTime").Visible Or Part(Of Control)(objForm, "jsccEndTime").Visible
+                                            strCaption = objForm.Text
+                                        End Sub)
         End Using
 
         Assert.False(blnTimesShown)
@@ -100,6 +108,40 @@ Public Class CalendarTabTests
         Dim objApp As ScheduleAppointment = Assert.Single(objStored.Appointments)
         Assert.True(objApp.AllDayEvent)
         Assert.Equal({Today, Today}, {objApp.StartTime, objApp.EndTime})
+    End Sub
+
+    <Fact>
+    Public Sub NewAppointmentSavesItsTaskAndReminderAndDraggingItMovesBoth()
+        Dim objData As New DorvaTor.DataAccess(mstrConn)
+        objData.blnExecuteSQL("INSERT INTO CUSTOMER (ID, FirstName, LastName) VALUES (""c1"", ""Ann"", ""Lee"")")
+        objData.Close()
+        Using objTab As New DorvaTor.tabSchedule(mobjCulture)
+            EnterNewAppointment(objTab, Sub(objForm)
+                                            Part(Of TextBox)(objForm, "txtSubject").Text = "Viewing"
+                                            Part(Of ComboBox)(objForm, "cboClient").SelectedItem = "Lee, Ann"
+                                            Part(Of CheckBox)(objForm, "chkCreateTask").Checked = True
+                                            Part(Of CheckBox)(objForm, "chkReminder").Checked = True
+                                        End Sub)
+            Dim objSchedule As Janus.Windows.Schedule.Schedule = Part(Of Janus.Windows.Schedule.Schedule)(objTab, "Schedule")
+            Dim objApp As ScheduleAppointment = Assert.Single(objSchedule.Appointments)
+            Dim strTask As String = "ID = """ & objApp.GetValue("TaskID") & """ AND ClientID = ""c1"" AND Name = ""Viewing"""
+            Dim strReminder As String = "ID = """ & objApp.GetValue("ReminderID") & """ AND TaskID = """ & objApp.GetValue("TaskID") & """"
+            Assert.Equal("(Lee, Ann) ", objApp.Prefix)
+            Assert.Equal(objApp.StartTime, CDate(DorvaTor.Culture.GetTextField("TASK", "DueDate", strTask, mstrConn)))
+            Assert.Equal(objApp.StartTime.AddMinutes(-15), CDate(DorvaTor.Culture.GetTextField("REMINDER", "DisplayDate", strReminder, mstrConn)))
+
+            'The user drags the appointment two hours later on the calendar.
+            Dim x As Integer = objSchedule.Width \ 2
+            Dim yFrom As Integer = Enumerable.Range(0, objSchedule.Height).First(Function(y) objSchedule.GetAppointmentAt(x, y) Is objApp)
+            Dim yTo As Integer = Enumerable.Range(yFrom, objSchedule.Height).First(Function(y) objSchedule.GetTimeAt(x, y) = objSchedule.GetTimeAt(x, yFrom).Add(TimeSpan.FromHours(2)))
+            Dim objStart As Date = objApp.StartTime.AddHours(2)
+            For Each objStep In {New With {.Name = "OnMouseDown", .Y = yFrom}, New With {.Name = "OnMouseMove", .Y = yTo}, New With {.Name = "OnMouseUp", .Y = yTo}}
+                GetType(Control).GetMethod(objStep.Name, Members).Invoke(objSchedule, {New MouseEventArgs(MouseButtons.Left, 1, x, objStep.Y, 0)})
+            Next
+            Assert.Equal(objStart, objApp.StartTime)
+            Assert.Equal(objStart, CDate(DorvaTor.Culture.GetTextField("TASK", "DueDate", strTask, mstrConn)))
+            Assert.Equal(objStart.AddMinutes(-15), CDate(DorvaTor.Culture.GetTextField("REMINDER", "DisplayDate", strReminder, mstrConn)))
+        End Using
     End Sub
 
     <Fact>
