@@ -390,4 +390,48 @@ Partial Public Class frmClientsV2
         ListingsConnection = Nothing
     End Sub
 
+#Region " Listings Grid Management "
+    Private Sub EditListing()
+        If gridListings.SelectedItems.Count = 0 Then Exit Sub
+        If gridListings.SelectedItems(0).RowType <> Janus.Windows.GridEX.RowType.Record Then Exit Sub
+
+        Dim frm As New frmListing(Enumerations.DialogMode.EditRecord, ObjectID, gridListings.SelectedItems(0).GetRow().Cells("ID").Text)
+        If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then RefreshListings()
+    End Sub
+
+    Private Sub AddNewListing()
+        If Not SavedBeforeAdding("Listings") Then Exit Sub
+
+        Dim frm As New frmListing(Enumerations.DialogMode.NewRecord, ObjectID)
+        If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then RefreshListings()
+    End Sub
+
+    Private Sub DeleteListing()
+        If DeleteSelectedRows(gridListings, New Client_HomeInfo(frmMain.objCulture)) Then RefreshListings()
+    End Sub
+
+    ' This client's listings and the main window's listing tabs show a changed listing.
+    Private Sub RefreshListings()
+        RefreshListingsGrid()
+        frmMain.RefreshTab("Listed")
+        frmMain.RefreshTab("Sold")
+    End Sub
+
+    Private Sub btnNewListing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewListing.Click
+        AddNewListing()
+    End Sub
+
+    Private Sub btnEditListing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditListing.Click
+        EditListing()
+    End Sub
+
+    Private Sub btnDeleteListing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteListing.Click
+        DeleteListing()
+    End Sub
+
+    Private Sub gridListings_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles gridListings.RowDoubleClick
+        EditListing()
+    End Sub
+#End Region
+
 End Class

@@ -167,17 +167,7 @@ Partial Public Class frmClientsV2
     End Sub
 
     Private Sub AddNewNote()
-        If Mode = Enumerations.DialogMode.NewRecord Then
-            If ObjectID = "" Then
-                If MessageBox.Show("This Client record must be saved before adding Comments to it.  Do you want to save this Client now?", "Save Client", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) <> Windows.Forms.DialogResult.Yes Then
-                    Exit Sub
-                End If
-                If Save() = False Then
-                    Exit Sub
-                End If
-            End If
-        End If
-        Mode = Enumerations.DialogMode.EditRecord
+        If Not SavedBeforeAdding("Comments") Then Exit Sub
 
         Dim objEntityNote As New frmClientNote(Enumerations.DialogMode.NewRecord, ObjectID, Nothing)
 
@@ -186,23 +176,48 @@ Partial Public Class frmClientsV2
         End If
     End Sub
 
-    Private Sub DeleteNote()
+    ''' <summary>
+    ''' A new client is saved, if the user agrees, before records of it (argWhat) are added; False
+    ''' when it stays unsaved.
+    ''' </summary>
+    Private Function SavedBeforeAdding(ByVal argWhat As String) As Boolean
+        If Mode = Enumerations.DialogMode.NewRecord Then
+            If ObjectID = "" Then
+                If MessageBox.Show("This Client record must be saved before adding " & argWhat & " to it.  Do you want to save this Client now?", "Save Client", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) <> Windows.Forms.DialogResult.Yes Then
+                    Return False
+                End If
+                If Save() = False Then
+                    Return False
+                End If
+            End If
+        End If
+        Mode = Enumerations.DialogMode.EditRecord
+        Return True
+    End Function
 
-        If gridNotes.SelectedItems.Count = 0 Then Exit Sub
-        If gridNotes.SelectedItems.Count > 1 Then
-            If MessageBox.Show("Really delete these " & gridNotes.SelectedItems.Count & " records?", "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
+    Private Sub DeleteNote()
+        If DeleteSelectedRows(gridNotes, New ClientComment(frmMain.objCulture)) Then RefreshNotesGrid()
+    End Sub
+
+    ''' <summary>
+    ''' After asking, deletes the grid's selected records (their ID in the first column) through the
+    ''' business object; False when nothing was deleted.
+    ''' </summary>
+    Private Function DeleteSelectedRows(ByVal argGrid As Janus.Windows.GridEX.GridEX, ByVal argRecord As BusinessObject) As Boolean
+
+        If argGrid.SelectedItems.Count = 0 Then Return False
+        If argGrid.SelectedItems.Count > 1 Then
+            If MessageBox.Show("Really delete these " & argGrid.SelectedItems.Count & " records?", "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Return False
         Else
-            If MessageBox.Show("Really delete this record?", "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
+            If MessageBox.Show("Really delete this record?", "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Return False
         End If
 
-        Dim objEntityNote As New ClientComment(frmMain.objCulture)
-        For intCount As Integer = 0 To gridNotes.SelectedItems.Count - 1
-            objEntityNote.ObjectID = gridNotes.SelectedItems(intCount).GetRow().Cells(0).Text
-            objEntityNote.Delete()
+        For intCount As Integer = 0 To argGrid.SelectedItems.Count - 1
+            argRecord.ObjectID = argGrid.SelectedItems(intCount).GetRow().Cells(0).Text
+            argRecord.Delete()
         Next
-
-        RefreshNotesGrid()
-    End Sub
+        Return True
+    End Function
 
     Private Sub btnAddNote_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddNote.Click
         AddNewNote()

@@ -7,8 +7,9 @@ Imports Janus.Windows.GridEX
 ''' tabListed, tabSold, tabPurchased, tabContactHistory, tabCustomFields): a grid of the tab's rows
 ''' that keeps the user's grouping, sort, column widths and filter over a refresh, shows the record
 ''' count, prints and exports through the tab base; Open/Edit or a double-click opens the client
-''' window on the row's client, New opens it for a new client, Delete deletes the selected rows'
-''' records through the tab's business object. In split mode (Culture.ClientTabShowSplitter) a pane
+''' window on the row's client, New opens it for a new client (on a tab of listings, CUSTOMER_HOME
+''' rows, both open the listing window instead), Delete deletes the selected rows' records through
+''' the tab's business object. In split mode (Culture.ClientTabShowSplitter) a pane
 ''' under the grid shows the selected row's PreviewText.
 ''' </summary>
 Public MustInherit Class tabClientList
@@ -114,7 +115,12 @@ Public MustInherit Class tabClientList
 
     Public Overrides Sub EditTab()
         Dim colIDs As List(Of String) = SelectedValues(m_strClientColumn)
-        If colIDs.Count > 0 Then OpenClient(colIDs(0))
+        If colIDs.Count = 0 Then Exit Sub
+        If ListsListings() Then
+            OpenListing(colIDs(0), SelectedValues("ID")(0))
+        Else
+            OpenClient(colIDs(0))
+        End If
     End Sub
 
     Public Overrides Sub NewTab()
@@ -122,7 +128,27 @@ Public MustInherit Class tabClientList
     End Sub
 
     Public Overrides Sub NewRecord()
-        OpenClient(Nothing)
+        If ListsListings() Then
+            OpenListing("", Nothing)
+        Else
+            OpenClient(Nothing)
+        End If
+    End Sub
+
+    ''' <summary>A tab whose rows are listings (CUSTOMER_HOME rows) has Client_HomeInfo as its business object.</summary>
+    Private Function ListsListings() As Boolean
+        Return TypeOf RecordObject() Is Client_HomeInfo
+    End Function
+
+    ''' <summary>
+    ''' Opens the listing window on a client's listing, or for a new listing when listingID is Nothing
+    ''' (with no client, the window asks for one), and reloads the tab when it closes with OK.
+    ''' </summary>
+    Private Sub OpenListing(ByVal clientID As String, ByVal listingID As String)
+        Dim enmMode As Enumerations.DialogMode = Enumerations.DialogMode.EditRecord
+        If listingID Is Nothing Then enmMode = Enumerations.DialogMode.NewRecord
+        Dim frmListing As New frmListing(enmMode, clientID, listingID)
+        If frmListing.ShowDialog() = DialogResult.OK Then RefreshGrid()
     End Sub
 
     ''' <summary>

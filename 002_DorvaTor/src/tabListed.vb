@@ -2,7 +2,7 @@
 ''' The Listed tab: the listings (CUSTOMER_HOME) currently listed, or, built with expired = True, the
 ''' listed ones whose listing has expired (frmMain gives that one the "Expired Listings" key). A
 ''' client ID limits the list to that client's listings; a title replaces the printed "Listed".
-''' Edit opens the listing's client; Delete deletes listings. In split mode the pane under the grid
+''' Edit opens the listing, New a new one; Delete deletes listings. In split mode the pane under the grid
 ''' shows the selected listing's notes.
 ''' </summary>
 Public Class tabListed

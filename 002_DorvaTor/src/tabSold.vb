@@ -1,5 +1,5 @@
 ''' <summary>
-''' The Sold tab: the sold listings (CUSTOMER_HOME.CurrentlySold). Edit opens the listing's client;
+''' The Sold tab: the sold listings (CUSTOMER_HOME.CurrentlySold). Edit opens the listing, New a new one;
 ''' Delete deletes listings. In split mode the pane under the grid shows the selected listing's notes.
 ''' </summary>
 Public Class tabSold

@@ -88,12 +88,12 @@ Public Class ClientTabsTests
     End Sub
 
     <Fact>
-    Public Sub EditOpensTheClientWindowOnTheListingsClientAndItsOkReloadsTheTab()
+    Public Sub EditOnTheClientsTabOpensTheClientWindowAndItsOkReloadsTheTab()
         ' The client window reads the dates and lists of a client it saved.
         Run(TwoClients(), "UPDATE CUSTOMER SET DateOfBirth = CDATE(""1970-01-01""), CreateDate = Now(), LastUpdatedDate = Now(), Salary = 0, " &
             "TypeID = (SELECT MIN(ID) FROM CUSTOMERTYPE), CountryID = (SELECT MIN(ID) FROM COUNTRY), PayFrequencyID = (SELECT MIN(ID) FROM PAYFREQ) WHERE ID = ""c2""",
             "INSERT INTO CUSTOMER_HOME (ID, CustomerID, Address, CurrentlySold) VALUES (""h3"", ""c2"", ""3 Sold Rd"", True)")
-        Using sold As New DorvaTor.tabSold(False), form As Form = Host(sold)
+        Using sold As New DorvaTor.tabClients(False), form As Form = Host(sold)
             Grid(sold).Row = 0
             Dim shownName As String = Nothing
             Using timer As New Timer() With {.Interval = 200}
@@ -109,7 +109,27 @@ Public Class ClientTabsTests
                 DatabaseTests.AnsweringMessageBoxes(Sub() sold.EditTab(), "OK")
             End Using
             Assert.Equal("Kerr", shownName)
-            Assert.Equal(New String() {"Kerr-Hall, Bob"}, Shown(sold, "Client"))
+            Assert.Equal(New String() {"Kerr-Hall", "Lee"}, Shown(sold, "Last Name"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditOnTheListedTabOpensTheListingWindowOnTheListingAndItsOkReloadsTheTab()
+        ' The listing window saves the lookups of a listing it saved.
+        Run(TwoClients(), "INSERT INTO CUSTOMER_HOME (ID, CustomerID, Address, MLSNumbers, CurrentlyListed, PropertyTypeID, HomeStyleID, HeatTypeID, ACTypeID, " &
+            "BasementTypeID, ParkingTypeID, LegalRelationshipID) VALUES (""h1"", ""c1"", ""1 Open Rd"", ""MLS 1"", True, (SELECT MIN(ID) FROM PROPERTYTYPE), " &
+            "(SELECT MIN(ID) FROM HOMESTYLE), (SELECT MIN(ID) FROM HEATTYPE), (SELECT MIN(ID) FROM AIRCONDTYPE), (SELECT MIN(ID) FROM BASEMENTTYPE), " &
+            "(SELECT MIN(ID) FROM PARKINGTYPE), (SELECT MIN(ID) FROM LEGALRELATIONSHIP))")
+        Using listed As New DorvaTor.tabListed(False, "", "", False), form As Form = Host(listed)
+            Grid(listed).Row = 0
+            Dim shownMLS As String = Nothing
+            ClientWindowTests.AnsweringWindow(Of DorvaTor.frmListing)(Sub(f)
+                                                                          shownMLS = f.Controls.Find("txtMLSNumHome", True)(0).Text
+                                                                          f.Controls.Find("txtAddress1", True)(0).Text = "1 New Rd"
+                                                                          CType(f.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                                                                      End Sub, Sub() listed.EditTab())
+            Assert.Equal("MLS 1", shownMLS)
+            Assert.Equal(New String() {"1 New Rd"}, Shown(listed, "Address"))
         End Using
     End Sub
 

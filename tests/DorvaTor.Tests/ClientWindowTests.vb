@@ -46,7 +46,7 @@ Public Class ClientWindowTests
     End Function
 
     'Runs the job while a timer answers the first window of type T that it opens.
-    Private Shared Sub AnsweringWindow(Of T As Form)(ByVal answer As Action(Of T), ByVal job As Action)
+    Friend Shared Sub AnsweringWindow(Of T As Form)(ByVal answer As Action(Of T), ByVal job As Action)
         Using objTimer As New Timer() With {.Interval = 100}
             AddHandler objTimer.Tick, Sub()
                                           Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
@@ -135,6 +135,26 @@ Public Class ClientWindowTests
             Dim lstRows As List(Of Object) = Column(frm, "gridCommissionPurchase", "Description")
             Assert.Equal(50.0, Column(frm, "gridCommissionPurchase", "Amount")(lstRows.IndexOf("Less Fees")))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewListingOfANewClientSavesTheClientFirstAndItsOkListsTheListing()
+        Dim strConn As String = BaseDialogTests.MainWindowDatabase()
+        Using frm As DorvaTor.frmClientsV2 = ClientWindow(DorvaTor.Enumerations.DialogMode.NewRecord, Nothing)
+            frm.Show()
+            Find(Of TextBox)(frm, "txtFirstName").Text = "Sam"
+            Find(Of TextBox)(frm, "txtLastName").Text = "Seller"
+            Dim tabListings As TabPage = Find(Of TabPage)(frm, "tabListings")
+            CType(tabListings.Parent, TabControl).SelectedTab = tabListings
+            AnsweringWindow(Of DorvaTor.frmListing)(Sub(frmListing)
+                                                        Find(Of TextBox)(frmListing, "txtMLSNumHome").Text = "MLS 77"
+                                                        Find(Of Button)(frmListing, "btnOK").PerformClick()
+                                                    End Sub,
+                                                    Sub() DatabaseTests.AnsweringMessageBoxes(Sub() Find(Of Button)(frm, "btnNewListing").PerformClick(), "Yes"))
+            Assert.Equal(New Object() {"MLS 77"}, Column(frm, "gridListings", "MLS #"))
+        End Using
+        Dim strID As String = DorvaTor.Culture.GetTextField("CUSTOMER", "ID", "LastName = ""Seller""", strConn, "", "")
+        Assert.Equal(strID, DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "CustomerID", "MLSNumbers = ""MLS 77""", strConn, "", ""))
     End Sub
 
 End Class
