@@ -28,6 +28,8 @@ Public Class DesignerResourcesTests
         If t Is GetType(String) Then Return If(p.Name.Contains("Connection"), objCulture.DatabaseConnString, "")
         If t Is GetType(DorvaTor.Enumerations.DialogMode) Then Return DorvaTor.Enumerations.DialogMode.NewRecord
         If t.IsValueType Then Return Activator.CreateInstance(t)
+        'tabFormEditor shows the contract editor it is handed, as the main window hands it one.
+        If t Is GetType(FormsContracts.IContract) Then Return New FormsContracts.CondoSchedule(objCulture.DatabaseConnString)
         If t.IsAbstract OrElse t.IsInterface Then Return Nothing
         Return Create(t, objCulture)
     End Function
