@@ -208,7 +208,6 @@ Partial Class tabSchedule
         '
         'statusBar
         '
-        Me.statusBar.BackColor = System.Drawing.Color.Transparent
         Me.statusBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.statusText, Me.toolExport})
         Me.statusBar.Location = New System.Drawing.Point(0, 457)
         Me.statusBar.Name = "statusBar"
