@@ -3,33 +3,16 @@
 ''' link dialog; Delete removes the selected links (the files stay).
 ''' </summary>
 Public Class tabDocuments
-    Inherits tabTabBase
+    Inherits tabRecordList
 
     Private ReadOnly mstrClientID As String
 
-    Public Overrides ReadOnly Property TabPage() As Janus.Windows.UI.Tab.UITabPage
-        Get
-            Return tabMain
-        End Get
-    End Property
-
+    ''' <summary>
+    ''' A client's list adds the client's name to the page key, so that it gets a page of its own.
+    ''' </summary>
     Public Sub New(ByVal clientID As String)
-        InitializeComponent()
+        MyBase.New(If(String.IsNullOrEmpty(clientID), "Documents", "Documents - " & ClientName(clientID)))
         mstrClientID = If(clientID, "")
-        If mstrClientID <> "" Then
-            tabMain.Key = "Documents - " & ClientName(mstrClientID)
-            tabMain.Text = tabMain.Key
-            tabMain.Tag = tabMain.Key
-            lblTitle.Text = tabMain.Key
-        End If
-
-        Header.CenterText = lblTitle.Text
-        Header.LeftText = Format(Now, "MMMM-dd-yyyy hh:mm:ss tt")
-        Footer.CenterText = Application.ProductName
-
-        tabMain.ContextMenuStrip = tabRightClick
-        gridDocuments.ContextMenuStrip = rightClick
-
         RefreshGrid(True)
     End Sub
 
@@ -43,21 +26,13 @@ Public Class tabDocuments
                                "FROM (DOCLINK LEFT JOIN DOCTYPE ON DOCLINK.DocTypeID = DOCTYPE.ID) LEFT JOIN CUSTOMER ON DOCLINK.ClientID = CUSTOMER.ID "
         If mstrClientID = "" Then
             ListSQL = strSQL & "ORDER BY DOCLINK.FileName;"
-            FillGrid(gridDocuments, ListSQL, "Document")
+            FillGrid(gridRecords, ListSQL, "Document")
         Else
             ' The export takes SQL alone, with no place for the client's ID.
             ListSQL = ""
-            FillGrid(gridDocuments, strSQL & "WHERE DOCLINK.ClientID = ? ORDER BY DOCLINK.FileName;", "Document", mstrClientID)
+            FillGrid(gridRecords, strSQL & "WHERE DOCLINK.ClientID = ? ORDER BY DOCLINK.FileName;", "Document", mstrClientID)
         End If
     End Sub
-
-    Public Overrides Sub RefreshTab()
-        RefreshGrid()
-    End Sub
-
-    Public Overrides Function DoRightClick() As Boolean
-        Return SelectedIDs(gridDocuments).Count > 0
-    End Function
 
     Public Overrides Sub NewRecord()
         Dim frm As New frmDocuments(Me, Enumerations.DialogMode.NewRecord)
@@ -65,73 +40,25 @@ Public Class tabDocuments
         RefreshGrid()
     End Sub
 
-    Public Overrides Sub NewTab()
-        NewRecord()
-    End Sub
-
     ''' <summary>
     ''' The dialog refreshes this tab itself when it saves an edit.
     ''' </summary>
     Public Overrides Sub EditTab()
-        Dim colIDs As List(Of String) = SelectedIDs(gridDocuments)
+        Dim colIDs As List(Of String) = SelectedIDs(gridRecords)
         If colIDs.Count = 0 Then Exit Sub
         Dim frm As New frmDocuments(Me, Enumerations.DialogMode.EditRecord, colIDs(0))
         frm.ShowDialog()
     End Sub
 
     Public Overrides Sub DeleteTab()
-        Dim colIDs As List(Of String) = SelectedIDs(gridDocuments)
-        If colIDs.Count = 0 Then Exit Sub
-        If MessageBox.Show("Really delete the " & colIDs.Count & " selected document link(s)? The files themselves are kept.", "Confirm Delete", _
-                           MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
-            Exit Sub
-        End If
+        Dim colIDs As List(Of String) = SelectedIDs(gridRecords)
+        If colIDs.Count = 0 OrElse Not ConfirmDelete(colIDs.Count & " selected document link(s)? The files themselves are kept") Then Exit Sub
         Dim objLink As New DocumentLink(frmMain.objCulture)
         For Each strID As String In colIDs
             objLink.ObjectID = strID
             objLink.Delete()
         Next
         RefreshGrid()
-    End Sub
-
-    Public Overrides Sub PrintTab()
-        PrintTabBase(lblTitle.Text, gridDocuments, Header, Footer)
-    End Sub
-
-    Public Overrides Sub ExportTab()
-        ExportToExcel()
-    End Sub
-
-    Public Overrides Sub SelectAllRecords()
-        SelectAll(gridDocuments)
-    End Sub
-
-    Private Sub gridDocuments_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles gridDocuments.RowDoubleClick
-        EditTab()
-    End Sub
-
-    Private Sub toolNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolNew.Click
-        NewRecord()
-    End Sub
-
-    Private Sub toolEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolEdit.Click
-        EditTab()
-    End Sub
-
-    Private Sub toolDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolDelete.Click
-        DeleteTab()
-    End Sub
-
-    Private Sub toolRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolRefresh.Click
-        RefreshTab()
-    End Sub
-
-    Private Sub toolPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolPrint.Click
-        PrintTab()
-    End Sub
-
-    Private Sub toolExportToExcel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolExportToExcel.Click
-        ExportTab()
     End Sub
 
 End Class

@@ -8,17 +8,11 @@ Imports Janus.Windows.Schedule
 ''' is the task's ID); Mark Complete moves it to the Completed Tasks list.
 ''' </summary>
 Public Class tabTasks
-    Inherits tabTabBase
+    Inherits tabRecordList
 
     Private ReadOnly mTaskGroup As Enumerations.TaskTypeGroups
     Private ReadOnly mstrClientID As String
     Private ReadOnly mblnCompleted As Boolean
-
-    Public Overrides ReadOnly Property TabPage() As Janus.Windows.UI.Tab.UITabPage
-        Get
-            Return tabMain
-        End Get
-    End Property
 
     Public Sub New(ByVal TaskGroup As Enumerations.TaskTypeGroups, ByVal clientID As String)
         Me.New(TaskGroup, clientID, False)
@@ -29,11 +23,17 @@ Public Class tabTasks
     ''' the client's name, so that it gets a page of its own.
     ''' </summary>
     Protected Sub New(ByVal TaskGroup As Enumerations.TaskTypeGroups, ByVal clientID As String, ByVal Completed As Boolean)
+        MyBase.New(Caption(TaskGroup, clientID, Completed))
         InitializeComponent()
         mTaskGroup = TaskGroup
         mstrClientID = If(clientID, "")
         mblnCompleted = Completed
+        toolNew.Visible = Not Completed
+        toolComplete.Visible = Not Completed
+        RefreshGrid(True)
+    End Sub
 
+    Private Shared Function Caption(ByVal TaskGroup As Enumerations.TaskTypeGroups, ByVal clientID As String, ByVal Completed As Boolean) As String
         Dim strCaption As String = "Completed Tasks"
         If Not Completed Then
             Select Case TaskGroup
@@ -49,24 +49,9 @@ Public Class tabTasks
                     strCaption = "Task List"
             End Select
         End If
-        If mstrClientID <> "" Then strCaption &= " - " & ClientName(mstrClientID)
-        tabMain.Key = strCaption
-        tabMain.Tag = strCaption
-        tabMain.Text = strCaption
-        tabMain.ToolTipText = strCaption
-        lblTitle.Text = strCaption.Replace("&&", "&")
-        toolNew.Visible = Not Completed
-        toolComplete.Visible = Not Completed
-
-        Header.CenterText = lblTitle.Text
-        Header.LeftText = Format(Now, "MMMM-dd-yyyy hh:mm:ss tt")
-        Footer.CenterText = Application.ProductName
-
-        tabMain.ContextMenuStrip = tabRightClick
-        gridTasks.ContextMenuStrip = rightClick
-
-        RefreshGrid(True)
-    End Sub
+        If Not String.IsNullOrEmpty(clientID) Then strCaption &= " - " & ClientName(clientID)
+        Return strCaption
+    End Function
 
     Public Overrides Sub RefreshGrid(Optional ByVal argResetColumns As Boolean = False)
         Dim sbSQL As New StringBuilder
@@ -83,21 +68,13 @@ Public Class tabTasks
 
         If mstrClientID = "" Then
             ListSQL = sbSQL.ToString()
-            FillGrid(gridTasks, sbSQL.ToString(), "Task")
+            FillGrid(gridRecords, sbSQL.ToString(), "Task")
         Else
             ' The export takes SQL alone, with no place for the client's ID.
             ListSQL = ""
-            FillGrid(gridTasks, sbSQL.ToString(), "Task", mstrClientID)
+            FillGrid(gridRecords, sbSQL.ToString(), "Task", mstrClientID)
         End If
     End Sub
-
-    Public Overrides Sub RefreshTab()
-        RefreshGrid()
-    End Sub
-
-    Public Overrides Function DoRightClick() As Boolean
-        Return SelectedIDs(gridTasks).Count > 0
-    End Function
 
 #Region "New, edit, complete, delete"
 
@@ -118,16 +95,12 @@ Public Class tabTasks
         RefreshTaskLists()
     End Sub
 
-    Public Overrides Sub NewTab()
-        NewRecord()
-    End Sub
-
     ''' <summary>
     ''' Opens the appointment form on the task's calendar entry. A task that has none (made by
     ''' RealRemind, say) gets one at its due date, carrying its name, client and category.
     ''' </summary>
     Public Overrides Sub EditTab()
-        Dim colIDs As List(Of String) = SelectedIDs(gridTasks)
+        Dim colIDs As List(Of String) = SelectedIDs(gridRecords)
         If colIDs.Count = 0 Then Exit Sub
         Dim strID As String = colIDs(0)
 
@@ -160,7 +133,7 @@ Public Class tabTasks
     ''' them from the open lists to Completed Tasks.
     ''' </summary>
     Public Sub CompleteTasks()
-        Dim colIDs As List(Of String) = SelectedIDs(gridTasks)
+        Dim colIDs As List(Of String) = SelectedIDs(gridRecords)
         If colIDs.Count = 0 Then Exit Sub
         For Each strID As String In colIDs
             ExecuteCommand("UPDATE TASK SET Complete = True, LastUpdatedDate = ? WHERE ID = ?", Now, strID)
@@ -173,12 +146,8 @@ Public Class tabTasks
     ''' Deletes the selected tasks with their reminders and calendar entries.
     ''' </summary>
     Public Overrides Sub DeleteTab()
-        Dim colIDs As List(Of String) = SelectedIDs(gridTasks)
-        If colIDs.Count = 0 Then Exit Sub
-        If MessageBox.Show("Really delete the " & colIDs.Count & " selected task(s), with their reminders and calendar entries?", _
-                           "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
-            Exit Sub
-        End If
+        Dim colIDs As List(Of String) = SelectedIDs(gridRecords)
+        If colIDs.Count = 0 OrElse Not ConfirmDelete(colIDs.Count & " selected task(s), with their reminders and calendar entries") Then Exit Sub
 
         Dim objSchedule As Janus.Windows.Schedule.Schedule = LoadSchedule()
         For Each strID As String In colIDs
@@ -194,18 +163,6 @@ Public Class tabTasks
     End Sub
 
 #End Region
-
-    Public Overrides Sub PrintTab()
-        PrintTabBase(lblTitle.Text, gridTasks, Header, Footer)
-    End Sub
-
-    Public Overrides Sub ExportTab()
-        ExportToExcel()
-    End Sub
-
-    Public Overrides Sub SelectAllRecords()
-        SelectAll(gridTasks)
-    End Sub
 
     ''' <summary>
     ''' This list and every other open task list, the completed one and the dashboard.
@@ -255,36 +212,8 @@ Public Class tabTasks
         End Select
     End Function
 
-    Private Sub gridTasks_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles gridTasks.RowDoubleClick
-        EditTab()
-    End Sub
-
-    Private Sub toolNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolNew.Click
-        NewRecord()
-    End Sub
-
-    Private Sub toolEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolEdit.Click
-        EditTab()
-    End Sub
-
     Private Sub toolComplete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolComplete.Click
         CompleteTasks()
-    End Sub
-
-    Private Sub toolDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolDelete.Click
-        DeleteTab()
-    End Sub
-
-    Private Sub toolRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolRefresh.Click
-        RefreshTab()
-    End Sub
-
-    Private Sub toolPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolPrint.Click
-        PrintTab()
-    End Sub
-
-    Private Sub toolExportToExcel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolExportToExcel.Click
-        ExportTab()
     End Sub
 
 End Class

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class tabDocuments
+Partial Class tabRecordList
     Inherits DorvaTor.tabTabBase
 
     'UserControl overrides dispose to clean up the component list.
@@ -20,7 +20,7 @@ Partial Class tabDocuments
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.tabMain = New Janus.Windows.UI.Tab.UITabPage()
-        Me.gridDocuments = New Janus.Windows.GridEX.GridEX()
+        Me.gridRecords = New Janus.Windows.GridEX.GridEX()
         Me.toolstripMain = New System.Windows.Forms.ToolStrip()
         Me.toolNew = New System.Windows.Forms.ToolStripButton()
         Me.toolEdit = New System.Windows.Forms.ToolStripButton()
@@ -36,30 +36,26 @@ Partial Class tabDocuments
         '
         'tabMain
         '
-        Me.tabMain.Controls.Add(Me.gridDocuments)
+        Me.tabMain.Controls.Add(Me.gridRecords)
         Me.tabMain.Controls.Add(Me.toolstripMain)
         Me.tabMain.Controls.Add(Me.lblTitle)
         Me.tabMain.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.tabMain.Key = "Documents"
         Me.tabMain.Location = New System.Drawing.Point(27, 13)
         Me.tabMain.Name = "tabMain"
         Me.tabMain.PanelFormatStyle.BackColor = System.Drawing.Color.WhiteSmoke
         Me.tabMain.Size = New System.Drawing.Size(571, 479)
         Me.tabMain.TabIndex = 1
-        Me.tabMain.Tag = "Documents"
-        Me.tabMain.Text = "Documents"
-        Me.tabMain.ToolTipText = "Documents"
         '
-        'gridDocuments
+        'gridRecords
         '
-        Me.gridDocuments.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.[False]
-        Me.gridDocuments.AlternatingColors = True
-        Me.gridDocuments.AlternatingRowFormatStyle.BackColor = System.Drawing.Color.Gainsboro
-        Me.gridDocuments.ColumnAutoResize = True
-        Me.gridDocuments.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.gridDocuments.Name = "gridDocuments"
-        Me.gridDocuments.SelectionMode = Janus.Windows.GridEX.SelectionMode.MultipleSelection
-        Me.gridDocuments.TabIndex = 2
+        Me.gridRecords.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.[False]
+        Me.gridRecords.AlternatingColors = True
+        Me.gridRecords.AlternatingRowFormatStyle.BackColor = System.Drawing.Color.Gainsboro
+        Me.gridRecords.ColumnAutoResize = True
+        Me.gridRecords.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.gridRecords.Name = "gridRecords"
+        Me.gridRecords.SelectionMode = Janus.Windows.GridEX.SelectionMode.MultipleSelection
+        Me.gridRecords.TabIndex = 2
         '
         'toolstripMain
         '
@@ -74,21 +70,18 @@ Partial Class tabDocuments
         Me.toolNew.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.toolNew.Name = "toolNew"
         Me.toolNew.Text = "&New"
-        Me.toolNew.ToolTipText = "New document link"
         '
         'toolEdit
         '
         Me.toolEdit.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.toolEdit.Name = "toolEdit"
         Me.toolEdit.Text = "&Edit"
-        Me.toolEdit.ToolTipText = "Edit the selected document link"
         '
         'toolDelete
         '
         Me.toolDelete.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.toolDelete.Name = "toolDelete"
         Me.toolDelete.Text = "&Delete"
-        Me.toolDelete.ToolTipText = "Delete the selected document links"
         '
         'toolStripSeparator
         '
@@ -123,14 +116,13 @@ Partial Class tabDocuments
         Me.lblTitle.Name = "lblTitle"
         Me.lblTitle.Size = New System.Drawing.Size(571, 28)
         Me.lblTitle.TabIndex = 0
-        Me.lblTitle.Text = "Documents"
         Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'tabDocuments
+        'tabRecordList
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.Controls.Add(Me.tabMain)
-        Me.Name = "tabDocuments"
+        Me.Name = "tabRecordList"
         Me.tabMain.ResumeLayout(False)
         Me.tabMain.PerformLayout()
         Me.toolstripMain.ResumeLayout(False)
@@ -139,7 +131,7 @@ Partial Class tabDocuments
 
     End Sub
     Friend WithEvents tabMain As Janus.Windows.UI.Tab.UITabPage
-    Friend WithEvents gridDocuments As Janus.Windows.GridEX.GridEX
+    Friend WithEvents gridRecords As Janus.Windows.GridEX.GridEX
     Friend WithEvents toolstripMain As System.Windows.Forms.ToolStrip
     Friend WithEvents toolNew As System.Windows.Forms.ToolStripButton
     Friend WithEvents toolEdit As System.Windows.Forms.ToolStripButton
