@@ -5,66 +5,38 @@
 ''' from the program's default rates, through CommissionCalculator.
 ''' </summary>
 Public Class tabCommission
-    Inherits tabTabBase
+    Inherits tabRecordList
 
     Private mRangeType As Enumerations.CommissionTabRangeType
+    ''' <summary>The flag the main window passes (False here, True for the commission value tab); the list shows no split pane.</summary>
     Private mblnSplitMode As Boolean
-    Private mstrSortSetting As String = ""
 
     Public Sub New(ByVal rangeType As Enumerations.CommissionTabRangeType, ByVal splitMode As Boolean)
-        MyBase.New()
-        InitializeComponent()
+        MyBase.New(PageName("Commission", rangeType))
         mRangeType = rangeType
         mblnSplitMode = splitMode
-        NamePage(tabMain, "Commission", rangeType)
-        Header.CenterText = tabMain.Text
-        Footer.CenterText = "© Torsavex Software Development."
-        tabMain.ContextMenuStrip = tabRightClick
-        SingularName = "Commission"
+        toolNew.Visible = False
+        toolEdit.Visible = False
+        toolDelete.Visible = False
         RefreshGrid(True)
     End Sub
 
-    Public Overrides ReadOnly Property TabPage() As Janus.Windows.UI.Tab.UITabPage
-        Get
-            Return tabMain
-        End Get
-    End Property
-
     Public Overrides Sub RefreshGrid(Optional ByVal argResetColumns As Boolean = False)
         ListSQL = SourceSQL("Sale")
-        TabGridLists.ShowRows(Me, gridMain, CommissionRows(mRangeType, Today, "Sale", "Purchase"), SingularName, mstrSortSetting)
-        gridMain.RootTable.Columns("ClientID").Visible = False
+        FillGrid(gridRecords, CommissionRows(mRangeType, Today, "Sale", "Purchase"), "Commission")
+        gridRecords.RootTable.Columns("ClientID").Visible = False
     End Sub
 
-    Public Overrides Sub RefreshTab()
-        RefreshGrid()
-    End Sub
-
-    Public Overrides Sub PrintTab()
-        PrintTabBase(TabPage.Text, gridMain, Header, Footer)
-    End Sub
-
-    Public Overrides Sub ExportTab()
-        ExportToExcel()
-    End Sub
-
-    Public Overrides Sub SelectAllRecords()
-        SelectAll(gridMain)
-    End Sub
-
-    ''' <summary>Keys the page as frmClientsV2 refreshes it: "Commission", "Commission This Month", "Commission YTD".</summary>
-    Friend Shared Sub NamePage(ByVal page As Janus.Windows.UI.Tab.UITabPage, ByVal name As String, ByVal rangeType As Enumerations.CommissionTabRangeType)
+    ''' <summary>The page key, as frmClientsV2 refreshes it: "Commission", "Commission This Month", "Commission YTD" (and so for "Commission Value").</summary>
+    Friend Shared Function PageName(ByVal name As String, ByVal rangeType As Enumerations.CommissionTabRangeType) As String
         Select Case rangeType
             Case Enumerations.CommissionTabRangeType.CurrentMonth
-                name &= " This Month"
+                Return name & " This Month"
             Case Enumerations.CommissionTabRangeType.YTD
-                name &= " YTD"
+                Return name & " YTD"
         End Select
-        page.Key = name
-        page.Tag = name
-        page.Text = name
-        page.ToolTipText = name
-    End Sub
+        Return name
+    End Function
 
     ''' <summary>All dates; this month's; or from 1 January to today.</summary>
     Friend Shared Function InRange(ByVal rangeType As Enumerations.CommissionTabRangeType, ByVal eventDate As Object, ByVal today As Date) As Boolean
@@ -110,7 +82,7 @@ Public Class tabCommission
         objRows.Columns.Add("Price", GetType(Decimal))
         objRows.Columns.Add("Commission", GetType(Decimal))
         For Each strKind As String In kinds
-            For Each objRow As DataRow In TabGridLists.ReadTable(SourceSQL(strKind)).Rows
+            For Each objRow As DataRow In QueryTable(SourceSQL(strKind)).Rows
                 If Not InRange(rangeType, objRow("EventDate"), today) Then Continue For
                 Dim dblPrice As Double = Val(DataAccess.DBNz(objRow("Price")))
                 objRows.Rows.Add(objRow("ID"), objRow("ClientID"), objRow("Client"), objRow("Address"), objRow("City"), strKind, _

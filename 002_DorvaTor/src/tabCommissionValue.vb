@@ -4,50 +4,26 @@
 ''' tab works out a sale's.
 ''' </summary>
 Public Class tabCommissionValue
-    Inherits tabTabBase
+    Inherits tabRecordList
 
     Private mRangeType As Enumerations.CommissionTabRangeType
+    ''' <summary>The flag the main window passes (True here); the list shows no split pane.</summary>
     Private mblnSplitMode As Boolean
-    Private mstrSortSetting As String = ""
 
     Public Sub New(ByVal rangeType As Enumerations.CommissionTabRangeType, ByVal splitMode As Boolean)
-        MyBase.New()
-        InitializeComponent()
+        MyBase.New(tabCommission.PageName("Commission Value", rangeType))
         mRangeType = rangeType
         mblnSplitMode = splitMode
-        tabCommission.NamePage(tabMain, "Commission Value", rangeType)
-        Header.CenterText = tabMain.Text
-        Footer.CenterText = "© Torsavex Software Development."
-        tabMain.ContextMenuStrip = tabRightClick
-        SingularName = "Listing"
+        toolNew.Visible = False
+        toolEdit.Visible = False
+        toolDelete.Visible = False
         RefreshGrid(True)
     End Sub
 
-    Public Overrides ReadOnly Property TabPage() As Janus.Windows.UI.Tab.UITabPage
-        Get
-            Return tabMain
-        End Get
-    End Property
-
     Public Overrides Sub RefreshGrid(Optional ByVal argResetColumns As Boolean = False)
         ListSQL = tabCommission.SourceSQL("Listing")
-        TabGridLists.ShowRows(Me, gridMain, tabCommission.CommissionRows(mRangeType, Today, "Listing"), SingularName, mstrSortSetting)
-        gridMain.RootTable.Columns("ClientID").Visible = False
+        FillGrid(gridRecords, tabCommission.CommissionRows(mRangeType, Today, "Listing"), "Listing")
+        gridRecords.RootTable.Columns("ClientID").Visible = False
     End Sub
 
-    Public Overrides Sub RefreshTab()
-        RefreshGrid()
-    End Sub
-
-    Public Overrides Sub PrintTab()
-        PrintTabBase(TabPage.Text, gridMain, Header, Footer)
-    End Sub
-
-    Public Overrides Sub ExportTab()
-        ExportToExcel()
-    End Sub
-
-    Public Overrides Sub SelectAllRecords()
-        SelectAll(gridMain)
-    End Sub
 End Class

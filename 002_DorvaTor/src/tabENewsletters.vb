@@ -3,34 +3,17 @@
 ''' newsletter mode, which refreshes this tab after it saves.
 ''' </summary>
 Public Class tabENewsletters
-    Inherits tabTabBase
-
-    Private mstrSortSetting As String = ""
+    Inherits tabRecordList
 
     Public Sub New()
-        MyBase.New()
-        InitializeComponent()
-        Header.CenterText = "Newsletters"
-        Footer.CenterText = "© Torsavex Software Development."
-        tabMain.ContextMenuStrip = tabRightClick
-        SingularName = "Newsletter"
+        MyBase.New("Newsletters")
         RefreshGrid(True)
     End Sub
-
-    Public Overrides ReadOnly Property TabPage() As Janus.Windows.UI.Tab.UITabPage
-        Get
-            Return tabMain
-        End Get
-    End Property
 
     Public Overrides Sub RefreshGrid(Optional ByVal argResetColumns As Boolean = False)
         ListSQL = "SELECT ID, TemplateName AS [Name], Subject, TemplateDescr AS [Description], UseHTML AS [HTML] " & _
                   "FROM NEWSLETTERS ORDER BY TemplateName"
-        TabGridLists.ShowRows(Me, gridMain, TabGridLists.ReadTable(ListSQL), SingularName, mstrSortSetting)
-    End Sub
-
-    Public Overrides Sub RefreshTab()
-        RefreshGrid()
+        FillGrid(gridRecords, ListSQL, "Newsletter")
     End Sub
 
     Public Overrides Sub NewRecord()
@@ -38,14 +21,11 @@ Public Class tabENewsletters
         frm.ShowDialog()
     End Sub
 
-    Public Overrides Sub NewTab()
-        NewRecord()
-    End Sub
-
+    ''' <summary>The first selected newsletter, read from its row, in the editor.</summary>
     Public Overrides Sub EditTab()
-        Dim colIDs As List(Of String) = TabGridLists.SelectedIDs(gridMain)
+        Dim colIDs As List(Of String) = SelectedIDs(gridRecords)
         If colIDs.Count = 0 Then Exit Sub
-        Dim objRow As DataRow = TabGridLists.ReadTable("SELECT * FROM NEWSLETTERS WHERE ID = ?", colIDs(0)).Rows(0)
+        Dim objRow As DataRow = QueryTable("SELECT * FROM NEWSLETTERS WHERE ID = ?", colIDs(0)).Rows(0)
         Dim objNewsletter As New NewsletterTemplate(frmMain.objCulture)
         objNewsletter.ObjectID = colIDs(0)
         objNewsletter.Name = DataAccess.DBNz(objRow("TemplateName"))
@@ -59,30 +39,14 @@ Public Class tabENewsletters
     End Sub
 
     Public Overrides Sub DeleteTab()
-        If TabGridLists.DeleteSelected(gridMain, Function() New NewsletterTemplate(frmMain.objCulture)) Then RefreshGrid()
+        Dim colIDs As List(Of String) = SelectedIDs(gridRecords)
+        If colIDs.Count = 0 OrElse Not ConfirmDelete(colIDs.Count & " selected newsletter(s)") Then Exit Sub
+        Dim objNewsletter As New NewsletterTemplate(frmMain.objCulture)
+        For Each strID As String In colIDs
+            objNewsletter.ObjectID = strID
+            objNewsletter.Delete()
+        Next
+        RefreshGrid()
     End Sub
 
-    Public Overrides Sub PrintTab()
-        PrintTabBase(TabPage.Text, gridMain, Header, Footer)
-    End Sub
-
-    Public Overrides Sub ExportTab()
-        ExportToExcel()
-    End Sub
-
-    Public Overrides Sub SelectAllRecords()
-        SelectAll(gridMain)
-    End Sub
-
-    Private Sub gridMain_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles gridMain.RowDoubleClick
-        EditTab()
-    End Sub
-
-    Private Sub toolNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolNew.Click
-        NewRecord()
-    End Sub
-
-    Private Sub toolEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolEdit.Click
-        EditTab()
-    End Sub
 End Class

@@ -1,100 +1,40 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class tabMailingLabels
-    Inherits DorvaTor.tabTabBase
+    Inherits DorvaTor.tabRecordList
 
-    'Form overrides dispose to clean up the component list.
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        If disposing AndAlso components IsNot Nothing Then
-            components.Dispose()
-        End If
-        MyBase.Dispose(disposing)
-    End Sub
-
-    'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
-
-    Friend WithEvents tabMain As Janus.Windows.UI.Tab.UITabPage
-    Friend WithEvents gridMain As Janus.Windows.GridEX.GridEX
-    Friend WithEvents toolstripMain As System.Windows.Forms.ToolStrip
-    Friend WithEvents toolNew As System.Windows.Forms.ToolStripButton
-    Friend WithEvents toolEdit As System.Windows.Forms.ToolStripButton
-    Friend WithEvents toolPrintLabels As System.Windows.Forms.ToolStripButton
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.tabMain = New Janus.Windows.UI.Tab.UITabPage
-        Me.gridMain = New Janus.Windows.GridEX.GridEX
-        Me.toolstripMain = New System.Windows.Forms.ToolStrip
-        Me.toolNew = New System.Windows.Forms.ToolStripButton
-        Me.toolEdit = New System.Windows.Forms.ToolStripButton
-        Me.toolPrintLabels = New System.Windows.Forms.ToolStripButton
-        Me.tabMain.SuspendLayout()
-        CType(Me.gridMain, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.toolPrintLabels = New System.Windows.Forms.ToolStripButton()
+        Me.LabelDocument = New System.Drawing.Printing.PrintDocument()
+        Me.toolstripMain.SuspendLayout()
         Me.SuspendLayout()
-        '
-        'tabMain
-        '
-        Me.tabMain.Controls.Add(Me.gridMain)
-        Me.tabMain.Controls.Add(Me.toolstripMain)
-        Me.tabMain.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.tabMain.Key = "Mailing Labels"
-        Me.tabMain.Location = New System.Drawing.Point(27, 13)
-        Me.tabMain.Name = "tabMain"
-        Me.tabMain.PanelFormatStyle.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.tabMain.Size = New System.Drawing.Size(571, 479)
-        Me.tabMain.TabIndex = 1
-        Me.tabMain.Tag = "Mailing Labels"
-        Me.tabMain.Text = "Mailing Labels"
-        Me.tabMain.ToolTipText = "Mailing Labels"
-        '
-        'gridMain
-        '
-        Me.gridMain.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.[False]
-        Me.gridMain.ContextMenuStrip = Me.rightClick
-        Me.gridMain.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.gridMain.GroupByBoxVisible = True
-        Me.gridMain.Name = "gridMain"
-        Me.gridMain.SelectionMode = Janus.Windows.GridEX.SelectionMode.MultipleSelection
-        Me.gridMain.TabIndex = 0
         '
         'toolstripMain
         '
-        Me.toolstripMain.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.toolstripMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolNew, Me.toolEdit, Me.toolPrintLabels})
-        Me.toolstripMain.Name = "toolstripMain"
-        Me.toolstripMain.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
-        Me.toolstripMain.TabIndex = 1
-        '
-        'toolNew
-        '
-        Me.toolNew.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.toolNew.Name = "toolNew"
-        Me.toolNew.Text = "&New Label"
-        '
-        'toolEdit
-        '
-        Me.toolEdit.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.toolEdit.Name = "toolEdit"
-        Me.toolEdit.Text = "&Edit"
+        Me.toolstripMain.Items.Insert(3, Me.toolPrintLabels)
         '
         'toolPrintLabels
         '
         Me.toolPrintLabels.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.toolPrintLabels.Name = "toolPrintLabels"
-        Me.toolPrintLabels.Text = "Print &Labels..."
+        Me.toolPrintLabels.Text = "Print &Labels"
+        Me.toolPrintLabels.ToolTipText = "Print the selected label for every client"
+        '
+        'LabelDocument
+        '
+        Me.LabelDocument.DocumentName = "Mailing Labels"
         '
         'tabMailingLabels
         '
-        Me.Controls.Add(Me.tabMain)
         Me.Name = "tabMailingLabels"
-        Me.Size = New System.Drawing.Size(571, 479)
-        Me.tabMain.ResumeLayout(False)
-        Me.tabMain.PerformLayout()
-        CType(Me.gridMain, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.toolstripMain.ResumeLayout(False)
+        Me.toolstripMain.PerformLayout()
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents toolPrintLabels As System.Windows.Forms.ToolStripButton
+    Friend WithEvents LabelDocument As System.Drawing.Printing.PrintDocument
 End Class

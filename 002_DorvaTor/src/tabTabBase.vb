@@ -617,6 +617,13 @@ Public Class tabTabBase
   ''' remembered before the refresh and put back after it.
   ''' </summary>
   Protected Sub FillGrid(ByVal grid As GridEX, ByVal argSQL As String, ByVal argSingularDescriptorText As String, ByVal ParamArray argValues() As Object)
+    FillGrid(grid, QueryTable(argSQL, argValues), argSingularDescriptorText)
+  End Sub
+
+  ''' <summary>
+  ''' The same with rows worked out in code (the commission tabs' rows).
+  ''' </summary>
+  Protected Sub FillGrid(ByVal grid As GridEX, ByVal argRows As DataTable, ByVal argSingularDescriptorText As String)
     Dim strSort As String = Nothing
     If grid.RootTable.Columns.Count > 0 Then
       RememberGroups(grid)
@@ -625,7 +632,7 @@ Public Class tabTabBase
     End If
 
     grid.ClearStructure()
-    grid.SetDataBinding(QueryTable(argSQL, argValues), "")
+    grid.SetDataBinding(argRows, "")
     grid.RetrieveStructure()
     grid.RootTable.Columns("ID").Visible = False
     RestoreGroups(grid)

@@ -15,7 +15,7 @@ Public Class MarketingAccountingTabsTests
     End Sub
 
     Private Shared Function Grid(ByVal tab As DorvaTor.tabTabBase) As GridEX
-        Return CType(tab.GetType().GetProperty("gridMain", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(tab), GridEX)
+        Return CType(tab.GetType().GetProperty("gridRecords", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(tab), GridEX)
     End Function
 
     Private Shared Function Column(ByVal grid As GridEX, ByVal key As String) As List(Of String)
