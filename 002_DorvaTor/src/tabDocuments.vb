@@ -18,20 +18,29 @@ Public Class tabDocuments
 
     ''' <summary>
     ''' "ID", "File Name", "Location" and "Description" are the names the main window's Files
-    ''' group reads from a document row.
+    ''' group reads from a document row dropped on it.
     ''' </summary>
+    Private Const DOCUMENTSQL As String = "SELECT DOCLINK.ID AS [ID], DOCLINK.FileName AS [File Name], DOCLINK.Description AS [Description], " & _
+                                          "DOCTYPE.DocType AS [Document Type], CUSTOMER.LastName & ', ' & CUSTOMER.FirstName AS [Client], DOCLINK.FilePath AS [Location] " & _
+                                          "FROM (DOCLINK LEFT JOIN DOCTYPE ON DOCLINK.DocTypeID = DOCTYPE.ID) LEFT JOIN CUSTOMER ON DOCLINK.ClientID = CUSTOMER.ID "
+
     Public Overrides Sub RefreshGrid(Optional ByVal argResetColumns As Boolean = False)
-        Dim strSQL As String = "SELECT DOCLINK.ID AS [ID], DOCLINK.FileName AS [File Name], DOCLINK.Description AS [Description], " & _
-                               "DOCTYPE.DocType AS [Document Type], CUSTOMER.LastName & ', ' & CUSTOMER.FirstName AS [Client], DOCLINK.FilePath AS [Location] " & _
-                               "FROM (DOCLINK LEFT JOIN DOCTYPE ON DOCLINK.DocTypeID = DOCTYPE.ID) LEFT JOIN CUSTOMER ON DOCLINK.ClientID = CUSTOMER.ID "
         If mstrClientID = "" Then
-            ListSQL = strSQL & "ORDER BY DOCLINK.FileName;"
+            ListSQL = DOCUMENTSQL & "ORDER BY DOCLINK.FileName;"
             FillGrid(gridRecords, ListSQL, "Document")
         Else
             ' The export takes SQL alone, with no place for the client's ID.
             ListSQL = ""
-            FillGrid(gridRecords, strSQL & "WHERE DOCLINK.ClientID = ? ORDER BY DOCLINK.FileName;", "Document", mstrClientID)
+            FillGrid(gridRecords, DOCUMENTSQL & "WHERE DOCLINK.ClientID = ? ORDER BY DOCLINK.FileName;", "Document", mstrClientID)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' A document row dragged onto the main window's Files group becomes a button there.
+    ''' </summary>
+    Private Sub gridRecords_RowDrag(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowDragEventArgs) Handles gridRecords.RowDrag
+        Dim objRows As DataView = QueryTable(DOCUMENTSQL & "WHERE DOCLINK.ID = ?;", e.Row.Cells("ID").Text).DefaultView
+        If objRows.Count > 0 Then gridRecords.DoDragDrop(objRows(0), DragDropEffects.Copy Or DragDropEffects.Move)
     End Sub
 
     Public Overrides Sub NewRecord()

@@ -26,6 +26,7 @@ Public Class GridEX
     Private mAlternatingColors As Boolean
 
     Public Event RowDoubleClick(ByVal sender As Object, ByVal e As RowActionEventArgs)
+    Public Event RowDrag(ByVal sender As Object, ByVal e As RowDragEventArgs)
     Public Event CellValueChanged(ByVal sender As Object, ByVal e As ColumnActionEventArgs)
     Public Event FormattingRow(ByVal sender As Object, ByVal e As RowLoadEventArgs)
     Public Event SelectionChanged(ByVal sender As Object, ByVal e As EventArgs)
@@ -737,10 +738,15 @@ Public Class GridEX
         If Not mLoading Then RaiseEvent SelectionChanged(Me, EventArgs.Empty)
     End Sub
 
-    ''' <summary>A right click selects the row under the mouse unless it is selected already; a left press on a header may start a drag to the group-by box.</summary>
+    ''' <summary>A right click selects the row under the mouse unless it is selected already; a left press on a header may start a drag to the group-by box, one on a record a drag of that row.</summary>
     Private Sub mView_CellMouseDown(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles mView.CellMouseDown
         If e.Button = MouseButtons.Right AndAlso e.RowIndex >= 0 AndAlso Not mView.Rows(e.RowIndex).Selected Then MoveTo(e.RowIndex)
         mDragColumn = Nothing
+        mDragRow = Nothing
+        If e.RowIndex >= 0 AndAlso e.RowIndex < mRows.Count AndAlso e.Button = MouseButtons.Left AndAlso mRows(e.RowIndex).RowType = RowType.Record Then
+            mDragRow = mRows(e.RowIndex)
+            mDragStart = Control.MousePosition
+        End If
         If e.RowIndex = -1 AndAlso e.ColumnIndex >= 0 AndAlso e.Button = MouseButtons.Left Then
             mDragColumn = CType(mView.Columns(e.ColumnIndex).Tag, GridEXColumn)
             mDragStart = Control.MousePosition
@@ -757,13 +763,21 @@ Public Class GridEX
     End Sub
 
     Private mDragColumn As GridEXColumn
+    Private mDragRow As GridEXRow
     Private mDragStart As Point
 
-    ''' <summary>A column header dragged onto the group-by box groups the rows by that column.</summary>
+    ''' <summary>A column header dragged onto the group-by box groups the rows by that column; a record dragged raises RowDrag, where the owner starts its own drag.</summary>
     Private Sub mView_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles mView.MouseMove
-        If mDragColumn Is Nothing OrElse e.Button <> MouseButtons.Left OrElse Not mGroupByBox.Visible Then Return
+        If e.Button <> MouseButtons.Left Then Return
         Dim p As Point = Control.MousePosition
         If Math.Abs(p.X - mDragStart.X) + Math.Abs(p.Y - mDragStart.Y) < 8 Then Return
+        If mDragRow IsNot Nothing Then
+            Dim row As GridEXRow = mDragRow
+            mDragRow = Nothing
+            RaiseEvent RowDrag(Me, New RowDragEventArgs(row))
+            Return
+        End If
+        If mDragColumn Is Nothing OrElse Not mGroupByBox.Visible Then Return
         Dim col As GridEXColumn = mDragColumn
         mDragColumn = Nothing
         mView.DoDragDrop(col.Key, DragDropEffects.Copy)

@@ -182,6 +182,16 @@ Public Class RowActionEventArgs
     Public ReadOnly Property Row() As GridEXRow
 End Class
 
+Public Class RowDragEventArgs
+    Inherits EventArgs
+
+    Friend Sub New(ByVal row As GridEXRow)
+        Me.Row = row
+    End Sub
+
+    Public ReadOnly Property Row() As GridEXRow
+End Class
+
 Public Class RowLoadEventArgs
     Inherits EventArgs
 
