@@ -182,14 +182,13 @@ Public Class RowActionEventArgs
     Public ReadOnly Property Row() As GridEXRow
 End Class
 
+''' <summary>The record row being dragged.</summary>
 Public Class RowDragEventArgs
-    Inherits EventArgs
+    Inherits RowActionEventArgs
 
     Friend Sub New(ByVal row As GridEXRow)
-        Me.Row = row
+        MyBase.New(row)
     End Sub
-
-    Public ReadOnly Property Row() As GridEXRow
 End Class
 
 Public Class RowLoadEventArgs
