@@ -125,6 +125,24 @@ Public Class TaskTabsTests
     End Sub
 
     <Fact>
+    Public Sub RefreshKeepsTheGroupingAndSortTheUserChose()
+        Dim conn = BaseDialogTests.MainWindowDatabase()
+        Run(conn, AddTask("t1", "Call the bank", CALLTO, Today, False),
+                  AddTask("t2", "Send the offer", EMAILTO, Today.AddDays(1), False))
+        Using tab As New DorvaTor.tabTasks(DorvaTor.Enumerations.TaskTypeGroups.All, "")
+            Dim tasks = Grid(tab)
+            tasks.RootTable.Groups.Add(New GridEXGroup(tasks.RootTable.Columns("Type")))
+            tasks.RootTable.SortKeys.Add(New GridEXSortKey(tasks.RootTable.Columns("Task Name"), Janus.Windows.GridEX.SortOrder.Descending))
+            Run(conn, AddTask("t3", "Call the notary", CALLTO, Today, False))
+            tab.RefreshMe()
+            Assert.Equal("Type", tasks.RootTable.Groups(0).Column.Key)
+            Assert.Equal(3, tasks.RecordCount)
+            Assert.Equal(5, tasks.RowCount)
+            Assert.Equal("Task Name", tasks.RootTable.SortKeys(0).Column.Key)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewOnThePhoneCallsTabMakesAPhoneCallTaskWithItsCalendarEntry()
         Dim conn = BaseDialogTests.MainWindowDatabase()
         Using tab As New DorvaTor.tabTasks(DorvaTor.Enumerations.TaskTypeGroups.PhoneCallsToMake, "")
