@@ -182,6 +182,15 @@ Public Class RowActionEventArgs
     Public ReadOnly Property Row() As GridEXRow
 End Class
 
+''' <summary>The record row being dragged.</summary>
+Public Class RowDragEventArgs
+    Inherits RowActionEventArgs
+
+    Friend Sub New(ByVal row As GridEXRow)
+        MyBase.New(row)
+    End Sub
+End Class
+
 Public Class RowLoadEventArgs
     Inherits EventArgs
 
