@@ -16,9 +16,28 @@ Public Class tabCommission
         mRangeType = rangeType
         mblnSplitMode = splitMode
         toolNew.Visible = False
-        toolEdit.Visible = False
         toolDelete.Visible = False
         RefreshGrid(True)
+    End Sub
+
+    Public Overrides Sub EditTab()
+        OpenRow(Me, gridRecords)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the first selected row's listing (a sale or a listing) or client (a purchase). Those
+    ''' windows refresh the commission tabs themselves when their changes alter the commission.
+    ''' </summary>
+    Friend Shared Sub OpenRow(ByVal tab As tabRecordList, ByVal grid As Janus.Windows.GridEX.GridEX)
+        If grid.SelectedItems.Count = 0 OrElse grid.SelectedItems(0).RowType <> Janus.Windows.GridEX.RowType.Record Then Exit Sub
+        Dim objRow As Janus.Windows.GridEX.GridEXRow = grid.SelectedItems(0).GetRow
+        If objRow.Cells("Type").Text = "Purchase" Then
+            Dim frmClient As New frmClientsV2(tab, Enumerations.DialogMode.EditRecord, frmMain.tabBaseCollection, objRow.Cells("ClientID").Text, False)
+            frmClient.ShowDialog()
+        Else
+            Dim frmListing As New frmListing(Enumerations.DialogMode.EditRecord, objRow.Cells("ClientID").Text, objRow.Cells("ID").Text)
+            If frmListing.ShowDialog() = DialogResult.OK Then tab.RefreshGrid()
+        End If
     End Sub
 
     Public Overrides Sub RefreshGrid(Optional ByVal argResetColumns As Boolean = False)

@@ -15,9 +15,13 @@ Public Class tabCommissionValue
         mRangeType = rangeType
         mblnSplitMode = splitMode
         toolNew.Visible = False
-        toolEdit.Visible = False
         toolDelete.Visible = False
         RefreshGrid(True)
+    End Sub
+
+    ''' <summary>Opens the listing, as the commission tab does.</summary>
+    Public Overrides Sub EditTab()
+        tabCommission.OpenRow(Me, gridRecords)
     End Sub
 
     Public Overrides Sub RefreshGrid(Optional ByVal argResetColumns As Boolean = False)

@@ -78,7 +78,7 @@ Public Class tabMailingLabels
     ''' Asks where on the sheet to start, merges the label's text (its data fields are the template
     ''' fields) with each client's data, and shows the sheets in the print preview.
     ''' </summary>
-    Friend Sub PrintLabels()
+    Private Sub PrintLabels()
         Dim colIDs As List(Of String) = SelectedIDs(gridRecords)
         If colIDs.Count = 0 Then Exit Sub
         mobjPrintLabel = GetLabel(colIDs(0))

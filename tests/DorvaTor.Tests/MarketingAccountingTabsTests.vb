@@ -73,12 +73,13 @@ Public Class MarketingAccountingTabsTests
             "INSERT INTO CUSTOMER_HOME (ID, CustomerID, Address, CurrentlySold, HomeSaleDate, HomeSalePrice, UseCustomCommission) VALUES (""h1"", ""c1"", ""1 Elm St"", True, " & strThisMonth & ", 200000, True)",
             "INSERT INTO CUSTOMER_HOME (ID, CustomerID, Address, CurrentlySold, HomeSaleDate, HomeSalePrice) VALUES (""h2"", ""c1"", ""9 Oak Rd"", True, ""2019-05-01"", 300000)",
             "INSERT INTO CUSTOMER_HOME (ID, CustomerID, Address, CurrentlyListed, HomeListingDate, ListingPrice) VALUES (""h3"", ""c1"", ""4 Ash Ave"", True, " & strThisMonth & ", 100000)",
-            "INSERT INTO LISTING_COMMISSION (ID, ListingID, IsFixedRate, FixedRate) VALUES (""lc1"", ""h1"", True, 5)")
+            "INSERT INTO LISTING_COMMISSION VALUES (""lc1"", ""h1"", False, True, False, 0, 0, 0, 5, 0, ""0"", ""0"")")
 
         Dim tab As New DorvaTor.tabCommission(DorvaTor.Enumerations.CommissionTabRangeType.CurrentMonth, False)
         Assert.Equal("Commission This Month", tab.TabPage.Key)
         Assert.Equal({"1 Elm St"}, Column(Grid(tab), "Address"))
         Assert.Equal(10000D, CDec(Grid(tab).SelectedItems(0).GetRow.Cells("Commission").Value))
+        Assert.Equal("200000", EditShows(Of DorvaTor.frmListing)(tab, "txtSalePrice"))
 
         Dim allTab As New DorvaTor.tabCommission(DorvaTor.Enumerations.CommissionTabRangeType.All, False)
         Assert.Equal({"1 Elm St", "9 Oak Rd"}, Column(Grid(allTab), "Address").OrderBy(Function(s) s))
@@ -107,6 +108,36 @@ Public Class MarketingAccountingTabsTests
         Dim tab As New DorvaTor.tabMailingLabels()
         Assert.Equal({"5160"}, Column(Grid(tab), "Product Number"))
         Assert.Equal("Address", EditShows(Of DorvaTor.frmMailingLabel)(tab, "txtCategory"))
+    End Sub
+
+    <Fact>
+    Public Sub PrintLabelsFillsTheLabelForEachClientFromTheChosenStart()
+        Dim strConnection As String = BaseDialogTests.MainWindowDatabase()
+        Run(strConnection, "DELETE * FROM CUSTOMER", "DELETE * FROM MailingLabel",
+            "INSERT INTO CUSTOMER (ID, FirstName, LastName) VALUES (""c1"", ""Ann"", ""Lee""), (""c2"", ""Bob"", ""Moss"")",
+            "INSERT INTO MailingLabel (ID, ProductCategory, NumberAcross, NumberDown, Width, Height, HorizontalPitch, VerticalPitch, LabelText) VALUES (""l1"", ""Address"", 3, 10, 2.6, 1, 2.75, 1, ""Dear [Client FName] [Client LName]"")")
+        Dim tab As New DorvaTor.tabMailingLabels()
+        Dim pages As Integer = 0
+        Dim doc = CType(tab.GetType().GetProperty("LabelDocument", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(tab), Drawing.Printing.PrintDocument)
+        AddHandler doc.PrintPage, Sub(sender, e) pages += 1
+        Grid(tab).Row = 0
+        Using timer As New Timer() With {.Interval = 200}
+            AddHandler timer.Tick, Sub()
+                                       For Each f In Application.OpenForms.OfType(Of DorvaTor.frmLabelPrintStartSettings)().ToList()
+                                           CType(f.GetType().GetProperty("txtStartCol", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), TextBox).Text = "3"
+                                           CType(f.GetType().GetProperty("btnOK", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), Button).PerformClick()
+                                       Next
+                                       For Each f In Application.OpenForms.OfType(Of PrintPreviewDialog)().ToList()
+                                           If pages > 0 Then f.Close()
+                                       Next
+                                   End Sub
+            timer.Start()
+            CType(tab.GetType().GetProperty("toolPrintLabels", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(tab), ToolStripButton).PerformClick()
+        End Using
+        Dim fields = tab.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
+        Assert.Equal({"Dear Ann Lee", "Dear Bob Moss"}, CType(fields.First(Function(f) f.Name = "mcolMergedTexts").GetValue(tab), List(Of String)))
+        Assert.Equal(2, fields.First(Function(f) f.Name = "mintStartSkip").GetValue(tab))
+        Assert.Equal(1, pages)
     End Sub
 
 End Class
