@@ -27,21 +27,4 @@ Partial Public Class frmMain
         End Get
     End Property
 
-    ''' <summary>
-    ''' Does nothing if the dictionary was never created or no tab has this key. Exists guards the
-    ''' call, because objTab still holds the last value looked at when no key matched.
-    ''' </summary>
-    Friend Sub RefreshTab(ByVal argTabKey As String)
-        If m_TabbaseCollection Is Nothing Then Exit Sub
-        Dim objTab As New tabTabBase()
-        Dim Exists As Boolean = False
-        For Each objTab In m_TabbaseCollection.Values
-            If objTab.TabPage.Key = argTabKey Then
-                Exists = True
-                Exit For
-            End If
-        Next
-        If Exists = True Then objTab.RefreshMe()
-    End Sub
-
 End Class

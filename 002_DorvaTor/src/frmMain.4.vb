@@ -46,6 +46,23 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
+    ''' Does nothing if the dictionary was never created or no tab has this key. Exists guards the
+    ''' call, because objTab still holds the last value looked at when no key matched.
+    ''' </summary>
+    Friend Sub RefreshTab(ByVal argTabKey As String)
+        If m_TabbaseCollection Is Nothing Then Exit Sub
+        Dim objTab As New tabTabBase()
+        Dim Exists As Boolean = False
+        For Each objTab In m_TabbaseCollection.Values
+            If objTab.TabPage.Key = argTabKey Then
+                Exists = True
+                Exit For
+            End If
+        Next
+        If Exists = True Then objTab.RefreshMe()
+    End Sub
+
+    ''' <summary>
     ''' Adds the page on first use, or selects it if a page with the same key is already open. Only
     ''' the page key identifies a tab, so two tabTabBase objects with the same key share one page.
     ''' When the page already exists, tabColor is ignored; the colour is applied only when the page
