@@ -733,6 +733,14 @@ Partial Public Class frmSettings
     End Sub
 
     ''' <summary>
+    ''' The network database buttons are open while the network database is chosen.
+    ''' </summary>
+    Private Sub optUseNetworkDatabase_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optUseNetworkDatabase.CheckedChanged
+        btnNewNetworkDBFile.Enabled = optUseNetworkDatabase.Checked
+        btnSelectExistingNetworkDBFile.Enabled = optUseNetworkDatabase.Checked
+    End Sub
+
+    ''' <summary>
     ''' A country chosen after loading lists its own provinces or states, as the Init methods do.
     ''' </summary>
     Private Sub cboCountry_SelectedItemChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCountryUser.SelectedItemChanged, cboCountry.SelectedItemChanged
@@ -782,11 +790,26 @@ Partial Public Class frmSettings
     End Sub
 
     ''' <summary>
-    ''' Points the Network tab at an existing shared database file; SaveNetworkTab writes it.
+    ''' Points the Network tab at an existing shared database file, or at a new one that the network
+    ''' database wizard has made (a copy of the current data or a blank database); SaveNetworkTab
+    ''' writes it.
     ''' </summary>
-    Private Sub btnSelectExistingNetworkDBFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectExistingNetworkDBFile.Click
-        If dlgOpenNetworkedDBFile.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
-        mstrNetworkDatabasePath = dlgOpenNetworkedDBFile.FileName
+    Private Sub btnSelectExistingNetworkDBFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectExistingNetworkDBFile.Click, btnNewNetworkDBFile.Click
+        If sender Is btnNewNetworkDBFile Then
+            mobjNetworkMgr = New NetworkDatabase(mobjCulture)
+            If New frmWizard(mobjCulture, mobjNetworkMgr).ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
+            If mobjNetworkMgr.NetworkDBCopyType = NetworkDatabase.DATABASECOPYTYPE.TYPE_COPY_EXISTING_DATA Then
+                mblnIsNewNetworkDBFile = mobjNetworkMgr.CopyLocalDatabaseToNetworkLocation(mobjNetworkMgr.NetworkDatabaseFile)
+            Else
+                mblnIsNewNetworkDBFile = mobjNetworkMgr.CreateBlankNetworkDatabase(mobjNetworkMgr.NetworkDatabaseFile)
+            End If
+            If Not mblnIsNewNetworkDBFile Then Exit Sub
+            mstrNetworkDatabasePath = mobjNetworkMgr.NetworkDatabaseFile
+        ElseIf dlgOpenNetworkedDBFile.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            mstrNetworkDatabasePath = dlgOpenNetworkedDBFile.FileName
+        Else
+            Exit Sub
+        End If
         lblNetworkDBPath.Text = mstrNetworkDatabasePath
         ToolTip1.SetToolTip(lblNetworkDBPath, mstrNetworkDatabasePath)
         lblNetworkDBPath.Visible = True
