@@ -124,7 +124,6 @@ Partial Class tabSchedule
         Me.toolManageSchedules.Name = "toolManageSchedules"
         Me.toolManageSchedules.Size = New System.Drawing.Size(128, 22)
         Me.toolManageSchedules.Text = "Manage Schedules..."
-        Me.toolManageSchedules.Visible = False
         '
         'ToolStripSeparator1
         '

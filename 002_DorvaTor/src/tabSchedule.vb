@@ -342,7 +342,8 @@ Public Class tabSchedule
     End Sub
 
     Private Sub toolManageSchedules_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolManageSchedules.Click
-
+        Dim objDlg As New frmSchedule(Enumerations.DialogMode.NewRecord)
+        objDlg.ShowDialog()
     End Sub
 
     Private Sub toolWorkWeekView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolWorkWeekView.Click

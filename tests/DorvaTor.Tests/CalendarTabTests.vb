@@ -170,6 +170,36 @@ Public Class CalendarTabTests
     End Sub
 
     <Fact>
+    Public Sub ManageSchedulesDefinesANewDefaultScheduleAndClearsTheOldDefault()
+        Dim objData As New DorvaTor.DataAccess(mstrConn)
+        objData.blnExecuteSQL("INSERT INTO SCHEDULE (ID, Descr, IsDefault) VALUES (""s1"", ""Old"", True)")
+        objData.Close()
+        Dim strTitle As String = ""
+        Using objTab As New DorvaTor.tabSchedule(mobjCulture), objTimer As New Timer With {.Interval = 100}
+            'The user names the schedule, gives its work day, makes it the default and presses OK.
+            AddHandler objTimer.Tick, Sub()
+                                          For Each objForm As DorvaTor.frmSchedule In Application.OpenForms.OfType(Of DorvaTor.frmSchedule)().ToList()
+                                              objTimer.Stop()
+                                              strTitle = objForm.Text
+                                              Part(Of TextBox)(objForm, "txtCustomName").Text = "Office"
+                                              Part(Of DateTimePicker)(objForm, "dtmStartTime").Value = Today.AddHours(9)
+                                              Part(Of DateTimePicker)(objForm, "dtmEndTime").Value = Today.AddHours(17.5)
+                                              Part(Of CheckBox)(objForm, "chkIsDefault").Checked = True
+                                              Part(Of Button)(objForm, "OK_Button").PerformClick()
+                                          Next
+                                      End Sub
+            objTimer.Start()
+            Part(Of ToolStripButton)(objTab, "toolManageSchedules").PerformClick()
+        End Using
+
+        Assert.Equal("Add New Schedule", strTitle)
+        Dim strNew As String = "Descr = ""Office"" AND IsDefault = True AND IsEmployeeBased = False"
+        Assert.Equal(Today.AddHours(9), CDate(DorvaTor.Culture.GetTextField("SCHEDULE", "WorkDayStartTime", strNew, mstrConn)))
+        Assert.Equal(Today.AddHours(17.5), CDate(DorvaTor.Culture.GetTextField("SCHEDULE", "WorkDayEndTime", strNew, mstrConn)))
+        Assert.Equal(0, DorvaTor.Culture.GetRecordCount("SCHEDULE", "ID = ""s1"" AND IsDefault = True", mstrConn))
+    End Sub
+
+    <Fact>
     Public Sub ToolbarPreviousAndNextMoveTheCalendarTabsDate()
         Dim objForms As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
         Dim objMain As DorvaTor.frmMain = objForms.GetType().GetProperty("frmMain").GetValue(objForms)
