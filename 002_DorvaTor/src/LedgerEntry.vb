@@ -99,6 +99,27 @@ Public Class LedgerEntry
         End Set
     End Property
 
+    ''' <summary>
+    ''' Writes the entry's row with a value for each column of ColumnList (Null for one argValues
+    ''' lacks), as parameters: a new row under ObjectID when argIsNew, else the row ObjectID names.
+    ''' </summary>
+    Public Overloads Function Save(ByVal argValues As Dictionary(Of String, Object), ByVal argIsNew As Boolean) As Boolean
+        Dim strColumns() As String = ColumnList.Split(","c)
+        Dim strSQL As String = "UPDATE " & DatabaseTable & " SET " & String.Join(" = ?, ", strColumns) & " = ? WHERE ID = ?"
+        If argIsNew Then strSQL = "INSERT INTO " & DatabaseTable & " (" & ColumnList & ",ID) VALUES (" & String.Join(",", Enumerable.Repeat("?", strColumns.Length + 1)) & ")"
+        Using cn As New OleDb.OleDbConnection(DataAccObject.DBConnString)
+            Dim objCommand As New OleDb.OleDbCommand(strSQL, cn)
+            For Each strColumn As String In strColumns
+                Dim objValue As Object = Nothing
+                argValues.TryGetValue(strColumn, objValue)
+                objCommand.Parameters.AddWithValue("?", If(objValue, DBNull.Value))
+            Next
+            objCommand.Parameters.AddWithValue("?", ObjectID)
+            cn.Open()
+            Return objCommand.ExecuteNonQuery() = 1
+        End Using
+    End Function
+
 End Class
 
 ' define an income ledger entry

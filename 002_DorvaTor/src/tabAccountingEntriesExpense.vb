@@ -11,8 +11,6 @@ Public Class tabAccountingEntriesExpense
     Public Sub New(ByVal clientID As String)
         MyBase.New("Expenses")
         mstrClientID = clientID
-        toolNew.Visible = False
-        toolEdit.Visible = False
         RefreshGrid(True)
     End Sub
 
@@ -20,6 +18,21 @@ Public Class tabAccountingEntriesExpense
         ListSQL = tabAccountingEntriesIncome.EntriesSQL("ACCOUNTINGENTRY_EXPENSE", "EXPENSEEFFORT.Name AS [Effort], ", _
                   "LEFT JOIN EXPENSEEFFORT ON ACCOUNTINGENTRY_EXPENSE.ExpenseEffortID = EXPENSEEFFORT.ID ", mstrClientID)
         FillGrid(gridRecords, ListSQL, "Expense Record", tabAccountingEntriesIncome.ClientValues(mstrClientID))
+    End Sub
+
+    ''' <summary>New and Edit open the entry dialog (a new entry for this tab's client, if any) and refresh on OK.</summary>
+    Public Overrides Sub NewRecord()
+        Using frm As New frmLedgerEntry(Enumerations.DialogMode.NewRecord, True, Nothing, mstrClientID)
+            If frm.ShowDialog() = DialogResult.OK Then RefreshGrid()
+        End Using
+    End Sub
+
+    Public Overrides Sub EditTab()
+        Dim colIDs As List(Of String) = SelectedIDs(gridRecords)
+        If colIDs.Count = 0 Then Exit Sub
+        Using frm As New frmLedgerEntry(Enumerations.DialogMode.EditRecord, True, colIDs(0), mstrClientID)
+            If frm.ShowDialog() = DialogResult.OK Then RefreshGrid()
+        End Using
     End Sub
 
     Public Overrides Sub DeleteTab()

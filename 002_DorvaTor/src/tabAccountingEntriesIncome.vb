@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Accounting / Income: the ACCOUNTINGENTRY_INCOME rows with their period, account, sub-account and
 ''' client, the columns the income reports print. Given a client ID, only that client's entries.
-''' There is no entry dialog, so no New or Edit; Delete removes the selected entries.
+''' New and Edit open frmLedgerEntry; Delete removes the selected entries.
 ''' </summary>
 Public Class tabAccountingEntriesIncome
     Inherits tabRecordList
@@ -11,8 +11,6 @@ Public Class tabAccountingEntriesIncome
     Public Sub New(ByVal clientID As String)
         MyBase.New("Income")
         mstrClientID = clientID
-        toolNew.Visible = False
-        toolEdit.Visible = False
         RefreshGrid(True)
     End Sub
 
@@ -41,6 +39,21 @@ Public Class tabAccountingEntriesIncome
     Public Overrides Sub RefreshGrid(Optional ByVal argResetColumns As Boolean = False)
         ListSQL = EntriesSQL("ACCOUNTINGENTRY_INCOME", "", "", mstrClientID)
         FillGrid(gridRecords, ListSQL, "Income Record", ClientValues(mstrClientID))
+    End Sub
+
+    ''' <summary>New and Edit open the entry dialog (a new entry for this tab's client, if any) and refresh on OK.</summary>
+    Public Overrides Sub NewRecord()
+        Using frm As New frmLedgerEntry(Enumerations.DialogMode.NewRecord, False, Nothing, mstrClientID)
+            If frm.ShowDialog() = DialogResult.OK Then RefreshGrid()
+        End Using
+    End Sub
+
+    Public Overrides Sub EditTab()
+        Dim colIDs As List(Of String) = SelectedIDs(gridRecords)
+        If colIDs.Count = 0 Then Exit Sub
+        Using frm As New frmLedgerEntry(Enumerations.DialogMode.EditRecord, False, colIDs(0), mstrClientID)
+            If frm.ShowDialog() = DialogResult.OK Then RefreshGrid()
+        End Using
     End Sub
 
     Public Overrides Sub DeleteTab()
