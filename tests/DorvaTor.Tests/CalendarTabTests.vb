@@ -169,34 +169,54 @@ Public Class CalendarTabTests
         Assert.Equal("t2", Assert.Single(objStored.Appointments).GetValue("TaskID"))
     End Sub
 
-    <Fact>
-    Public Sub ManageSchedulesDefinesANewDefaultScheduleAndClearsTheOldDefault()
-        Dim objData As New DorvaTor.DataAccess(mstrConn)
-        objData.blnExecuteSQL("INSERT INTO SCHEDULE (ID, Descr, IsDefault) VALUES (""s1"", ""Old"", True)")
-        objData.Close()
+    'Manage Schedules... on the tab: the user fills in the schedule window and presses OK. Returns its title.
+    Private Function DefineSchedule(ByVal fill As Action(Of DorvaTor.frmSchedule)) As String
         Dim strTitle As String = ""
         Using objTab As New DorvaTor.tabSchedule(mobjCulture), objTimer As New Timer With {.Interval = 100}
-            'The user names the schedule, gives its work day, makes it the default and presses OK.
             AddHandler objTimer.Tick, Sub()
                                           For Each objForm As DorvaTor.frmSchedule In Application.OpenForms.OfType(Of DorvaTor.frmSchedule)().ToList()
                                               objTimer.Stop()
                                               strTitle = objForm.Text
-                                              Part(Of TextBox)(objForm, "txtCustomName").Text = "Office"
-                                              Part(Of DateTimePicker)(objForm, "dtmStartTime").Value = Today.AddHours(9)
-                                              Part(Of DateTimePicker)(objForm, "dtmEndTime").Value = Today.AddHours(17.5)
-                                              Part(Of CheckBox)(objForm, "chkIsDefault").Checked = True
+                                              fill(objForm)
                                               Part(Of Button)(objForm, "OK_Button").PerformClick()
                                           Next
                                       End Sub
             objTimer.Start()
             Part(Of ToolStripButton)(objTab, "toolManageSchedules").PerformClick()
         End Using
+        Return strTitle
+    End Function
 
-        Assert.Equal("Add New Schedule", strTitle)
+    <Fact>
+    Public Sub ManageSchedulesDefinesANewDefaultScheduleAndClearsTheOldDefault()
+        Dim objData As New DorvaTor.DataAccess(mstrConn)
+        objData.blnExecuteSQL("INSERT INTO SCHEDULE (ID, Descr, IsDefault) VALUES (""s1"", ""Old"", True)")
+        objData.Close()
+
+        'With no employees on the project, the schedule gets a name of its own.
+        Assert.Equal("Add New Schedule", DefineSchedule(Sub(objForm)
+                                                            Part(Of TextBox)(objForm, "txtCustomName").Text = "Office"
+                                                            Part(Of DateTimePicker)(objForm, "dtmStartTime").Value = Today.AddHours(9)
+                                                            Part(Of DateTimePicker)(objForm, "dtmEndTime").Value = Today.AddHours(17.5)
+                                                            Part(Of CheckBox)(objForm, "chkIsDefault").Checked = True
+                                                        End Sub))
+
         Dim strNew As String = "Descr = ""Office"" AND IsDefault = True AND IsEmployeeBased = False"
         Assert.Equal(Today.AddHours(9), CDate(DorvaTor.Culture.GetTextField("SCHEDULE", "WorkDayStartTime", strNew, mstrConn)))
         Assert.Equal(Today.AddHours(17.5), CDate(DorvaTor.Culture.GetTextField("SCHEDULE", "WorkDayEndTime", strNew, mstrConn)))
         Assert.Equal(0, DorvaTor.Culture.GetRecordCount("SCHEDULE", "ID = ""s1"" AND IsDefault = True", mstrConn))
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeScheduleSavesTheIDOfTheEmployeeChosenByName()
+        Dim objData As New DorvaTor.DataAccess(mstrConn)
+        objData.blnExecuteSQL("INSERT INTO EMPLOYEES_ON_PROJECT (ID, FullName) VALUES (""e1"", ""Zoe Park""), (""e2"", ""Adam Hill"")")
+        objData.Close()
+
+        DefineSchedule(Sub(objForm) Part(Of ComboBox)(objForm, "cboEmployees").SelectedItem = "Zoe Park")
+
+        Assert.Equal(1, DorvaTor.Culture.GetRecordCount("SCHEDULE", "EmployeeID = ""e1"" AND Descr = """" AND IsEmployeeBased = True AND IsDefault = False", mstrConn))
+        Assert.Equal(1, DorvaTor.Culture.GetRecordCount("SCHEDULE", "ID IS NOT NULL", mstrConn))
     End Sub
 
     <Fact>
