@@ -155,10 +155,10 @@ Public Class Wizard
             End If
             Dim textArea As New RectangleF(left, 60, Width - left - 16, Height - ButtonAreaHeight - 70)
             If mStep < 0 Then
-                g.DrawString(Title, New Font(Font.FontFamily, 12, FontStyle.Bold), Brushes.Black, left, 20)
+                g.DrawString(Title, New Font(Font.FontFamily, 12, FontStyle.Bold), Brushes.Black, New RectangleF(left, 12, Width - left - 16, 46))
                 g.DrawString(WelcomeText & Environment.NewLine & Environment.NewLine & "Click Next to continue.", Font, Brushes.Black, textArea)
             Else
-                g.DrawString("Completing the " & Title, New Font(Font.FontFamily, 12, FontStyle.Bold), Brushes.Black, left, 20)
+                g.DrawString("Completing the " & Title, New Font(Font.FontFamily, 12, FontStyle.Bold), Brushes.Black, New RectangleF(left, 12, Width - left - 16, 46))
                 g.DrawString(FinishSuccessText & Environment.NewLine & Environment.NewLine & FinishCloseText, Font, Brushes.Black, textArea)
             End If
         End If
