@@ -111,7 +111,7 @@ Public Class frmTemplateTypeMgr
         If frmMain.objCulture.ApplicationClipboardObject.ClipboardClientGroup Is Nothing Then Exit Sub
 
         'Instantiate a new object.
-        Dim objObject As New ClientGroup(frmMain.objCulture)
+        Dim objObject As New TemplateGroup(frmMain.objCulture)
 
         'Check that the record in the clipboard still exists.
         If objObject.RecordExists(frmMain.objCulture.ApplicationClipboardObject.ClipboardClientGroup) Then
