@@ -607,7 +607,7 @@ Public Class frmImportACTContacts
         'If user is clicking column header, handle unique scenarios
         If e.ColumnIndex = 0 And e.RowIndex = 0 Then
             dataGrid.SuspendLayout()
-            For y As Long = 0 To dataGrid.Rows.Count - 1
+            For y As Long = 1 To dataGrid.Rows.Count - 1
                 dataGrid.Rows(y).Cells(0).Value = dataGrid.Rows(0).Cells(0).Value
             Next
             dataGrid.ResumeLayout()
