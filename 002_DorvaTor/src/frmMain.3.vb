@@ -217,8 +217,8 @@ Partial Public Class frmMain
                         mobjRpt = New rptAccountingEntriesExpenseByAccount(objCulture.DatabaseConnString)
                         ShowReport(True, True, "Entry Date", "EntryDate", mobjRpt, "Expenses by Period & Account", True, True)
                     Case "ExpenseAccountCurrentPeriod"
-                        mobjRpt = New rptAccountingEntriesExpenseByAccount(objCulture.DatabaseConnString)
-                        ShowReport(True, True, "Entry Date", "EntryDate", mobjRpt, "Expenses by Period & Account", True, True)
+                        mobjRpt = New rptAccountingEntriesExpenseByAccountCurrentPeriod(objCulture.DatabaseConnString)
+                        ShowReport(True, True, "Entry Date", "EntryDate", mobjRpt, "Expenses by Account (Current Period)", True, True)
                     Case "IncomeAccountCurrentPeriod"
                         mobjRpt = New rptAccountingEntriesIncomeByAccountCurrentPeriod(objCulture.DatabaseConnString)
                         ShowReport(True, True, "Entry Date", "EntryDate", mobjRpt, "Income by Account (Current Period)", True, True)

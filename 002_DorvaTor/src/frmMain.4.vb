@@ -88,7 +88,8 @@ Partial Public Class frmMain
             ' just show the already existing tab page
             '------------------------------------------------------------------
             tabMain.SelectedTab = obTabPg
-            CurrentTab = tabPg
+            ' The tab already shown is the one in the dictionary; tabPg was made only to find its key.
+            CurrentTab = m_TabbaseCollection(obTabPg.Key)
             If ForceRefresh = True Then
                 CurrentTab.RefreshMe()
             End If

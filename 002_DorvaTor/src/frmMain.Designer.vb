@@ -498,6 +498,7 @@ Partial Class frmMain
 		Me.toolstripMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolOpen, Me.SaveToolStripButton, Me.PrintToolStripButton, Me.toolStripSeparator, Me.CutToolStripButton, Me.CopyToolStripButton, Me.PasteToolStripButton, Me.toolStripSeparator1, Me.toolShowTabs, Me.toolImportContacts, Me.toolDashboard, Me.HelpToolStripButton, Me.toolReminderNotif})
 		Me.toolstripMain.Location = New System.Drawing.Point(3, 24)
 		Me.toolstripMain.Name = "toolstripMain"
+		Me.toolstripMain.CanOverflow = False
 		'
 		'toolOpen
 		'

@@ -35,7 +35,7 @@ Public Class frmReminderPopup
         AddHandler btnDismiss.Click, Sub() Finish(Sub() Reminder.ResetReminder(mstrID))
         AddHandler btnSnooze.Click, Sub() Finish(Sub() Reminder.SnoozeReminder(mstrID, Now.Add(Reminder.GetSnoozeLevel(cboSnooze.Text))))
         AddHandler btnDelete.Click, Sub() Finish(Sub() Reminder.DeleteReminder(mstrID))
-        Dim buttons As New FlowLayoutPanel With {.AutoSize = True}
+        Dim buttons As New FlowLayoutPanel With {.AutoSize = True, .WrapContents = False}
         buttons.Controls.AddRange(New Control() {btnDismiss, cboSnooze, btnSnooze, btnDelete})
         Dim panel As New FlowLayoutPanel With {.FlowDirection = FlowDirection.TopDown, .AutoSize = True, .Padding = New Padding(8)}
         panel.Controls.AddRange(New Control() {lblTitle, lblClient, lblDescription, buttons})

@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 <Collection("User folder")>
 Public Class MainWindowTests
 
-    Private Shared Function MainWindow() As DorvaTor.frmMain
+    Friend Shared Function MainWindow() As DorvaTor.frmMain
         BaseDialogTests.MainWindowDatabase()
         Dim objForms As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
         Return CType(objForms.GetType().GetProperty("frmMain").GetValue(objForms), DorvaTor.frmMain)
@@ -13,7 +13,7 @@ Public Class MainWindowTests
 
     'Runs each click and returns the names of the windows it opened, closing them (modal ones as they open);
     'windows open before are left alone.
-    Private Shared Function WindowsOpenedBy(ByVal frm As Form, ByVal clicks As IEnumerable(Of Action)) As String
+    Friend Shared Function WindowsOpenedBy(ByVal frm As Form, ByVal clicks As IEnumerable(Of Action)) As String
         Dim lstWindows As New List(Of String)
         Dim lstBefore As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
         Using objTimer As New Timer() With {.Interval = 200}

@@ -1,0 +1,161 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+
+'The main window's shell jobs as the program starts them: its toolbar, View and Edit menus, the tab
+'headers' menu, the reminders it pops up and the reports it opens.
+<Collection("User folder")>
+Public Class ShellJobsTests
+
+    Private Shared Function Find(Of T As Control)(ByVal frm As Control, ByVal name As String) As T
+        Return CType(frm.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Function Menu(ByVal frm As DorvaTor.frmMain, ByVal top As String, ByVal item As String) As ToolStripMenuItem
+        Return CType(CType(frm.MainMenuStrip.Items(top), ToolStripMenuItem).DropDownItems.Find(item, True)(0), ToolStripMenuItem)
+    End Function
+
+    Private Shared Function Connection(ByVal frm As DorvaTor.frmMain) As String
+        Return CType(GetType(DorvaTor.frmMain).GetField("objCulture", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), DorvaTor.Culture).DatabaseConnString
+    End Function
+
+    Private Shared Function PageKeys(ByVal frm As DorvaTor.frmMain) As String
+        Return String.Join("|", Find(Of Janus.Windows.UI.Tab.UITab)(frm, "tabMain").TabPages.Cast(Of Janus.Windows.UI.Tab.UITabPage)().Select(Function(p) p.Key))
+    End Function
+
+    Private Shared Sub CloseAllTabs(ByVal frm As DorvaTor.frmMain)
+        For Each objTab As DorvaTor.tabTabBase In frm.tabBaseCollection.Values.ToList()
+            objTab.CloseTab()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ToolbarAndViewMenuDashboardOpenOneTab()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        CloseAllTabs(frm)
+        Dim strip As ToolStrip = Find(Of ToolStrip)(frm, "toolstripMain")
+        strip.Items("toolDashboard").PerformClick()
+        Menu(frm, "mnuView", "DashboardToolStripMenuItem").PerformClick()
+        Assert.Equal("Dashboard", PageKeys(frm))
+        Assert.Same(frm.tabBaseCollection("Dashboard"), frm.CurrentTab)
+        CloseAllTabs(frm)
+    End Sub
+
+    <Fact>
+    Public Sub NavigationBarMenuHidesAndShowsTheButtonBar()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim objItem As ToolStripMenuItem = Menu(frm, "mnuView", "NavigationBarToolStripMenuItem")
+        objItem.PerformClick()
+        Assert.True(Find(Of SplitContainer)(frm, "splitMain").Panel1Collapsed)
+        objItem.PerformClick()
+        Assert.False(Find(Of SplitContainer)(frm, "splitMain").Panel1Collapsed)
+        Assert.True(objItem.Checked)
+    End Sub
+
+    'A tab opened again from its button is the one already shown, so Select All selects its rows.
+    <Fact>
+    Public Sub SelectAllSelectsTheRowsOfTheTabOpenedAgain()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        CloseAllTabs(frm)
+        Dim objData As New DorvaTor.DataAccess(Connection(frm))
+        objData.blnExecuteSQL("INSERT INTO REMINDER (ID, Title, DisplayDate, Displayed) VALUES (""r1"", ""Call the bank"", ""2026-01-05"", True)")
+        objData.blnExecuteSQL("INSERT INTO REMINDER (ID, Title, DisplayDate, Displayed) VALUES (""r2"", ""Book a viewing"", ""2026-01-06"", True)")
+        objData.Close()
+        frm.ShowTab(New DorvaTor.tabReminders(), Drawing.Color.Empty)
+        frm.ShowTab(New DorvaTor.tabDashboard(), Drawing.Color.Empty)
+        frm.ShowTab(New DorvaTor.tabReminders(), Drawing.Color.Empty)
+
+        Menu(frm, "mnuEdit", "SelectAllToolStripMenuItem").PerformClick()
+
+        Dim intSelected As Integer = Find(Of Janus.Windows.GridEX.GridEX)(frm.tabBaseCollection("Reminders").TabPage, "gridRecords").SelectedItems.Count
+        CloseAllTabs(frm)
+        Assert.Equal(2, intSelected)
+    End Sub
+
+    <Fact>
+    Public Sub TabHeaderMenuClosesTheOtherTabsThenThisOne()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        frm.ShowTab(New DorvaTor.tabDashboard(), Drawing.Color.Empty)
+        frm.ShowTab(New DorvaTor.tabReminders(), Drawing.Color.Empty)
+        Dim objMenu As ContextMenuStrip = frm.tabBaseCollection("Reminders").TabPage.ContextMenuStrip
+
+        objMenu.Items("mnuCloseAllOtherTabs").PerformClick()
+        Assert.Equal("Reminders", PageKeys(frm))
+        Assert.Equal({"Reminders"}, frm.tabBaseCollection.Keys)
+
+        objMenu.Items("mnuCloseTab").PerformClick()
+        Assert.Equal("", PageKeys(frm))
+        Assert.Empty(frm.tabBaseCollection)
+    End Sub
+
+    'The start and the reminder timer pop up each due reminder; Dismiss marks it shown.
+    <Fact>
+    Public Sub DueReminderPopsUpAndDismissMarksItShown()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim strConnection As String = Connection(frm)
+        Dim objData As New DorvaTor.DataAccess(strConnection)
+        objData.blnExecuteSQL("INSERT INTO REMINDER (ID, Title, Description, DisplayDate, Displayed) VALUES (""r1"", ""Call the bank"", ""About the mortgage"", ""2026-01-05"", False)")
+        objData.Close()
+        Dim lstSeen As New List(Of String)
+        Using objTimer As New Timer() With {.Interval = 200}
+            AddHandler objTimer.Tick, Sub()
+                                          For Each objPopup As DorvaTor.frmReminderPopup In Application.OpenForms.OfType(Of DorvaTor.frmReminderPopup)().ToList()
+                                              Dim lstButtons As List(Of Button) = AllControls(objPopup).OfType(Of Button)().ToList()
+                                              lstSeen.Add(objPopup.Text & ", one row: " & (lstButtons.Select(Function(b) b.Top).Distinct().Count() = 1))
+                                              lstButtons.First(Function(b) b.Text = "Dismiss").PerformClick()
+                                          Next
+                                      End Sub
+            objTimer.Start()
+            GetType(DorvaTor.frmMain).GetMethod("timerReminders_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {Nothing, EventArgs.Empty})
+        End Using
+
+        Assert.Equal({"Reminder - Call the bank, one row: True"}, lstSeen)
+        Assert.Equal("True", DorvaTor.Culture.GetTextField("REMINDER", "Displayed", "ID = ""r1""", strConnection, "", "").ToString())
+    End Sub
+
+    Private Shared Iterator Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        For Each objChild As Control In parent.Controls
+            Yield objChild
+            For Each objInner As Control In AllControls(objChild)
+                Yield objInner
+            Next
+        Next
+    End Function
+
+    <Fact>
+    Public Sub ReportsMenuRunsContactHistoryForTheChosenClient()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim objData As New DorvaTor.DataAccess(Connection(frm))
+        For Each strSQL As String In {
+            "INSERT INTO CUSTOMER (ID, FirstName, LastName, ActiveFlag) VALUES (""c1"", ""Zoe"", ""Zimmer"", True)",
+            "INSERT INTO CUSTOMER (ID, FirstName, LastName, ActiveFlag) VALUES (""c2"", ""Al"", ""Adams"", True)",
+            "INSERT INTO CLIENTHISTORY (ID, ChildRecID, DateEntered, Description, Action) VALUES (""h1"", ""c1"", ""2026-03-05"", ""Phoned about the offer"", ""Call"")",
+            "INSERT INTO CLIENTHISTORY (ID, ChildRecID, DateEntered, Description, Action) VALUES (""h2"", ""c2"", ""2026-06-10"", ""Viewing on Elm Street"", ""Visit"")"}
+            objData.blnExecuteSQL(strSQL)
+        Next
+        objData.Close()
+
+        Menu(frm, "mnuReports", "ContactHistoryToolStripMenuItem").PerformClick()
+        Using objViewer As DorvaTor.frmReportViewer = Application.OpenForms.OfType(Of DorvaTor.frmReportViewer)().Single()
+            Dim cboClient As ComboBox = Find(Of ComboBox)(objViewer, "cboClient")
+            cboClient.SelectedIndex = cboClient.FindStringExact("Zimmer, Zoe")
+            Find(Of Button)(objViewer, "btnRunReport").PerformClick()
+            Dim strText As String = String.Join(vbLf, Find(Of DataDynamics.ActiveReports.Viewer)(objViewer, "viewerReport").Document.Pages.Select(Function(p) p.GetText()))
+            Assert.Contains("Phoned about the offer", strText)
+            Assert.DoesNotContain("Elm Street", strText)
+        End Using
+    End Sub
+
+    'The Reports bar's "Expenses by Account, Current Period" opens that report, as its menu item does.
+    <Fact>
+    Public Sub ReportsBarOpensTheCurrentPeriodExpenseReport()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim bar As Janus.Windows.ButtonBar.ButtonBar = Find(Of Janus.Windows.ButtonBar.ButtonBar)(frm, "buttonbarMain")
+        Dim objArgs As New Janus.Windows.ButtonBar.ItemEventArgs(bar.Groups("Reports").Items("ExpenseAccountCurrentPeriod"))
+        GetType(DorvaTor.frmMain).GetMethod("buttonbarMain_ItemClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {bar, objArgs})
+        Using objViewer As DorvaTor.frmReportViewer = Application.OpenForms.OfType(Of DorvaTor.frmReportViewer)().Single()
+            Assert.Equal("Expenses by Account (Current Period)", objViewer.Text)
+            Assert.IsType(Of DorvaTor.rptAccountingEntriesExpenseByAccountCurrentPeriod)(GetType(DorvaTor.frmMain).GetField("mobjRpt", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
+        End Using
+    End Sub
+
+End Class
