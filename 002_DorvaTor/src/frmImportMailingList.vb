@@ -23,6 +23,9 @@ Public Class frmImportMailingList
     Private m_objMappedOtherContacts As New ArrayList
     Private m_Type As Enumerations.ContactMapperType
     Private mobjMailingListIDs As New ArrayList
+    ' The main window's settings, read here on the window's thread: the import saves on a worker
+    ' thread, where My.Forms would build another main window.
+    Private mobjCulture As Culture = My.Forms.frmMain.objCulture
 
     Public Sub New( _
         ByVal argEmails As ArrayList)
@@ -198,7 +201,7 @@ Public Class frmImportMailingList
 
             If Me.dataGrid.Rows(CInt(lngRowIndex)).Cells(0).Value = True Then
 
-                Dim objListItem As New MailingListItem(My.Forms.frmMain.objCulture)
+                Dim objListItem As New MailingListItem(mobjCulture)
 
                 For X = 1 To Me.dataGrid.Columns.Count - 1
 
