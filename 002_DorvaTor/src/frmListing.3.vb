@@ -577,6 +577,35 @@ Partial Public Class frmListing
     End Sub
 
 
+    Private Sub btnScheduleNextShowing_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnScheduleNextShowing.Click
+        mstrNextShowingTaskID = ScheduleIt(SHOWINGTITLE, SHOWINGHEADER, mstrNextShowingTaskID)
+    End Sub
+
+    Private Sub btnScheduleNextOpenHouse_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnScheduleNextOpenHouse.Click
+        mstrNextOpenHouseTaskID = ScheduleIt(OPENHOUSETITLE, OPENHOUSEHEADER, mstrNextOpenHouseTaskID)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the appointment form on a new appointment and task of the listing's client, titled and
+    ''' described for this listing. Returns the new task's ID, or argTaskID when nothing was saved.
+    ''' </summary>
+    Private Function ScheduleIt(ByVal argTitle As String, ByVal argHeader As String, ByVal argTaskID As String) As String
+        Dim objSchedule As New Janus.Windows.Schedule.Schedule
+        If ScheduleHelper.ScheduleExists() Then ScheduleHelper.GetAppointments(objSchedule)
+        Dim datStart As Date = Now.Date.AddHours(Now.Hour + 1)
+        Dim objAppointment As New Janus.Windows.Schedule.ScheduleAppointment(datStart, datStart.AddMinutes(30))
+        objAppointment.Text = argTitle
+        objAppointment.Description = argHeader & Trim(txtAddress1.Text & " " & txtMLSNumHome.Text)
+        objAppointment.SetValue("ClientID", If(mobjClientID, ""))
+        objAppointment.SetValue("Category", AppointmentCategories.AppointmentsMeetings)
+        Dim frm As New AppointmentForm
+        frm.chkCreateTask.Checked = True
+        If frm.CreateAppointmentForm(objSchedule, datStart, objAppointment.Duration, objAppointment, True) <> DialogResult.OK Then Return argTaskID
+        ScheduleHelper.SaveSchedule(objSchedule)
+        mblnDirty = True
+        Return objAppointment.Key
+    End Function
+
     Private Sub btnAddImage_Click(ByVal sender As Object, _
                                   ByVal e As System.EventArgs) Handles btnAddImage.Click
         If openImageFile.ShowDialog() = DialogResult.OK Then

@@ -1,0 +1,119 @@
+Imports System.Windows.Forms
+
+'The listing window's remuneration, next open house and double-ended buyer, and the document window
+'opening its file, on the main window's database.
+<Collection("User folder")>
+Public Class ListingDocumentJobsTests
+
+    Private Shared Function Find(Of T As Control)(ByVal frm As Form, ByVal strName As String) As T
+        Return DirectCast(frm.Controls.Find(strName, True)(0), T)
+    End Function
+
+    'A fresh main window database holding the clients Ann Lee (c1) and Bob Kerr (c2, as the client
+'window saves him).
+    Private Shared Function TwoClients() As String
+        Dim strConn As String = BaseDialogTests.MainWindowDatabase()
+        Dim objData As New DorvaTor.DataAccess(strConn)
+        objData.blnExecuteSQL("INSERT INTO CUSTOMER (ID, FirstName, LastName) VALUES (""c1"", ""Ann"", ""Lee"")")
+        objData.blnExecuteSQL("INSERT INTO CUSTOMER (ID, FirstName, LastName, DateOfBirth, CreateDate, LastUpdatedDate, Salary, TypeID, CountryID, PayFrequencyID) " &
+                              "VALUES (""c2"", ""Bob"", ""Kerr"", CDATE(""1970-01-01""), Now(), Now(), 0, (SELECT MIN(ID) FROM CUSTOMERTYPE), (SELECT MIN(ID) FROM COUNTRY), (SELECT MIN(ID) FROM PAYFREQ))")
+        objData.Close()
+        Return strConn
+    End Function
+
+    'A new listing of Ann Lee at 5 Pine St, shown.
+    Private Shared Function NewListing() As DorvaTor.frmListing
+        Dim frm As New DorvaTor.frmListing(DorvaTor.Enumerations.DialogMode.NewRecord, "c1")
+        frm.Show()
+        Find(Of TextBox)(frm, "txtAddress1").Text = "5 Pine St"
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub ListingRemunerationIsWorkedOutOnTheListPriceAtTheListingsOwnRate()
+        TwoClients()
+        Using frm As DorvaTor.frmListing = NewListing()
+            ' The rates take part once the user has shown them.
+            Dim objPage As Control = Find(Of Control)(frm, "ListingCommissionCtl")
+            Do Until TypeOf objPage Is TabPage
+                objPage = objPage.Parent
+            Loop
+            Find(Of TabControl)(frm, "tabListing").SelectedTab = objPage
+            Application.DoEvents()
+            Find(Of CheckBox)(frm, "chkCurrentlyListed").Checked = True
+            Find(Of TextBox)(frm, "txtListingPrice").Text = "300000"
+            Find(Of CheckBox)(frm, "chkOverride").Checked = True
+            Find(Of RadioButton)(frm, "optFixedRate").Checked = True
+            Find(Of TextBox)(frm, "txtFixedRate").Text = "5"
+
+            Dim objGrid As Janus.Windows.GridEX.GridEX = Find(Of Janus.Windows.GridEX.GridEX)(frm, "gridCommission")
+            Dim dicAmounts As New Dictionary(Of String, Object)
+            For intRow As Integer = 0 To objGrid.RowCount - 1
+                objGrid.Row = intRow
+                dicAmounts(objGrid.SelectedItems(0).GetRow().Cells("Description").Value) = objGrid.SelectedItems(0).GetRow().Cells("Amount").Value
+            Next
+            Assert.Equal(15000.0, dicAmounts("Gross Remuneration"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ScheduleItMakesTheOpenHouseTaskOfTheClientAndTheListingKeepsIt()
+        Dim strConn As String = TwoClients()
+        Using frm As DorvaTor.frmListing = NewListing()
+            ClientWindowTests.AnsweringWindow(Of DorvaTor.AppointmentForm)(Sub(frmAppointment)
+                                                                               Dim bar = Find(Of ToolBar)(frmAppointment, "toolBar1")
+                                                                               GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(bar, {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
+                                                                           End Sub, Sub() Find(Of Button)(frm, "btnScheduleNextOpenHouse").PerformClick())
+            Find(Of Button)(frm, "btnOK").PerformClick()
+        End Using
+
+        Dim strTaskID As String = DorvaTor.Culture.GetTextField("TASK", "ID", "Name = ""Open House""", strConn, "", "")
+        Assert.NotEqual("", strTaskID)
+        Assert.Equal("c1", DorvaTor.Culture.GetTextField("TASK", "ClientID", "ID = """ & strTaskID & """", strConn, "", ""))
+        Assert.Equal("Open House for listing: 5 Pine St", DorvaTor.Culture.GetTextField("TASK", "Description", "ID = """ & strTaskID & """", strConn, "", ""))
+        Assert.Equal(strTaskID, DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "NextOpenHouseTaskID", "Address = ""5 Pine St""", strConn, "", ""))
+    End Sub
+
+    <Fact>
+    Public Sub DoubleEndedListingOpensItsBuyerAndSavesHim()
+        Dim strConn As String = TwoClients()
+        Using frm As DorvaTor.frmListing = NewListing()
+            Find(Of CheckBox)(frm, "chkDoubleEnded").Checked = True
+            Dim cboBuyer As ComboBox = Find(Of ComboBox)(frm, "cboDoubleEndedClient")
+            cboBuyer.SelectedIndex = cboBuyer.FindStringExact("Kerr, Bob")
+            Dim strShown As String = Nothing
+            ClientWindowTests.AnsweringWindow(Of DorvaTor.frmClientsV2)(Sub(frmClient)
+                                                                            strShown = Find(Of TextBox)(frmClient, "txtLastName").Text
+                                                                            frmClient.Close()
+                                                                        End Sub, Sub() Find(Of Button)(frm, "btnOpenDblEndedClient").PerformClick())
+            Assert.Equal("Kerr", strShown)
+            Find(Of Button)(frm, "btnOK").PerformClick()
+        End Using
+
+        Assert.Equal("c2", DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "DoubleEndedClientID", "Address = ""5 Pine St""", strConn, "", ""))
+    End Sub
+
+    <Fact>
+    Public Sub OpenDocumentSaysSoWhenTheLinkedFileIsGone()
+        Dim strConn As String = BaseDialogTests.MainWindowDatabase()
+        Dim objData As New DorvaTor.DataAccess(strConn)
+        objData.blnExecuteSQL("INSERT INTO DOCLINK (ID, FilePath, FileName, Description) VALUES (""d1"", ""/gone/offer.pdf"", ""offer.pdf"", ""Offer"")")
+        objData.Close()
+        Using frm As New DorvaTor.frmDocuments(Nothing, DorvaTor.Enumerations.DialogMode.EditRecord, "d1")
+            frm.Show()
+            Dim strText As String = Nothing
+            Using objTimer As New Timer() With {.Interval = 100}
+                AddHandler objTimer.Tick, Sub()
+                                              Dim objBox As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                                              If objBox Is Nothing Then Return
+                                              strText = objBox.Text
+                                              objBox.Close()
+                                          End Sub
+                objTimer.Start()
+                Find(Of Button)(frm, "btnOpenDocument").PerformClick()
+            End Using
+            Assert.Equal("Cannot Open Document", strText)
+        End Using
+    End Sub
+
+End Class
