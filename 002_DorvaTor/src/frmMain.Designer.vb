@@ -276,6 +276,7 @@ Partial Class frmMain
 		'
 		Me.CardViewToolStripMenuItem.Name = "CardViewToolStripMenuItem"
 		Me.CardViewToolStripMenuItem.Text = "&Card View"
+		Me.CardViewToolStripMenuItem.CheckOnClick = True
 		'
 		'DashboardToolStripMenuItem
 		'

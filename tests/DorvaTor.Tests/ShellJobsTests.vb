@@ -122,6 +122,20 @@ Public Class ShellJobsTests
     End Function
 
     <Fact>
+    Public Sub SubmitBugOpensADraftToSupportInOutlook()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim strDrafts As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "OfficeStandIn", "Outlook", "Personal Folders", "Drafts")
+        Dim lstBefore As String() = If(IO.Directory.Exists(strDrafts), IO.Directory.GetFiles(strDrafts), New String() {})
+
+        Menu(frm, "mnuHelp", "SubmitBugToolStripMenuItem").PerformClick()
+
+        Dim strDraft As String = IO.File.ReadAllText(IO.Directory.GetFiles(strDrafts).Except(lstBefore).Single())
+        Assert.Contains("support@helpdesk.example", strDraft)
+        Assert.Contains("I Found a Bug!", strDraft)
+        Assert.Contains("Problem Description:", strDraft)
+    End Sub
+
+    <Fact>
     Public Sub ReportsMenuRunsContactHistoryForTheChosenClient()
         Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
         Dim objData As New DorvaTor.DataAccess(Connection(frm))
