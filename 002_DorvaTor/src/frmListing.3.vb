@@ -606,6 +606,11 @@ Partial Public Class frmListing
         Return objAppointment.Key
     End Function
 
+    Private Sub btnChangePostCodeFormat_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnChangePostCodeFormat.Click
+        Dim frm As New frmFormatPickerPostCode(txtPostCode, txtPostCode.Mask)
+        frm.ShowDialog()
+    End Sub
+
     Private Sub btnAddImage_Click(ByVal sender As Object, _
                                   ByVal e As System.EventArgs) Handles btnAddImage.Click
         If openImageFile.ShowDialog() = DialogResult.OK Then

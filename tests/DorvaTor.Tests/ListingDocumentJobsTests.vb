@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
-'The listing window's remuneration, next open house and double-ended buyer, and the document window
-'opening its file, on the main window's database.
+'The listing window's remuneration, next open house, double-ended buyer and post code format, and
+'the document window opening its file, on the main window's database.
 <Collection("User folder")>
 Public Class ListingDocumentJobsTests
 
@@ -91,6 +91,22 @@ Public Class ListingDocumentJobsTests
         End Using
 
         Assert.Equal("c2", DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "DoubleEndedClientID", "Address = ""5 Pine St""", strConn, "", ""))
+    End Sub
+
+    <Fact>
+    Public Sub PostCodeFormatChosenForTheListingIsSavedWithItsPostCode()
+        Dim strConn As String = TwoClients()
+        Using frm As DorvaTor.frmListing = NewListing()
+            ClientWindowTests.AnsweringWindow(Of DorvaTor.frmFormatPickerPostCode)(Sub(frmPicker)
+                                                                                       Find(Of RadioButton)(frmPicker, "optPostCodeUSA").Checked = True
+                                                                                       Find(Of Button)(frmPicker, "btnOK").PerformClick()
+                                                                                   End Sub, Sub() Find(Of Button)(frm, "btnChangePostCodeFormat").PerformClick())
+            Find(Of MaskedTextBox)(frm, "txtPostCode").Text = "90210"
+            Find(Of Button)(frm, "btnOK").PerformClick()
+        End Using
+
+        Assert.Equal("#####", DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "PostCodeMask", "Address = ""5 Pine St""", strConn, "", ""))
+        Assert.Equal("90210", DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "PostCode", "Address = ""5 Pine St""", strConn, "", ""))
     End Sub
 
     <Fact>
