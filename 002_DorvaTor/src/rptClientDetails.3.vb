@@ -12,6 +12,15 @@ Partial Public Class rptClientDetails
 
 #Region "Class Members"
 
+    ''' <summary>
+    ''' A column of the reader, or Nothing where it is null, as the listing's and the purchase's
+    ''' columns are for a client who has none: Nothing formats as "" and converts to False.
+    ''' </summary>
+    Private Function Field(ByVal argName As String) As Object
+        If IsDBNull(mobjDR(argName)) Then Return Nothing
+        Return mobjDR(argName)
+    End Function
+
 #End Region
 
 #Region "Events"
@@ -42,18 +51,18 @@ Partial Public Class rptClientDetails
         txtCountry.Text = mobjDR("Country.Name").ToString
         txtCellular.Text = mobjDR("Cellular").ToString
         txtFax.Text = mobjDR("FaxNumber").ToString
-        txtCompanyEmployer.Text = CStr(mobjDR("EmployerCompany"))
+        txtCompanyEmployer.Text = CStr(Field("EmployerCompany"))
         ' The "dd-MMM-yyyy" pattern spells the month as an abbreviated name, so the text follows
         ' the current culture's month names.
-        txtDateOfBirth.Text = Format(mobjDR("DateOfBirth"), "dd-MMM-yyyy")
+        txtDateOfBirth.Text = Format(Field("DateOfBirth"), "dd-MMM-yyyy")
         ' Currency uses the current culture. For example, 1234.5 prints as "$1,234.50" under
         ' en-US.
-        txtSalary.Text = Format(mobjDR("Salary"), "C")
+        txtSalary.Text = Format(Field("Salary"), "C")
         txtPayFreq.Text = mobjDR("PayFreqName").ToString
         txtType.Text = mobjDR("TypeDescr").ToString
 
-        ' CBool needs a non-null value, so ActiveFlag, HotProspect, CurrentlyListed, IsPurchased,
-        ' PrimaryResidence, IsDoubleEnded and Prequalified must never be null in the query.
+        ' ActiveFlag and HotProspect are never null; the other flags come from the joined listing
+        ' and purchase, and read as False where the client has none.
         If CBool(mobjDR("ActiveFlag")) Then
             txtIsActive.Text = "Yes"
         Else
@@ -68,10 +77,10 @@ Partial Public Class rptClientDetails
 
         ' Listed takes precedence over sold, so the two boxes are never both checked by this
         ' block.
-        If CBool(mobjDR("CurrentlyListed")) Then
+        If CBool(Field("CurrentlyListed")) Then
             chkCurrentlyListed.Checked = True
             chkCurrentlySold.Checked = False
-        ElseIf CBool(mobjDR("CurrentlySold")) Then
+        ElseIf CBool(Field("CurrentlySold")) Then
             chkCurrentlySold.Checked = True
             chkCurrentlyListed.Checked = False
         End If
@@ -80,7 +89,7 @@ Partial Public Class rptClientDetails
         txtLenderTelephone.Text = mobjDR("BusinessTelephone").ToString
         txtLenderFax.Text = mobjDR("BusinessFax").ToString
 
-        If CBool(mobjDR("IsPurchased")) Then
+        If CBool(Field("IsPurchased")) Then
             chkPurchasedCompleted.Checked = True
         Else
             chkPurchasedCompleted.Checked = False
@@ -93,13 +102,13 @@ Partial Public Class rptClientDetails
         txtYearBuilt.Text = mobjDR("YearBuilt").ToString
         txtMLSNum.Text = mobjDR("MLSNumbers").ToString
 
-        If CBool(mobjDR("PrimaryResidence")) Then
+        If CBool(Field("PrimaryResidence")) Then
             txtPrimaryResidence.Text = "Yes"
         Else
             txtPrimaryResidence.Text = "No"
         End If
 
-        If CBool(mobjDR("IsDoubleEnded")) Then
+        If CBool(Field("IsDoubleEnded")) Then
             txtDoubleEnded.Text = "Yes"
             ' A double-ended deal shows the other client's name by looking up DoubleEndedClientID
             ' in CUSTOMER, once per row, instead of reading it from this row. Otherwise the name
@@ -126,10 +135,10 @@ Partial Public Class rptClientDetails
         txtLegalRelationship.Text = mobjDR("LegalRelationship").ToString
         txtMovingTo.Text = mobjDR("MovingTo").ToString
         txtPlanningToSell.Text = mobjDR("PlanningToSell").ToString
-        txtListingPrice.Text = Format(mobjDR("ListingPrice"), "C")
-        txtListingDate.Text = Format(mobjDR("HomeListingDate"), "dd-MMM-yyyy")
-        txtDateOfSale.Text = Format(mobjDR("HomeSaleDate"), "dd-MMM-yyyy")
-        txtSalePrice.Text = Format(mobjDR("HomeSalePrice"), "C")
+        txtListingPrice.Text = Format(Field("ListingPrice"), "C")
+        txtListingDate.Text = Format(Field("HomeListingDate"), "dd-MMM-yyyy")
+        txtDateOfSale.Text = Format(Field("HomeSaleDate"), "dd-MMM-yyyy")
+        txtSalePrice.Text = Format(Field("HomeSalePrice"), "C")
         txtSaleNotes.Text = mobjDR("HomeSaleNotes").ToString
         txtPrimaryCity.Text = mobjDR("PrimaryCity").ToString
         ' PROVINCE_1 and PROVINCE_2 are separate joins of the province table. They give the
@@ -142,7 +151,7 @@ Partial Public Class rptClientDetails
         txtMLSNumbers.Text = mobjDR("MLSAreas").ToString
         txtSchoolDistrict.Text = mobjDR("SchoolDistrict").ToString
 
-        If CBool(mobjDR("Prequalified")) Then
+        If CBool(Field("Prequalified")) Then
             txtPrequalified.Text = "Yes"
         Else
             txtPrequalified.Text = "No"
@@ -151,8 +160,8 @@ Partial Public Class rptClientDetails
         txtLenderCompany.Text = mobjDR("CompanyName").ToString
         txtLenderAddress.Text = mobjDR("CompanyAddress").ToString
         txtLenderContactName.Text = mobjDR("LoanOfficerName").ToString
-        txtMinPrice.Text = Format(mobjDR("MinPrice"), "C")
-        txtMaxPrice.Text = Format(mobjDR("MaxPrice"), "C")
+        txtMinPrice.Text = Format(Field("MinPrice"), "C")
+        txtMaxPrice.Text = Format(Field("MaxPrice"), "C")
         ' The _1 aliases are the buyer's wanted property type, home style and parking. The
         ' unsuffixed tables describe the home the client owns.
         txtBuyerPropertyType.Text = mobjDR("PROPERTYTYPE_1.PropertyType").ToString
@@ -164,8 +173,8 @@ Partial Public Class rptClientDetails
         txtPlanningToBuy.Text = mobjDR("PlanningToBuy").ToString
         txtMinBathroomsFull.Text = mobjDR("MinFullBathrooms").ToString
         txtMinBedroomsHalf.Text = mobjDR("MinHalfBathrooms").ToString
-        txtPurchaseDate.Text = Format(mobjDR("PurchaseDate"), "dd-MMM-yyyy")
-        txtPurchasePrice.Text = Format(mobjDR("PurchasePrice"), "C")
+        txtPurchaseDate.Text = Format(Field("PurchaseDate"), "dd-MMM-yyyy")
+        txtPurchasePrice.Text = Format(Field("PurchasePrice"), "C")
         txtPurchaseNotes.Text = mobjDR("HomePurchaseNotes").ToString
         txtBuyerNotes.Text = mobjDR("BuyerNotes").ToString
 

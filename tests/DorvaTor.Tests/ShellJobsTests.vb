@@ -159,6 +159,28 @@ Public Class ShellJobsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ClientDetailsReportShowsTheClientChosenInTheViewer()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Using frmClient As New DorvaTor.frmClientsV2(Nothing, DorvaTor.Enumerations.DialogMode.NewRecord, frm.tabBaseCollection, Nothing, False)
+            frmClient.Show()
+            Find(Of TextBox)(frmClient, "txtFirstName").Text = "Ann"
+            Find(Of TextBox)(frmClient, "txtLastName").Text = "Lee"
+            Find(Of TextBox)(frmClient, "txtEmployerOrCompany").Text = "Prairie Realty"
+            DatabaseTests.AnsweringMessageBoxes(Sub() Find(Of Button)(frmClient, "OK_Button").PerformClick())
+        End Using
+
+        Menu(frm, "mnuReports", "ClientDetailReportToolStripMenuItem").PerformClick()
+        Using objViewer As DorvaTor.frmReportViewer = Application.OpenForms.OfType(Of DorvaTor.frmReportViewer)().Single()
+            Dim cboClient As ComboBox = Find(Of ComboBox)(objViewer, "cboClient")
+            cboClient.SelectedIndex = cboClient.FindStringExact("Lee, Ann")
+            Find(Of Button)(objViewer, "btnRunReport").PerformClick()
+            Dim strText As String = String.Join(vbLf, Find(Of DataDynamics.ActiveReports.Viewer)(objViewer, "viewerReport").Document.Pages.Select(Function(p) p.GetText()))
+            Assert.Contains("Ann Lee", strText)
+            Assert.Contains("Prairie Realty", strText)
+        End Using
+    End Sub
+
     'The Reports bar's "Expenses by Account, Current Period" opens that report, as its menu item does.
     <Fact>
     Public Sub ReportsBarOpensTheCurrentPeriodExpenseReport()
