@@ -43,6 +43,9 @@ Partial Public Class frmListing
             cboGeneralCondition.SelectedIndex = frmMain.objCulture.DefaultPropertyCondition
             txtCity.Text = frmMain.objCulture.DefaultCity
             txtPostCode.Mask = frmMain.objCulture.PostCodeMask
+            ' The dates start at today, as the client window's do; a listing expires 60 days after it is listed.
+            cboListingDate.Value = Today : cboSaleDate.Value = Today : cboPossessionDate.Value = Today
+            cboListingExpiryDate.Value = Today.AddDays(60)
         Else
             mobjObjectID = argListingID
             PopulateData(argListingID)

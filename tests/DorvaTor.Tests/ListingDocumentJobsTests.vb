@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
-'The listing window's remuneration, next open house, double-ended buyer and post code format, and
-'the document window opening its file, on the main window's database.
+'The listing window's dates, remuneration, next open house, double-ended buyer and post code format,
+'and the document window opening its file, on the main window's database.
 <Collection("User folder")>
 Public Class ListingDocumentJobsTests
 
@@ -28,6 +28,18 @@ Public Class ListingDocumentJobsTests
         Find(Of TextBox)(frm, "txtAddress1").Text = "5 Pine St"
         Return frm
     End Function
+
+    <Fact>
+    Public Sub NewListingIsListedTodayAndIsNotAmongTheExpiredOnes()
+        Dim strConn As String = TwoClients()
+        Using frm As DorvaTor.frmListing = NewListing()
+            Find(Of CheckBox)(frm, "chkCurrentlyListed").Checked = True
+            Find(Of Button)(frm, "btnOK").PerformClick()
+        End Using
+
+        Assert.Equal(Today, CDate(DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "HomeListingDate", "Address = ""5 Pine St""", strConn, "", "")))
+        Assert.Equal(0L, DorvaTor.Culture.GetRecordCount("CUSTOMER_HOME", "ListingExpiryDate < Now()", strConn))
+    End Sub
 
     <Fact>
     Public Sub ListingRemunerationIsWorkedOutOnTheListPriceAtTheListingsOwnRate()
