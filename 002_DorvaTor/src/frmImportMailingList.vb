@@ -232,7 +232,7 @@ Public Class frmImportMailingList
 
             Me.dataGrid.SuspendLayout()
 
-            For lngRowIndex As Long = 0 To Me.dataGrid.Rows.Count - 1
+            For lngRowIndex As Long = 1 To Me.dataGrid.Rows.Count - 1
 
                 Me.dataGrid.Rows(CInt(lngRowIndex)).Cells(0).Value = Me.dataGrid.Rows(0).Cells(0).Value
 
