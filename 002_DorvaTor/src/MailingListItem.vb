@@ -18,7 +18,7 @@ Public Class MailingListItem
     End Property
 
     Public Sub New(ByRef argCulture As Culture)
-        MyBase.New(argCulture, TABLENAME, frmMain.objCulture.DatabaseConnString)
+        MyBase.New(argCulture, TABLENAME, argCulture.DatabaseConnString)
         ' MailingListID is a listed column, but this class has no property for it.
         Me.ColumnList = "MailingListID,EmailAddress"
     End Sub

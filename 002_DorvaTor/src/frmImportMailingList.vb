@@ -23,6 +23,8 @@ Public Class frmImportMailingList
     Private m_objMappedOtherContacts As New ArrayList
     Private m_Type As Enumerations.ContactMapperType
     Private mobjMailingListIDs As New ArrayList
+    ' The main window's settings, taken here on its thread: the addresses are saved on a worker thread.
+    Private mobjCulture As Culture = My.Forms.frmMain.objCulture
 
     Public Sub New( _
         ByVal argEmails As ArrayList)
@@ -198,7 +200,7 @@ Public Class frmImportMailingList
 
             If Me.dataGrid.Rows(CInt(lngRowIndex)).Cells(0).Value = True Then
 
-                Dim objListItem As New MailingListItem(My.Forms.frmMain.objCulture)
+                Dim objListItem As New MailingListItem(mobjCulture)
 
                 For X = 1 To Me.dataGrid.Columns.Count - 1
 

@@ -369,7 +369,7 @@ Partial Public Class frmMain
 
 #Region " Import Methods "
 
-    Private Sub toolImportOutlookContacts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub toolImportOutlookContacts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolImportOutlookContacts.Click
         Dim formContacts As New frmImportOutlookContacts
         formContacts.ShowDialog()
     End Sub

@@ -146,6 +146,7 @@ Partial Class frmMain
 		Me.toolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
 		Me.toolShowTabs = New System.Windows.Forms.ToolStripButton()
 		Me.toolImportContacts = New System.Windows.Forms.ToolStripButton()
+		Me.toolImportOutlookContacts = New System.Windows.Forms.ToolStripButton()
 		Me.toolDashboard = New System.Windows.Forms.ToolStripButton()
 		Me.HelpToolStripButton = New System.Windows.Forms.ToolStripButton()
 		Me.mainToolbar.ContentPanel.SuspendLayout()
@@ -495,7 +496,7 @@ Partial Class frmMain
 		'toolstripMain
 		'
 		Me.toolstripMain.Dock = System.Windows.Forms.DockStyle.None
-		Me.toolstripMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolOpen, Me.SaveToolStripButton, Me.PrintToolStripButton, Me.toolStripSeparator, Me.CutToolStripButton, Me.CopyToolStripButton, Me.PasteToolStripButton, Me.toolStripSeparator1, Me.toolShowTabs, Me.toolImportContacts, Me.toolDashboard, Me.HelpToolStripButton, Me.toolReminderNotif})
+		Me.toolstripMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolOpen, Me.SaveToolStripButton, Me.PrintToolStripButton, Me.toolStripSeparator, Me.CutToolStripButton, Me.CopyToolStripButton, Me.PasteToolStripButton, Me.toolStripSeparator1, Me.toolShowTabs, Me.toolImportContacts, Me.toolImportOutlookContacts, Me.toolDashboard, Me.HelpToolStripButton, Me.toolReminderNotif})
 		Me.toolstripMain.Location = New System.Drawing.Point(3, 24)
 		Me.toolstripMain.Name = "toolstripMain"
 		Me.toolstripMain.CanOverflow = False
@@ -555,6 +556,12 @@ Partial Class frmMain
 		Me.toolImportContacts.Name = "toolImportContacts"
 		Me.toolImportContacts.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
 		Me.toolImportContacts.Text = "Import Contacts"
+		'
+		'toolImportOutlookContacts
+		'
+		Me.toolImportOutlookContacts.Name = "toolImportOutlookContacts"
+		Me.toolImportOutlookContacts.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+		Me.toolImportOutlookContacts.Text = "Import Outlook Contacts"
 		'
 		'toolDashboard
 		'
@@ -861,4 +868,5 @@ Partial Class frmMain
 	Friend WithEvents TaskTypesToolStripMenuItem As ToolStripMenuItem
 	Friend WithEvents timerReminders As Timer
 	Friend WithEvents toolReminderNotif As ToolStripLabel
+	Friend WithEvents toolImportOutlookContacts As ToolStripButton
 End Class

@@ -17,12 +17,6 @@ Public Class ImportExportJobsTests
         End While
     End Sub
 
-    'The main window's Culture (frmMain.objCulture of the default instance).
-    Private Shared Function MainWindowCulture() As DorvaTor.Culture
-        Dim objForms As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Return GetType(DorvaTor.frmMain).GetField("objCulture", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objForms.GetType().GetProperty("frmMain").GetValue(objForms))
-    End Function
-
     <Fact>
     Public Sub ActImportSavesTheCheckedRowsAsClientsUnderTheChosenFields()
         Dim strConnection As String = BaseDialogTests.MainWindowDatabase()
@@ -46,13 +40,9 @@ Public Class ImportExportJobsTests
         Assert.Equal({"Bob Ray  bob@example.com"}, From r In objRows.Rows.Cast(Of DataRow)() Select String.Join(" ", r.ItemArray.Select(Function(v) DorvaTor.DataAccess.DBNz(v))))
     End Sub
 
-
     <Fact>
     Public Sub MailingListImportSavesTheTickedAddressesIntoTheChosenList()
-        ' The import saves on a worker thread, whose own main window reads the database of the user's folder.
         Dim strConnection As String = BaseDialogTests.MainWindowDatabase()
-        strConnection = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Environment.GetEnvironmentVariable("XDG_CONFIG_HOME"), "DorvaTor", "database.mdb") & ";"
-        MainWindowCulture().DatabaseConnString = strConnection
         Using objConnection As New JetSqlite.JetConnection(strConnection)
             objConnection.Open()
             objConnection.Execute("INSERT INTO MAILINGLIST (ID, Name) VALUES ('ml1', 'Buyers')")
@@ -73,6 +63,62 @@ Public Class ImportExportJobsTests
 
         Dim objRows As DataTable = New DorvaTor.DataAccess(strConnection).GetDataSet("SELECT MailingListID, EmailAddress FROM MAILINGLISTITEM ORDER BY EmailAddress", "MAILINGLISTITEM").Tables(0)
         Assert.Equal({"ml1 ann@example.com", "ml1 bob@example.com"}, From r In objRows.Rows.Cast(Of DataRow)() Select String.Join(" ", r.ItemArray))
+    End Sub
+
+
+    <Fact>
+    Public Sub ImportOutlookContactsOnTheToolbarOpensTheOutlookImport()
+        Dim strFolder As String = Path.Combine(Path.GetTempPath(), "io-outlook-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Path.Combine(strFolder, "Outlook", "Personal Folders", "Contacts"))
+        File.WriteAllText(Path.Combine(strFolder, "Outlook", "Personal Folders", "Contacts", "1.xml"), "<ContactItem><FileAs>Lee, Ann</FileAs><FirstName>Ann</FirstName><LastName>Lee</LastName></ContactItem>")
+        Environment.SetEnvironmentVariable("OFFICE_STANDIN_DIR", strFolder)
+        BaseDialogTests.MainWindowDatabase()
+        Dim objForms As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim objMain As Object = objForms.GetType().GetProperty("frmMain").GetValue(objForms)
+
+        Dim strOpened As String = ""
+        Try
+            Using objTimer As New Timer() With {.Interval = 100}
+                AddHandler objTimer.Tick, Sub()
+                                              For Each objForm As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                                  strOpened &= objForm.GetType().Name & " " & CType(objForm.Controls.Find("lstSourceContacts", True)(0), ListView).Items(0).Text
+                                                  objForm.Close()
+                                              Next
+                                          End Sub
+                objTimer.Start()
+                CType(GetType(DorvaTor.frmMain).GetProperty("toolImportOutlookContacts", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objMain), ToolStripButton).PerformClick()
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("OFFICE_STANDIN_DIR", Nothing)
+            Directory.Delete(strFolder, True)
+        End Try
+        Assert.Equal("frmImportOutlookContacts Lee, Ann", strOpened)
+    End Sub
+
+    <Fact>
+    Public Sub ExportListToExcelOfATabWritesTheRowsItShows()
+        Dim strFolder As String = Path.Combine(Path.GetTempPath(), "io-excel-" & Guid.NewGuid.ToString("N"))
+        Environment.SetEnvironmentVariable("OFFICE_STANDIN_DIR", strFolder)
+        Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("Excel.Application").Close()
+        Using objConnection As New JetSqlite.JetConnection(BaseDialogTests.MainWindowDatabase())
+            objConnection.Open()
+            objConnection.Execute("INSERT INTO REMINDER (ID, Title, Description) VALUES ('r1', 'Call the bank', 'Rates')")
+        End Using
+
+        Dim lines As String()
+        Try
+            Using frm As New Form, tab As New DorvaTor.tabReminders()
+                frm.Controls.Add(tab)
+                frm.Show()
+                tab.RefreshGrid()
+                CType(GetType(DorvaTor.tabTabBase).GetProperty("ExportListToExcelToolStripMenuItem", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(tab), ToolStripMenuItem).PerformClick()
+            End Using
+            lines = File.ReadAllLines(Path.Combine(strFolder, "Book1.txt"))
+        Finally
+            Environment.SetEnvironmentVariable("OFFICE_STANDIN_DIR", Nothing)
+            If Directory.Exists(strFolder) Then Directory.Delete(strFolder, True)
+        End Try
+        Assert.Contains(lines, Function(l) l.StartsWith("r1" & vbTab) AndAlso l.Contains(vbTab & "Call the bank" & vbTab))
     End Sub
 
 End Class
