@@ -169,6 +169,11 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
+        ' The right click that opened this menu selected the pinned button under it.
+        buttonbarMain.Groups("Files").Items.Remove(buttonbarMain.SelectedItem)
+    End Sub
+
     Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
         Help.ShowHelp(Me, objCulture.HelpProvider.HelpNamespace)
     End Sub

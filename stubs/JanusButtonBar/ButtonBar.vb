@@ -143,6 +143,11 @@ Public Class ButtonBarItemCollection
         List.Add(item)
         mGroup.Repaint()
     End Sub
+
+    Public Sub Remove(item As ButtonBarItem)
+        List.Remove(item)
+        mGroup.Repaint()
+    End Sub
 End Class
 
 Public Class ButtonBarGroup

@@ -87,6 +87,29 @@ Public Class ShellJobsTests
         Assert.Empty(frm.tabBaseCollection)
     End Sub
 
+    'A document row dropped on the Files group is pinned there; the pin's right-click Delete takes it off.
+    <Fact>
+    Public Sub DocumentDroppedOnFilesIsPinnedAndDeleteUnpinsIt()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim bar As Janus.Windows.ButtonBar.ButtonBar = Find(Of Janus.Windows.ButtonBar.ButtonBar)(frm, "buttonbarMain")
+        bar.SelectedGroup = bar.Groups("Files")
+        Dim tblDocuments As New DataTable()
+        For Each strColumn As String In {"ID", "File Name", "Location", "Description"}
+            tblDocuments.Columns.Add(strColumn)
+        Next
+        tblDocuments.Rows.Add("d1", "offer.txt", "/tmp/offer.txt", "Offer letter")
+        Dim objDrop As New DragEventArgs(New DataObject(tblDocuments.DefaultView(0)), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+        GetType(DorvaTor.frmMain).GetMethod("buttonbarMain_DragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {bar, objDrop})
+        Dim objPinned As Janus.Windows.ButtonBar.ButtonBarItem = bar.Groups("Files").Items("CUSTOMDOCLINK_d1")
+        Assert.Equal("offer.txt", objPinned.Text)
+
+        bar.SelectedItem = objPinned
+        CType(GetType(DorvaTor.frmMain).GetProperty("DeleteToolStripMenuItem", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), ToolStripMenuItem).PerformClick()
+
+        Assert.Null(bar.Groups("Files").Items("CUSTOMDOCLINK_d1"))
+        Assert.NotNull(bar.Groups("Files").Items("Documents"))
+    End Sub
+
     'The start and the reminder timer pop up each due reminder; Dismiss marks it shown.
     <Fact>
     Public Sub DueReminderPopsUpAndDismissMarksItShown()
