@@ -178,12 +178,12 @@ Public Class ImageGallery : Inherits System.Windows.Forms.UserControl
 		objPictureBox.Height = Me.m_intImageHeight
 		objPictureBox.Width = Me.m_intImageWidth
 		objPictureBox.BorderStyle = BorderStyle.FixedSingle
+		objPictureBox.Tag = argLocation
 
 		'Takes care of nonexistent files.
 		If File.Exists(argLocation) Then
 			' The thumbnail is scaled to exactly the box size, so the aspect ratio is not kept.
 			objPictureBox.Image = Image.FromFile(argLocation).GetThumbnailImage(objPictureBox.Width, objPictureBox.Height, Callback, CallbackData)
-			' The tooltip text doubles as the selection value read back into SelectedImage.
 			ToolTip1.SetToolTip(objPictureBox, argLocation)
 		Else
 			' Size mode matters only for the placeholder, since real thumbnails already match the
@@ -217,8 +217,8 @@ Public Class ImageGallery : Inherits System.Windows.Forms.UserControl
 
 		'Store the selection as the selectedpicturebox and externally available variable of this control
 		m_selectedPicbox = objPictureBox
-		' For a missing file this is the path followed by " cannot be loaded".
-		m_selectedImage = Me.ToolTip1.GetToolTip(objPictureBox)
+		' The path itself, also for a missing file, so the selection can be deleted.
+		m_selectedImage = CStr(objPictureBox.Tag)
 
 		Me.ResumeLayout()
 	End Sub
@@ -237,7 +237,7 @@ Public Class ImageGallery : Inherits System.Windows.Forms.UserControl
 
 			'Store the selection as the selectedpicturebox and externally available variable of this control
 			m_selectedPicbox = objPictureBox
-			m_selectedImage = Me.ToolTip1.GetToolTip(objPictureBox)
+			m_selectedImage = CStr(objPictureBox.Tag)
 		End If
 	End Sub
 

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
-'The listing window's dates, remuneration, next open house, double-ended buyer and post code format,
-'and the document window opening its file, on the main window's database.
+'The listing window's dates, remuneration, next open house, double-ended buyer, post code format and
+'photos, and the document window opening its file, on the main window's database.
 <Collection("User folder")>
 Public Class ListingDocumentJobsTests
 
@@ -29,6 +29,16 @@ Public Class ListingDocumentJobsTests
         Return frm
     End Function
 
+    'Brings forward the listing window's page that holds the control, as the user does.
+    Private Shared Sub ShowPageOf(ByVal frm As Form, ByVal strControl As String)
+        Dim objPage As Control = Find(Of Control)(frm, strControl)
+        Do Until TypeOf objPage Is TabPage
+            objPage = objPage.Parent
+        Loop
+        Find(Of TabControl)(frm, "tabListing").SelectedTab = objPage
+        Application.DoEvents()
+    End Sub
+
     <Fact>
     Public Sub NewListingIsListedTodayAndIsNotAmongTheExpiredOnes()
         Dim strConn As String = TwoClients()
@@ -46,12 +56,7 @@ Public Class ListingDocumentJobsTests
         TwoClients()
         Using frm As DorvaTor.frmListing = NewListing()
             ' The rates take part once the user has shown them.
-            Dim objPage As Control = Find(Of Control)(frm, "ListingCommissionCtl")
-            Do Until TypeOf objPage Is TabPage
-                objPage = objPage.Parent
-            Loop
-            Find(Of TabControl)(frm, "tabListing").SelectedTab = objPage
-            Application.DoEvents()
+            ShowPageOf(frm, "ListingCommissionCtl")
             Find(Of CheckBox)(frm, "chkCurrentlyListed").Checked = True
             Find(Of TextBox)(frm, "txtListingPrice").Text = "300000"
             Find(Of CheckBox)(frm, "chkOverride").Checked = True
@@ -119,6 +124,28 @@ Public Class ListingDocumentJobsTests
 
         Assert.Equal("#####", DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "PostCodeMask", "Address = ""5 Pine St""", strConn, "", ""))
         Assert.Equal("90210", DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "PostCode", "Address = ""5 Pine St""", strConn, "", ""))
+    End Sub
+
+    <Fact>
+    Public Sub PhotoWhoseFileIsGoneCanBeDeletedFromTheListing()
+        Dim strConn As String = TwoClients()
+        Dim strPhoto As String = IO.Path.GetTempFileName()
+        Using bmp As New Bitmap(8, 8)
+            bmp.Save(strPhoto, Imaging.ImageFormat.Png)
+        End Using
+        Using frm As DorvaTor.frmListing = NewListing()
+            ShowPageOf(frm, "homePhotos")
+            Dim objPhotos As DorvaTor.ImageGallery = Find(Of DorvaTor.ImageGallery)(frm, "homePhotos")
+            objPhotos.AddImage(strPhoto)
+            ' The photo added last is the one selected.
+            objPhotos.AddImage("/gone/front.jpg")
+            Find(Of Button)(frm, "btnDeleteImage").PerformClick()
+            Find(Of Button)(frm, "btnOK").PerformClick()
+        End Using
+
+        Dim strListingID As String = DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "ID", "Address = ""5 Pine St""", strConn, "", "")
+        Assert.Equal(1L, DorvaTor.Culture.GetRecordCount("LISTING_HOMEPHOTOS", "ListingID = """ & strListingID & """", strConn))
+        Assert.Equal(strPhoto, DorvaTor.Culture.GetTextField("LISTING_HOMEPHOTOS", "ImageFilePath", "ListingID = """ & strListingID & """", strConn, "", ""))
     End Sub
 
     <Fact>
