@@ -134,7 +134,7 @@ Public Class frmPriority
     End Sub
 
 
-    Private Sub TextFieldsChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextFieldsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCode.TextChanged
 
         If mblnDoneLoading = True Then
             mblnDirty = True

@@ -124,7 +124,7 @@ Public Class frmSeverity
     End Sub
 
 
-    Private Sub TextFieldsChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextFieldsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCode.TextChanged
         If mblnDoneLoading = True Then
             mblnDirty = True
         End If

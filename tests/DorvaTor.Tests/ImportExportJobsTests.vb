@@ -121,4 +121,44 @@ Public Class ImportExportJobsTests
         Assert.Contains(lines, Function(l) l.StartsWith("r1" & vbTab) AndAlso l.Contains(vbTab & "Call the bank" & vbTab))
     End Sub
 
+
+    <Fact>
+    Public Sub ClosingAPriorityWithATypedCodeAsksToSaveItAndSavesOnYes()
+        Dim strConnection As String = BaseDialogTests.MainWindowDatabase()
+        Using frm As New DorvaTor.frmPriority(DorvaTor.Enumerations.DialogMode.NewRecord)
+            frm.Show()
+            frm.Controls.Find("txtCode", True)(0).Text = "Urgent"
+            Assert.Equal(1, DatabaseTests.AnsweringMessageBoxes(Sub() frm.Close(), "Yes"))
+        End Using
+        Assert.Equal(1L, DorvaTor.Culture.GetRecordCount("PRIORITY", "Priority = ""Urgent""", strConnection))
+    End Sub
+
+
+    <Fact>
+    Public Sub PrintListOfATabPreviewsItsGridWithNumberedPages()
+        Using objConnection As New JetSqlite.JetConnection(BaseDialogTests.MainWindowDatabase())
+            objConnection.Open()
+            objConnection.Execute("INSERT INTO REMINDER (ID, Title) VALUES ('r1', 'Call the bank')")
+        End Using
+        Using frm As New Form, tab As New DorvaTor.tabReminders()
+            frm.Controls.Add(tab)
+            frm.Show()
+            tab.RefreshGrid()
+            Dim doc As Janus.Windows.GridEX.GridEXPrintDocument = GetType(DorvaTor.tabTabBase).GetProperty("GridEXPrintDocument1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(tab)
+            Dim pages As New List(Of String)
+            AddHandler doc.PrintPage, Sub(sender, e) pages.Add(doc.PageFooterRight)
+            Using objTimer As New Timer() With {.Interval = 200}
+                AddHandler objTimer.Tick, Sub()
+                                              For Each objPreview As PrintPreviewDialog In Application.OpenForms.OfType(Of PrintPreviewDialog)().Where(Function(f) pages.Count > 0).ToList()
+                                                  objPreview.Close()
+                                              Next
+                                          End Sub
+                objTimer.Start()
+                CType(GetType(DorvaTor.tabTabBase).GetProperty("PrintListToolStripMenuItem", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(tab), ToolStripMenuItem).PerformClick()
+            End Using
+            Assert.Equal(1, doc.GridEX.RowCount)
+            Assert.Equal("Page 1 of 1", pages(0))
+        End Using
+    End Sub
+
 End Class
