@@ -87,6 +87,45 @@ Public Class ShellJobsTests
         Assert.Empty(frm.tabBaseCollection)
     End Sub
 
+    'Runs the job while a timer fills each file dialog it opens with the file name and accepts it, and
+    'answers each message box with the answer.
+    Private Shared Sub AnsweringFileDialogs(ByVal strFile As String, ByVal strAnswer As String, ByVal job As Action)
+        Using objTimer As New Timer() With {.Interval = 150}
+            AddHandler objTimer.Tick, Sub()
+                                          For Each objForm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                              If objForm.GetType().Name = "MessageBoxForm" Then
+                                                  Dim objButton As Button = objForm.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = strAnswer)
+                                                  If objButton IsNot Nothing Then objButton.PerformClick() Else objForm.Close()
+                                              ElseIf objForm.Modal AndAlso TypeOf objForm.AcceptButton Is Button AndAlso AllControls(objForm).OfType(Of ComboBox)().Any(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown) Then
+                                                  AllControls(objForm).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
+                                                  CType(objForm.AcceptButton, Button).PerformClick()
+                                              End If
+                                          Next
+                                      End Sub
+            objTimer.Start()
+            job()
+        End Using
+    End Sub
+
+    'Save writes the program's database to the file chosen; Open copies a chosen file over the
+    'program's database (here the fresh copy in the main window's user folder).
+    <Fact>
+    Public Sub ToolbarSaveWritesTheDatabaseAndOpenReadsItBack()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim objData As New DorvaTor.DataAccess(Connection(frm))
+        objData.blnExecuteSQL("INSERT INTO PRIORITY (ID, Priority, SortOrdinal) VALUES (""pb"", ""From the backup"", 9)")
+        objData.Close()
+        Dim strBackup As String = IO.Path.Combine(IO.Path.GetTempPath(), "dorvator-backup-" & Guid.NewGuid().ToString() & ".mdb")
+        Dim strip As ToolStrip = Find(Of ToolStrip)(frm, "toolstripMain")
+
+        AnsweringFileDialogs(strBackup, "OK", Sub() strip.Items("SaveToolStripButton").PerformClick())
+        Assert.Equal("From the backup", DorvaTor.Culture.GetTextField("PRIORITY", "Priority", "ID = ""pb""", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strBackup & ";", "", ""))
+
+        AnsweringFileDialogs(strBackup, "Yes", Sub() strip.Items("toolOpen").PerformClick())
+        Dim strProgramDatabase As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "DorvaTor", "database.mdb")
+        Assert.Equal("From the backup", DorvaTor.Culture.GetTextField("PRIORITY", "Priority", "ID = ""pb""", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strProgramDatabase & ";", "", ""))
+    End Sub
+
     'A document row dropped on the Files group is pinned there; the pin's right-click Delete takes it off.
     <Fact>
     Public Sub DocumentDroppedOnFilesIsPinnedAndDeleteUnpinsIt()
