@@ -10,6 +10,11 @@ Public Class ShellJobsTests
         Return CType(frm.Controls.Find(name, True)(0), T)
     End Function
 
+    'A toolbar button of the main window (tabs have toolbars named as its own).
+    Private Shared Function Tool(ByVal frm As DorvaTor.frmMain, ByVal name As String) As ToolStripItem
+        Return CType(GetType(DorvaTor.frmMain).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), ToolStripItem)
+    End Function
+
     Private Shared Function Menu(ByVal frm As DorvaTor.frmMain, ByVal top As String, ByVal item As String) As ToolStripMenuItem
         Return CType(CType(frm.MainMenuStrip.Items(top), ToolStripMenuItem).DropDownItems.Find(item, True)(0), ToolStripMenuItem)
     End Function
@@ -32,8 +37,7 @@ Public Class ShellJobsTests
     Public Sub ToolbarAndViewMenuDashboardOpenOneTab()
         Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
         CloseAllTabs(frm)
-        Dim strip As ToolStrip = Find(Of ToolStrip)(frm, "toolstripMain")
-        strip.Items("toolDashboard").PerformClick()
+        Tool(frm, "toolDashboard").PerformClick()
         Menu(frm, "mnuView", "DashboardToolStripMenuItem").PerformClick()
         Assert.Equal("Dashboard", PageKeys(frm))
         Assert.Same(frm.tabBaseCollection("Dashboard"), frm.CurrentTab)
@@ -116,12 +120,11 @@ Public Class ShellJobsTests
         objData.blnExecuteSQL("INSERT INTO PRIORITY (ID, Priority, SortOrdinal) VALUES (""pb"", ""From the backup"", 9)")
         objData.Close()
         Dim strBackup As String = IO.Path.Combine(IO.Path.GetTempPath(), "dorvator-backup-" & Guid.NewGuid().ToString() & ".mdb")
-        Dim strip As ToolStrip = Find(Of ToolStrip)(frm, "toolstripMain")
 
-        AnsweringFileDialogs(strBackup, "OK", Sub() strip.Items("SaveToolStripButton").PerformClick())
+        AnsweringFileDialogs(strBackup, "OK", Sub() Tool(frm, "SaveToolStripButton").PerformClick())
         Assert.Equal("From the backup", DorvaTor.Culture.GetTextField("PRIORITY", "Priority", "ID = ""pb""", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strBackup & ";", "", ""))
 
-        AnsweringFileDialogs(strBackup, "Yes", Sub() strip.Items("toolOpen").PerformClick())
+        AnsweringFileDialogs(strBackup, "Yes", Sub() Tool(frm, "toolOpen").PerformClick())
         Dim strProgramDatabase As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "DorvaTor", "database.mdb")
         Assert.Equal("From the backup", DorvaTor.Culture.GetTextField("PRIORITY", "Priority", "ID = ""pb""", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strProgramDatabase & ";", "", ""))
     End Sub
