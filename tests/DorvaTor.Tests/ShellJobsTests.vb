@@ -10,6 +10,11 @@ Public Class ShellJobsTests
         Return CType(frm.Controls.Find(name, True)(0), T)
     End Function
 
+    'A toolbar button of the main window (tabs have toolbars named as its own).
+    Private Shared Function Tool(ByVal frm As DorvaTor.frmMain, ByVal name As String) As ToolStripItem
+        Return CType(GetType(DorvaTor.frmMain).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), ToolStripItem)
+    End Function
+
     Private Shared Function Menu(ByVal frm As DorvaTor.frmMain, ByVal top As String, ByVal item As String) As ToolStripMenuItem
         Return CType(CType(frm.MainMenuStrip.Items(top), ToolStripMenuItem).DropDownItems.Find(item, True)(0), ToolStripMenuItem)
     End Function
@@ -32,8 +37,7 @@ Public Class ShellJobsTests
     Public Sub ToolbarAndViewMenuDashboardOpenOneTab()
         Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
         CloseAllTabs(frm)
-        Dim strip As ToolStrip = Find(Of ToolStrip)(frm, "toolstripMain")
-        strip.Items("toolDashboard").PerformClick()
+        Tool(frm, "toolDashboard").PerformClick()
         Menu(frm, "mnuView", "DashboardToolStripMenuItem").PerformClick()
         Assert.Equal("Dashboard", PageKeys(frm))
         Assert.Same(frm.tabBaseCollection("Dashboard"), frm.CurrentTab)
@@ -85,6 +89,44 @@ Public Class ShellJobsTests
         objMenu.Items("mnuCloseTab").PerformClick()
         Assert.Equal("", PageKeys(frm))
         Assert.Empty(frm.tabBaseCollection)
+    End Sub
+
+    'Runs the job while a timer fills each file dialog it opens with the file name and accepts it, and
+    'answers each message box with the answer.
+    Private Shared Sub AnsweringFileDialogs(ByVal strFile As String, ByVal strAnswer As String, ByVal job As Action)
+        Using objTimer As New Timer() With {.Interval = 150}
+            AddHandler objTimer.Tick, Sub()
+                                          For Each objForm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                              If objForm.GetType().Name = "MessageBoxForm" Then
+                                                  Dim objButton As Button = objForm.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = strAnswer)
+                                                  If objButton IsNot Nothing Then objButton.PerformClick() Else objForm.Close()
+                                              ElseIf objForm.Modal AndAlso TypeOf objForm.AcceptButton Is Button AndAlso AllControls(objForm).OfType(Of ComboBox)().Any(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown) Then
+                                                  AllControls(objForm).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
+                                                  CType(objForm.AcceptButton, Button).PerformClick()
+                                              End If
+                                          Next
+                                      End Sub
+            objTimer.Start()
+            job()
+        End Using
+    End Sub
+
+    'Save writes the program's database to the file chosen; Open copies a chosen file over the
+    'program's database (here the fresh copy in the main window's user folder).
+    <Fact>
+    Public Sub ToolbarSaveWritesTheDatabaseAndOpenReadsItBack()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim objData As New DorvaTor.DataAccess(Connection(frm))
+        objData.blnExecuteSQL("INSERT INTO PRIORITY (ID, Priority, SortOrdinal) VALUES (""pb"", ""From the backup"", 9)")
+        objData.Close()
+        Dim strBackup As String = IO.Path.Combine(IO.Path.GetTempPath(), "dorvator-backup-" & Guid.NewGuid().ToString() & ".mdb")
+
+        AnsweringFileDialogs(strBackup, "OK", Sub() Tool(frm, "SaveToolStripButton").PerformClick())
+        Assert.Equal("From the backup", DorvaTor.Culture.GetTextField("PRIORITY", "Priority", "ID = ""pb""", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strBackup & ";", "", ""))
+
+        AnsweringFileDialogs(strBackup, "Yes", Sub() Tool(frm, "toolOpen").PerformClick())
+        Dim strProgramDatabase As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "DorvaTor", "database.mdb")
+        Assert.Equal("From the backup", DorvaTor.Culture.GetTextField("PRIORITY", "Priority", "ID = ""pb""", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strProgramDatabase & ";", "", ""))
     End Sub
 
     'A document row dropped on the Files group is pinned there; the pin's right-click Delete takes it off.
