@@ -23,8 +23,7 @@ Public Class frmImportMailingList
     Private m_objMappedOtherContacts As New ArrayList
     Private m_Type As Enumerations.ContactMapperType
     Private mobjMailingListIDs As New ArrayList
-    ' The main window's settings, read here on the window's thread: the import saves on a worker
-    ' thread, where My.Forms would build another main window.
+    ' The main window's settings, taken here on its thread: the addresses are saved on a worker thread.
     Private mobjCulture As Culture = My.Forms.frmMain.objCulture
 
     Public Sub New( _

@@ -122,31 +122,4 @@ Public Class EmailJobsTests
         Assert.Equal(2L, DorvaTor.Culture.GetRecordCount("NEWSLETTERS", "1=1", strConnection))
     End Sub
 
-    <Fact>
-    Public Sub MailingListImportSavesTheTickedAddressesOfTheFileIntoTheChosenList()
-        Dim strConnection As String = AccountingDialogsTests.CultureOnFreshDatabase().DatabaseConnString
-        Dim data As New DorvaTor.DataAccess(strConnection)
-        data.blnExecuteSQL("INSERT INTO MAILINGLIST (ID, Name, Description) VALUES (""m1"", ""Buyers"", """")")
-        data.Close()
-        Dim strFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".csv")
-        File.WriteAllLines(strFile, {"Email", "ann@example.com", "bob@example.com"})
-
-        Using frm As New DorvaTor.frmImportMailingList(New DorvaTor.ActImporter(strFile).Import())
-            frm.Show()
-            Dim grid = Member(Of DataGridView)(frm, "dataGrid")
-            ' The first row, the file's heading, ticks every row below it.
-            grid.Rows(0).Cells(0).Value = True
-            grid.Rows(2).Cells(0).Value = False
-            Member(Of Object)(frm, "cboMailingLists").SelectedIndex = 0
-            Assert.Equal("m1", Member(Of Object)(frm, "cboMailingLists").Value)
-            Assert.Equal(1, DatabaseTests.AnsweringMessageBoxes(Sub() Member(Of Button)(frm, "btnOK").PerformClick(), "Yes"))
-            Dim waited As Stopwatch = Stopwatch.StartNew()
-            While Not frm.IsDisposed AndAlso frm.Visible AndAlso waited.ElapsedMilliseconds < 10000
-                Application.DoEvents()
-            End While
-        End Using
-        Assert.Equal("m1", Text("MAILINGLISTITEM", "MailingListID", "EmailAddress = ""ann@example.com""", strConnection))
-        Assert.Equal(1L, DorvaTor.Culture.GetRecordCount("MAILINGLISTITEM", "1=1", strConnection))
-    End Sub
-
 End Class

@@ -10,6 +10,11 @@ Public Class ShellJobsTests
         Return CType(frm.Controls.Find(name, True)(0), T)
     End Function
 
+    'A toolbar button of the main window (tabs have toolbars named as its own).
+    Private Shared Function Tool(ByVal frm As DorvaTor.frmMain, ByVal name As String) As ToolStripItem
+        Return CType(GetType(DorvaTor.frmMain).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), ToolStripItem)
+    End Function
+
     Private Shared Function Menu(ByVal frm As DorvaTor.frmMain, ByVal top As String, ByVal item As String) As ToolStripMenuItem
         Return CType(CType(frm.MainMenuStrip.Items(top), ToolStripMenuItem).DropDownItems.Find(item, True)(0), ToolStripMenuItem)
     End Function
@@ -32,8 +37,7 @@ Public Class ShellJobsTests
     Public Sub ToolbarAndViewMenuDashboardOpenOneTab()
         Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
         CloseAllTabs(frm)
-        Dim strip As ToolStrip = Find(Of ToolStrip)(frm, "toolstripMain")
-        strip.Items("toolDashboard").PerformClick()
+        Tool(frm, "toolDashboard").PerformClick()
         Menu(frm, "mnuView", "DashboardToolStripMenuItem").PerformClick()
         Assert.Equal("Dashboard", PageKeys(frm))
         Assert.Same(frm.tabBaseCollection("Dashboard"), frm.CurrentTab)
@@ -87,6 +91,67 @@ Public Class ShellJobsTests
         Assert.Empty(frm.tabBaseCollection)
     End Sub
 
+    'Runs the job while a timer fills each file dialog it opens with the file name and accepts it, and
+    'answers each message box with the answer.
+    Private Shared Sub AnsweringFileDialogs(ByVal strFile As String, ByVal strAnswer As String, ByVal job As Action)
+        Using objTimer As New Timer() With {.Interval = 150}
+            AddHandler objTimer.Tick, Sub()
+                                          For Each objForm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                              If objForm.GetType().Name = "MessageBoxForm" Then
+                                                  Dim objButton As Button = objForm.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = strAnswer)
+                                                  If objButton IsNot Nothing Then objButton.PerformClick() Else objForm.Close()
+                                              ElseIf objForm.Modal AndAlso TypeOf objForm.AcceptButton Is Button AndAlso AllControls(objForm).OfType(Of ComboBox)().Any(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown) Then
+                                                  AllControls(objForm).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
+                                                  CType(objForm.AcceptButton, Button).PerformClick()
+                                              End If
+                                          Next
+                                      End Sub
+            objTimer.Start()
+            job()
+        End Using
+    End Sub
+
+    'Save writes the program's database to the file chosen; Open copies a chosen file over the
+    'program's database (here the fresh copy in the main window's user folder).
+    <Fact>
+    Public Sub ToolbarSaveWritesTheDatabaseAndOpenReadsItBack()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim objData As New DorvaTor.DataAccess(Connection(frm))
+        objData.blnExecuteSQL("INSERT INTO PRIORITY (ID, Priority, SortOrdinal) VALUES (""pb"", ""From the backup"", 9)")
+        objData.Close()
+        Dim strBackup As String = IO.Path.Combine(IO.Path.GetTempPath(), "dorvator-backup-" & Guid.NewGuid().ToString() & ".mdb")
+
+        AnsweringFileDialogs(strBackup, "OK", Sub() Tool(frm, "SaveToolStripButton").PerformClick())
+        Assert.Equal("From the backup", DorvaTor.Culture.GetTextField("PRIORITY", "Priority", "ID = ""pb""", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strBackup & ";", "", ""))
+
+        AnsweringFileDialogs(strBackup, "Yes", Sub() Tool(frm, "toolOpen").PerformClick())
+        Dim strProgramDatabase As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "DorvaTor", "database.mdb")
+        Assert.Equal("From the backup", DorvaTor.Culture.GetTextField("PRIORITY", "Priority", "ID = ""pb""", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strProgramDatabase & ";", "", ""))
+    End Sub
+
+    'A document row dropped on the Files group is pinned there; the pin's right-click Delete takes it off.
+    <Fact>
+    Public Sub DocumentDroppedOnFilesIsPinnedAndDeleteUnpinsIt()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim bar As Janus.Windows.ButtonBar.ButtonBar = Find(Of Janus.Windows.ButtonBar.ButtonBar)(frm, "buttonbarMain")
+        bar.SelectedGroup = bar.Groups("Files")
+        Dim tblDocuments As New DataTable()
+        For Each strColumn As String In {"ID", "File Name", "Location", "Description"}
+            tblDocuments.Columns.Add(strColumn)
+        Next
+        tblDocuments.Rows.Add("d1", "offer.txt", "/tmp/offer.txt", "Offer letter")
+        Dim objDrop As New DragEventArgs(New DataObject(tblDocuments.DefaultView(0)), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+        GetType(DorvaTor.frmMain).GetMethod("buttonbarMain_DragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {bar, objDrop})
+        Dim objPinned As Janus.Windows.ButtonBar.ButtonBarItem = bar.Groups("Files").Items("CUSTOMDOCLINK_d1")
+        Assert.Equal("offer.txt", objPinned.Text)
+
+        bar.SelectedItem = objPinned
+        CType(GetType(DorvaTor.frmMain).GetProperty("DeleteToolStripMenuItem", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), ToolStripMenuItem).PerformClick()
+
+        Assert.Null(bar.Groups("Files").Items("CUSTOMDOCLINK_d1"))
+        Assert.NotNull(bar.Groups("Files").Items("Documents"))
+    End Sub
+
     'The start and the reminder timer pop up each due reminder; Dismiss marks it shown.
     <Fact>
     Public Sub DueReminderPopsUpAndDismissMarksItShown()
@@ -122,6 +187,20 @@ Public Class ShellJobsTests
     End Function
 
     <Fact>
+    Public Sub SubmitBugOpensADraftToSupportInOutlook()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim strDrafts As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "OfficeStandIn", "Outlook", "Personal Folders", "Drafts")
+        Dim lstBefore As String() = If(IO.Directory.Exists(strDrafts), IO.Directory.GetFiles(strDrafts), New String() {})
+
+        Menu(frm, "mnuHelp", "SubmitBugToolStripMenuItem").PerformClick()
+
+        Dim strDraft As String = IO.File.ReadAllText(IO.Directory.GetFiles(strDrafts).Except(lstBefore).Single())
+        Assert.Contains("support@helpdesk.example", strDraft)
+        Assert.Contains("I Found a Bug!", strDraft)
+        Assert.Contains("Problem Description:", strDraft)
+    End Sub
+
+    <Fact>
     Public Sub ReportsMenuRunsContactHistoryForTheChosenClient()
         Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
         Dim objData As New DorvaTor.DataAccess(Connection(frm))
@@ -142,6 +221,28 @@ Public Class ShellJobsTests
             Dim strText As String = String.Join(vbLf, Find(Of DataDynamics.ActiveReports.Viewer)(objViewer, "viewerReport").Document.Pages.Select(Function(p) p.GetText()))
             Assert.Contains("Phoned about the offer", strText)
             Assert.DoesNotContain("Elm Street", strText)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClientDetailsReportShowsTheClientChosenInTheViewer()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Using frmClient As New DorvaTor.frmClientsV2(Nothing, DorvaTor.Enumerations.DialogMode.NewRecord, frm.tabBaseCollection, Nothing, False)
+            frmClient.Show()
+            Find(Of TextBox)(frmClient, "txtFirstName").Text = "Ann"
+            Find(Of TextBox)(frmClient, "txtLastName").Text = "Lee"
+            Find(Of TextBox)(frmClient, "txtEmployerOrCompany").Text = "Prairie Realty"
+            DatabaseTests.AnsweringMessageBoxes(Sub() Find(Of Button)(frmClient, "OK_Button").PerformClick())
+        End Using
+
+        Menu(frm, "mnuReports", "ClientDetailReportToolStripMenuItem").PerformClick()
+        Using objViewer As DorvaTor.frmReportViewer = Application.OpenForms.OfType(Of DorvaTor.frmReportViewer)().Single()
+            Dim cboClient As ComboBox = Find(Of ComboBox)(objViewer, "cboClient")
+            cboClient.SelectedIndex = cboClient.FindStringExact("Lee, Ann")
+            Find(Of Button)(objViewer, "btnRunReport").PerformClick()
+            Dim strText As String = String.Join(vbLf, Find(Of DataDynamics.ActiveReports.Viewer)(objViewer, "viewerReport").Document.Pages.Select(Function(p) p.GetText()))
+            Assert.Contains("Ann Lee", strText)
+            Assert.Contains("Prairie Realty", strText)
         End Using
     End Sub
 
