@@ -6,6 +6,14 @@ Imports System.Windows.Forms
 ''' window or tab the program opens for it, on a fresh copy of the database.</summary>
 <Collection("User folder")>
 Public Class EmailJobsTests
+    Implements IDisposable
+
+    ' The tests after these look for the main window's files in the user's folder it started in.
+    Private ReadOnly mstrUserFolder As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", mstrUserFolder)
+    End Sub
 
     Private Shared Function Member(Of T)(ByVal target As Object, ByVal name As String) As T
         Return CType(target.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(target), T)
