@@ -119,6 +119,7 @@ Public Class ImportExportJobsTests
             If Directory.Exists(strFolder) Then Directory.Delete(strFolder, True)
         End Try
         Assert.Contains(lines, Function(l) l.StartsWith("r1" & vbTab) AndAlso l.Contains(vbTab & "Call the bank" & vbTab))
+        Assert.Contains("LeftFooter	&""Tahoma,Regular""&9DorvaTor Accelerator", lines)
     End Sub
 
 

@@ -1,0 +1,4 @@
+Imports System.Reflection
+
+' The product name that exported lists and printed pages carry (Application.ProductName).
+<Assembly: AssemblyProduct("DorvaTor Accelerator")>
