@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
-'The listing window's dates, remuneration, next open house, double-ended buyer, post code format and
-'photos, and the document window opening its file, on the main window's database.
+'The listing window's dates, save prompt, remuneration, next open house, double-ended buyer, post
+'code format and photos, and the document window opening its file, on the main window's database.
 <Collection("User folder")>
 Public Class ListingDocumentJobsTests
 
@@ -49,6 +49,18 @@ Public Class ListingDocumentJobsTests
 
         Assert.Equal(Today, CDate(DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "HomeListingDate", "Address = ""5 Pine St""", strConn, "", "")))
         Assert.Equal(0L, DorvaTor.Culture.GetRecordCount("CUSTOMER_HOME", "ListingExpiryDate < Now()", strConn))
+    End Sub
+
+    <Fact>
+    Public Sub CancelOnAChangedListingAsksAndYesSavesIt()
+        Dim strConn As String = TwoClients()
+        Using frm As DorvaTor.frmListing = NewListing()
+            Find(Of CheckBox)(frm, "chkCurrentlyListed").Checked = True
+            Assert.Equal(1, DatabaseTests.AnsweringMessageBoxes(Sub() Find(Of Button)(frm, "btnCancel").PerformClick(), "Yes"))
+            Assert.Equal(DialogResult.OK, frm.DialogResult)
+        End Using
+
+        Assert.Equal(1L, DorvaTor.Culture.GetRecordCount("CUSTOMER_HOME", "Address = ""5 Pine St"" AND CurrentlyListed = True", strConn))
     End Sub
 
     <Fact>
