@@ -18,6 +18,14 @@ Partial Class tabClientList
     Friend WithEvents splitMain As System.Windows.Forms.SplitContainer
     Friend WithEvents gridMain As Janus.Windows.GridEX.GridEX
     Friend WithEvents txtPreview As System.Windows.Forms.TextBox
+    Friend WithEvents toolstripMain As System.Windows.Forms.ToolStrip
+    Friend WithEvents toolNew As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolEdit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents toolRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolExportToExcel As System.Windows.Forms.ToolStripButton
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -27,7 +35,16 @@ Partial Class tabClientList
         Me.splitMain = New System.Windows.Forms.SplitContainer
         Me.gridMain = New Janus.Windows.GridEX.GridEX
         Me.txtPreview = New System.Windows.Forms.TextBox
+        Me.toolstripMain = New System.Windows.Forms.ToolStrip
+        Me.toolNew = New System.Windows.Forms.ToolStripButton
+        Me.toolEdit = New System.Windows.Forms.ToolStripButton
+        Me.toolDelete = New System.Windows.Forms.ToolStripButton
+        Me.toolStripSeparator = New System.Windows.Forms.ToolStripSeparator
+        Me.toolRefresh = New System.Windows.Forms.ToolStripButton
+        Me.toolPrint = New System.Windows.Forms.ToolStripButton
+        Me.toolExportToExcel = New System.Windows.Forms.ToolStripButton
         Me.tabMain.SuspendLayout()
+        Me.toolstripMain.SuspendLayout()
         Me.splitMain.Panel1.SuspendLayout()
         Me.splitMain.Panel2.SuspendLayout()
         Me.splitMain.SuspendLayout()
@@ -37,6 +54,7 @@ Partial Class tabClientList
         'tabMain
         '
         Me.tabMain.Controls.Add(Me.splitMain)
+        Me.tabMain.Controls.Add(Me.toolstripMain)
         Me.tabMain.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tabMain.Location = New System.Drawing.Point(0, 0)
         Me.tabMain.Name = "tabMain"
@@ -81,12 +99,64 @@ Partial Class tabClientList
         Me.txtPreview.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.txtPreview.TabIndex = 1
         '
+        'toolstripMain
+        '
+        Me.toolstripMain.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.toolstripMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolNew, Me.toolEdit, Me.toolDelete, Me.toolStripSeparator, Me.toolRefresh, Me.toolPrint, Me.toolExportToExcel})
+        Me.toolstripMain.Name = "toolstripMain"
+        Me.toolstripMain.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.toolstripMain.TabIndex = 0
+        '
+        'toolNew
+        '
+        Me.toolNew.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.toolNew.Name = "toolNew"
+        Me.toolNew.Text = "&New"
+        '
+        'toolEdit
+        '
+        Me.toolEdit.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.toolEdit.Name = "toolEdit"
+        Me.toolEdit.Text = "&Edit"
+        '
+        'toolDelete
+        '
+        Me.toolDelete.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.toolDelete.Name = "toolDelete"
+        Me.toolDelete.Text = "&Delete"
+        '
+        'toolStripSeparator
+        '
+        Me.toolStripSeparator.Name = "toolStripSeparator"
+        '
+        'toolRefresh
+        '
+        Me.toolRefresh.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.toolRefresh.Name = "toolRefresh"
+        Me.toolRefresh.Text = "&Refresh"
+        '
+        'toolPrint
+        '
+        Me.toolPrint.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.toolPrint.Name = "toolPrint"
+        Me.toolPrint.Text = "&Print"
+        '
+        'toolExportToExcel
+        '
+        Me.toolExportToExcel.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.toolExportToExcel.Name = "toolExportToExcel"
+        Me.toolExportToExcel.Text = "E&xport"
+        Me.toolExportToExcel.ToolTipText = "Export list to Microsoft Excel"
+        '
         'tabClientList
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.Controls.Add(Me.tabMain)
         Me.Name = "tabClientList"
         Me.tabMain.ResumeLayout(False)
+        Me.tabMain.PerformLayout()
+        Me.toolstripMain.ResumeLayout(False)
+        Me.toolstripMain.PerformLayout()
         Me.splitMain.Panel1.ResumeLayout(False)
         Me.splitMain.Panel2.ResumeLayout(False)
         Me.splitMain.Panel2.PerformLayout()

@@ -9,7 +9,8 @@ Imports Janus.Windows.GridEX
 ''' count, prints and exports through the tab base; Open/Edit or a double-click opens the client
 ''' window on the row's client, New opens it for a new client (on a tab of listings, CUSTOMER_HOME
 ''' rows, both open the listing window instead), Delete deletes the selected rows' records through
-''' the tab's business object. In split mode (Culture.ClientTabShowSplitter) a pane
+''' the tab's business object. A toolbar above the grid offers New, Edit, Delete, Refresh, Print
+''' and Export. In split mode (Culture.ClientTabShowSplitter) a pane
 ''' under the grid shows the selected row's PreviewText.
 ''' </summary>
 Public MustInherit Class tabClientList
@@ -197,6 +198,30 @@ Public MustInherit Class tabClientList
 
     Private Sub gridMain_RowDoubleClick(ByVal sender As Object, ByVal e As RowActionEventArgs) Handles gridMain.RowDoubleClick
         EditTab()
+    End Sub
+
+    Private Sub toolNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolNew.Click
+        NewRecord()
+    End Sub
+
+    Private Sub toolEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolEdit.Click
+        EditTab()
+    End Sub
+
+    Private Sub toolDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolDelete.Click
+        DeleteTab()
+    End Sub
+
+    Private Sub toolRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolRefresh.Click
+        RefreshTab()
+    End Sub
+
+    Private Sub toolPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolPrint.Click
+        PrintTab()
+    End Sub
+
+    Private Sub toolExportToExcel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles toolExportToExcel.Click
+        ExportTab()
     End Sub
 
     Private Sub gridMain_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridMain.SelectionChanged

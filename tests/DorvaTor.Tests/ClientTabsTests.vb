@@ -114,6 +114,20 @@ Public Class ClientTabsTests
     End Sub
 
     <Fact>
+    Public Sub NewOnTheClientsTabsToolbarOpensTheClientWindowAndItsOkListsTheNewClient()
+        ' One client: the trial takes two.
+        Run(BaseDialogTests.MainWindowDatabase(), "INSERT INTO CUSTOMER (ID, FirstName, LastName) VALUES (""c1"", ""Ann"", ""Lee"")")
+        Using clients As New DorvaTor.tabClients(False), form As Form = Host(clients)
+            ClientWindowTests.AnsweringWindow(Of DorvaTor.frmClientsV2)(Sub(f)
+                                                                            f.Controls.Find("txtFirstName", True)(0).Text = "Cy"
+                                                                            f.Controls.Find("txtLastName", True)(0).Text = "Moe"
+                                                                            CType(f.Controls.Find("OK_Button", True)(0), Button).PerformClick()
+                                                                        End Sub, Sub() CType(Part(clients, "toolNew"), ToolStripButton).PerformClick())
+            Assert.Equal(New String() {"Lee", "Moe"}, Shown(clients, "Last Name"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EditOnTheListedTabOpensTheListingWindowOnTheListingAndItsOkReloadsTheTab()
         ' The listing window saves the lookups of a listing it saved.
         Run(TwoClients(), "INSERT INTO CUSTOMER_HOME (ID, CustomerID, Address, MLSNumbers, CurrentlyListed, PropertyTypeID, HomeStyleID, HeatTypeID, ACTypeID, " &
