@@ -201,6 +201,17 @@ Public Class ShellJobsTests
     End Sub
 
     <Fact>
+    Public Sub ReportsMenuOpensAViewerForEachReport()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim objReports As ToolStripMenuItem = CType(frm.MainMenuStrip.Items("mnuReports"), ToolStripMenuItem)
+        Dim lstItems As List(Of ToolStripMenuItem) = objReports.DropDownItems.OfType(Of ToolStripMenuItem)().ToList()
+        lstItems.AddRange(lstItems.Where(Function(i) i.HasDropDownItems).ToList().SelectMany(Function(i) i.DropDownItems.OfType(Of ToolStripMenuItem)()))
+        Dim lstClicks As List(Of Action) = lstItems.Where(Function(i) Not i.HasDropDownItems).Select(Function(i) CType(AddressOf i.PerformClick, Action)).ToList()
+
+        Assert.Equal(String.Join(" ", Enumerable.Repeat("frmReportViewer", 14)), MainWindowTests.WindowsOpenedBy(frm, lstClicks))
+    End Sub
+
+    <Fact>
     Public Sub ReportsMenuRunsContactHistoryForTheChosenClient()
         Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
         Dim objData As New DorvaTor.DataAccess(Connection(frm))
