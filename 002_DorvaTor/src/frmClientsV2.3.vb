@@ -72,6 +72,33 @@ Partial Public Class frmClientsV2
         cn = Nothing
     End Sub
 
+    Private Sub btnNewContactHist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewContactHist.Click
+        If Not SavedBeforeAdding("Contact History") Then Exit Sub
+        If New frmClientHistoryItem(Enumerations.DialogMode.NewRecord, ObjectID).ShowDialog() = Windows.Forms.DialogResult.OK Then RefreshContactHistoryGrid()
+    End Sub
+
+    Private Sub EditContactHistory() Handles btnEditContactHist.Click, gridMain.RowDoubleClick
+        If gridMain.SelectedItems.Count = 0 OrElse gridMain.SelectedItems(0).RowType <> Janus.Windows.GridEX.RowType.Record Then Exit Sub
+        Dim frm As New frmClientHistoryItem(Enumerations.DialogMode.EditRecord, ObjectID, gridMain.SelectedItems(0).GetRow().Cells(0).Text)
+        If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then RefreshContactHistoryGrid()
+    End Sub
+
+    Private Sub btnDeleteContactHist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteContactHist.Click
+        If DeleteSelectedRows(gridMain, New HistoryItem(frmMain.objCulture, Enumerations.HistoryItemType.ClientHistoryItem)) Then RefreshContactHistoryGrid()
+    End Sub
+
+    Private Sub btnClearClientHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearClientHistory.Click
+        If gridMain.RowCount = 0 OrElse MessageBox.Show("Really delete all history records for this Client?", "Confirm Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
+        Using objConnection As New OleDbConnection(frmMain.objCulture.DatabaseConnString)
+            objConnection.Open()
+            Using objCommand As New OleDbCommand("DELETE FROM CLIENTHISTORY WHERE ChildRecID = ?", objConnection)
+                objCommand.Parameters.AddWithValue("?", ObjectID)
+                objCommand.ExecuteNonQuery()
+            End Using
+        End Using
+        RefreshContactHistoryGrid()
+    End Sub
+
     ''' <summary>
     ''' Fills the General tab lists. The country must be selected before the province list loads,
     ''' because the province query filters on mobjCountryIDs at the selected country index.

@@ -452,6 +452,34 @@ Partial Public Class frmClientsV2
         End If
 
     End Sub
+    ''' <summary>
+    ''' The "More..." menu shows one of the main window's tabs for this client and closes this screen.
+    ''' </summary>
+    Private Sub ShowClientTab(ByVal argTab As tabTabBase, ByVal argColor As Color)
+        frmMain.ShowTab(argTab, argColor, False)
+        Me.Close()
+    End Sub
+
+    Private Sub TasksForThisClientsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TasksForThisClientsToolStripMenuItem.Click
+        ShowClientTab(New tabTasks(Enumerations.TaskTypeGroups.All, ObjectID), TabColors.TASKSREMINDERSTABSCOLOR)
+    End Sub
+
+    Private Sub DocumentsForThisClientToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocumentsForThisClientToolStripMenuItem.Click
+        ShowClientTab(New tabDocuments(ObjectID), TabColors.DOCUMENTSTABCOLOR)
+    End Sub
+
+    Private Sub IncomeFromThisClientToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IncomeFromThisClientToolStripMenuItem.Click
+        ShowClientTab(New tabAccountingEntriesIncome(ObjectID), TabColors.ACCOUNTINGTABSCOLOR)
+    End Sub
+
+    Private Sub ExpensesForThisClientToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExpensesForThisClientToolStripMenuItem.Click
+        ShowClientTab(New tabAccountingEntriesExpense(ObjectID), TabColors.ACCOUNTINGTABSCOLOR)
+    End Sub
+
+    Private Sub btnEditClientGroups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditClientGroups.Click
+        If Not SavedBeforeAdding("Group Memberships") Then Exit Sub
+        If New frmGroupAssignment(ObjectID).ShowDialog() = Windows.Forms.DialogResult.OK Then lblAssignedToGroups.Text = Client.GetGroupAssignments(ObjectID)
+    End Sub
 #End Region
 
 End Class

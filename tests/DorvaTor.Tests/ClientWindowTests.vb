@@ -157,4 +157,45 @@ Public Class ClientWindowTests
         Assert.Equal(strID, DorvaTor.Culture.GetTextField("CUSTOMER_HOME", "CustomerID", "MLSNumbers = ""MLS 77""", strConn, "", ""))
     End Sub
 
+    <Fact>
+    Public Sub ContactHistoryNewOfANewClientSavesTheClientFirstAndListsTheRecord()
+        Dim strConn As String = BaseDialogTests.MainWindowDatabase()
+        Using frm As DorvaTor.frmClientsV2 = ClientWindow(DorvaTor.Enumerations.DialogMode.NewRecord, Nothing)
+            frm.Show()
+            Find(Of TextBox)(frm, "txtFirstName").Text = "Hal"
+            Find(Of TextBox)(frm, "txtLastName").Text = "Caller"
+            Dim tabHistory As TabPage = Find(Of TabPage)(frm, "tabHistory")
+            CType(tabHistory.Parent, TabControl).SelectedTab = tabHistory
+            AnsweringWindow(Of DorvaTor.frmClientHistoryItem)(Sub(frmHistory)
+                                                                  Find(Of ComboBox)(frmHistory, "cboAction").SelectedItem = "Phone call to"
+                                                                  Find(Of TextBox)(frmHistory, "txtDescription").Text = "Asked about the offer"
+                                                                  Find(Of Button)(frmHistory, "OK_Button").PerformClick()
+                                                              End Sub,
+                                                              Sub() DatabaseTests.AnsweringMessageBoxes(Sub() Find(Of Button)(frm, "btnNewContactHist").PerformClick(), "Yes"))
+            Assert.Equal(New Object() {"Asked about the offer"}, Column(frm, "gridMain", "Description"))
+            Assert.Equal(New Object() {"Phone call to"}, Column(frm, "gridMain", "Action"))
+        End Using
+        Dim strID As String = DorvaTor.Culture.GetTextField("CUSTOMER", "ID", "LastName = ""Caller""", strConn, "", "")
+        Assert.Equal(strID, DorvaTor.Culture.GetTextField("CLIENTHISTORY", "ChildRecID", "Description = ""Asked about the offer""", strConn, "", ""))
+    End Sub
+
+    <Fact>
+    Public Sub MoreTasksShowsTheClientsTaskTabInTheMainWindowAndClosesTheClientWindow()
+        Dim objMain As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim strID As String = SavedBuyer(BaseDialogTests.MainWindowDatabase())
+        Dim tabs As Janus.Windows.UI.Tab.UITab = CType(objMain.Controls.Find("tabMain", True)(0), Janus.Windows.UI.Tab.UITab)
+        Dim frm As DorvaTor.frmClientsV2 = ClientWindow(DorvaTor.Enumerations.DialogMode.EditRecord, strID)
+        frm.Show()
+        Dim objMore As ToolStripMenuItem = CType(Find(Of MenuStrip)(frm, "MenuStrip1").Items("ViewToolStripMenuItem"), ToolStripMenuItem)
+        DatabaseTests.AnsweringMessageBoxes(Sub() objMore.DropDownItems("TasksForThisClientsToolStripMenuItem").PerformClick(), "No")
+        Assert.True(frm.IsDisposed)
+        Dim objPage As Janus.Windows.UI.Tab.UITabPage = tabs.SelectedTab
+        Try
+            Assert.StartsWith("Task List - ", objPage.Key)
+            Assert.Contains("Buyer", objPage.Key)
+        Finally
+            GetType(DorvaTor.frmMain).GetMethod("RemoveTab", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(objMain, New Object() {CStr(objPage.Index), objPage.Key})
+        End Try
+    End Sub
+
 End Class
