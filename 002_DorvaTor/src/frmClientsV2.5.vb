@@ -480,6 +480,22 @@ Partial Public Class frmClientsV2
         If Not SavedBeforeAdding("Group Memberships") Then Exit Sub
         If New frmGroupAssignment(ObjectID).ShowDialog() = Windows.Forms.DialogResult.OK Then lblAssignedToGroups.Text = Client.GetGroupAssignments(ObjectID)
     End Sub
+
+    Private Sub btnChangeTelFormat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChangeTelFormat.Click
+        Call New frmFormatPickerTelephone(txtTelephone, txtTelephone.Mask).ShowDialog()
+    End Sub
+
+    Private Sub btnChangeCellFormat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChangeCellFormat.Click
+        Call New frmFormatPickerTelephone(txtCell, txtCell.Mask).ShowDialog()
+    End Sub
+
+    Private Sub btnChangeFaxFormat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChangeFaxFormat.Click
+        Call New frmFormatPickerTelephone(txtFax, txtFax.Mask).ShowDialog()
+    End Sub
+
+    Private Sub btnChangePostCodeFormat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChangePostCodeFormat.Click
+        Call New frmFormatPickerPostCode(txtPostCode, txtPostCode.Mask).ShowDialog()
+    End Sub
 #End Region
 
 End Class

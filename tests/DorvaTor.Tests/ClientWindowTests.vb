@@ -117,6 +117,23 @@ Public Class ClientWindowTests
     End Sub
 
     <Fact>
+    Public Sub TelephoneFormatChosenForTheClientIsSavedWithIt()
+        Dim strConn As String = BaseDialogTests.MainWindowDatabase()
+        Using frm As DorvaTor.frmClientsV2 = ClientWindow(DorvaTor.Enumerations.DialogMode.NewRecord, Nothing)
+            frm.Show()
+            Find(Of TextBox)(frm, "txtFirstName").Text = "Pia"
+            Find(Of TextBox)(frm, "txtLastName").Text = "Phone"
+            AnsweringWindow(Of DorvaTor.frmFormatPickerTelephone)(Sub(frmPicker)
+                                                                      Find(Of RadioButton)(frmPicker, "optTelephoneStyleOther").Checked = True
+                                                                      Find(Of MaskedTextBox)(frmPicker, "txtCustomTelMask").Text = "00 00 00 00"
+                                                                      Find(Of Button)(frmPicker, "btnOK").PerformClick()
+                                                                  End Sub, Sub() Find(Of Button)(frm, "btnChangeTelFormat").PerformClick())
+            DatabaseTests.AnsweringMessageBoxes(Sub() Find(Of Button)(frm, "OK_Button").PerformClick())
+        End Using
+        Assert.Equal("00 00 00 00", DorvaTor.Culture.GetTextField("CUSTOMER", "TelephoneMask", "LastName = ""Phone""", strConn, "", ""))
+    End Sub
+
+    <Fact>
     Public Sub ClientOverridingTheStandardFeesHasItsOwnFeesDeducted()
         Dim strConn As String = BaseDialogTests.MainWindowDatabase()
         Dim objData As New DorvaTor.DataAccess(strConn)
