@@ -95,21 +95,7 @@ Partial Public Class frmClientsV2
     ''' overwritten.
     ''' </summary>
     Private Sub PopulateCommissionUI(ByRef objUI As CommissionRates, ByVal Commission As ICommission)
-        If Commission.IsTiered Then
-            objUI.optTieredRate.Checked = True
-        ElseIf Commission.IsFixedRate Then
-            objUI.optFixedRate.Checked = True
-        ElseIf Commission.IsFlatFee Then
-            objUI.optFlatRate.Checked = True
-        End If
-
-        objUI.txtTier1Ceiling.Text = Commission.Tier1Ceiling
-        objUI.txtTier1Rate.Text = Commission.Tier1Rate
-        objUI.txtTier2Rate.Text = Commission.Tier2Rate
-        objUI.txtFixedRate.Text = Commission.FixedRate
-        objUI.txtFlatRateFee.Text = Commission.FlatFee
-        objUI.cboFlatRateFee.SelectedValue = Commission.CurrencyFlat
-        objUI.cboCommissionCurrency.SelectedValue = Commission.CurrencyTiered
+        frmListing.PopulateCommissionUI(objUI, Commission)
     End Sub
 
     ''' <summary>

@@ -256,7 +256,7 @@ Partial Public Class frmListing
     ''' The option buttons are set only for the first true flag. If no flag is set, they keep their
     ''' current state while every text field is still overwritten.
     ''' </summary>
-    Private Overloads Sub PopulateCommissionUI(ByRef objUI As CommissionRates, _
+    Friend Shared Sub PopulateCommissionUI(ByRef objUI As CommissionRates, _
                                                ByVal Commission As ICommission)
         If Commission.IsTiered Then
             objUI.optTieredRate.Checked = True

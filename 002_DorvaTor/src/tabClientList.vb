@@ -58,18 +58,6 @@ Public MustInherit Class tabClientList
     End Function
 
 #Region "Rows"
-    ''' <summary>Rows of a query whose ? marks take the values in order.</summary>
-    Protected Shared Function ReadTable(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
-        Dim objAdapter As New OleDbDataAdapter()
-        objAdapter.SelectCommand = New OleDbCommand(sql, New OleDbConnection(frmMain.objCulture.DatabaseConnString))
-        For Each objValue As Object In values
-            objAdapter.SelectCommand.Parameters.AddWithValue("?", objValue)
-        Next
-        Dim objData As New DataSet
-        objAdapter.Fill(objData)
-        Return objData.Tables(0)
-    End Function
-
     ''' <summary>
     ''' Loads the grid. On a reload the grouping, sort, widths and filter the user set come back.
     ''' </summary>
@@ -83,7 +71,7 @@ Public MustInherit Class tabClientList
         End If
 
         gridMain.ClearStructure()
-        gridMain.SetDataBinding(ReadTable(sql, values), "")
+        gridMain.SetDataBinding(QueryTable(sql, values), "")
         gridMain.RetrieveStructure()
         ' The keys stay in the rows for Edit and Delete; they mean nothing to the user.
         For Each objColumn As GridEXColumn In gridMain.RootTable.Columns

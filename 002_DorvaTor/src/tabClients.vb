@@ -29,7 +29,7 @@ Public Class tabClients
     ''' <summary>The client's notes, newest first.</summary>
     Protected Overrides Function PreviewText(ByVal rowID As String) As String
         Dim sbText As New System.Text.StringBuilder
-        For Each objRow As DataRow In ReadTable("SELECT CommentDate, Comment FROM CLIENTCOMMENTS WHERE ClientID = ? ORDER BY CommentDate DESC;", rowID).Rows
+        For Each objRow As DataRow In QueryTable("SELECT CommentDate, Comment FROM CLIENTCOMMENTS WHERE ClientID = ? ORDER BY CommentDate DESC;", rowID).Rows
             sbText.Append(DataAccess.DBNz_Date(objRow("CommentDate")).ToShortDateString & ": " & DataAccess.DBNz(objRow("Comment")) & vbNewLine)
         Next
         Return sbText.ToString
