@@ -1,16 +1,23 @@
 ''' <summary>
 ''' Accounting / Income: the ACCOUNTINGENTRY_INCOME rows with their period, account, sub-account and
 ''' client, the columns the income reports print. Given a client ID, only that client's entries.
-''' New and Edit open frmLedgerEntry; Delete removes the selected entries.
+''' New and Edit open frmLedgerEntry; Delete removes the selected entries. The expense tab is the
+''' same list of its own table.
 ''' </summary>
 Public Class tabAccountingEntriesIncome
     Inherits tabRecordList
 
-    Private mstrClientID As String
+    Protected mstrClientID As String
+    Protected mblnExpense As Boolean
 
     Public Sub New(ByVal clientID As String)
-        MyBase.New("Income")
+        Me.New("Income", clientID, False)
+    End Sub
+
+    Protected Sub New(ByVal title As String, ByVal clientID As String, ByVal isExpense As Boolean)
+        MyBase.New(title)
         mstrClientID = clientID
+        mblnExpense = isExpense
         RefreshGrid(True)
     End Sub
 
@@ -43,7 +50,7 @@ Public Class tabAccountingEntriesIncome
 
     ''' <summary>New and Edit open the entry dialog (a new entry for this tab's client, if any) and refresh on OK.</summary>
     Public Overrides Sub NewRecord()
-        Using frm As New frmLedgerEntry(Enumerations.DialogMode.NewRecord, False, Nothing, mstrClientID)
+        Using frm As New frmLedgerEntry(Enumerations.DialogMode.NewRecord, mblnExpense, Nothing, mstrClientID)
             If frm.ShowDialog() = DialogResult.OK Then RefreshGrid()
         End Using
     End Sub
@@ -51,15 +58,15 @@ Public Class tabAccountingEntriesIncome
     Public Overrides Sub EditTab()
         Dim colIDs As List(Of String) = SelectedIDs(gridRecords)
         If colIDs.Count = 0 Then Exit Sub
-        Using frm As New frmLedgerEntry(Enumerations.DialogMode.EditRecord, False, colIDs(0), mstrClientID)
+        Using frm As New frmLedgerEntry(Enumerations.DialogMode.EditRecord, mblnExpense, colIDs(0), mstrClientID)
             If frm.ShowDialog() = DialogResult.OK Then RefreshGrid()
         End Using
     End Sub
 
     Public Overrides Sub DeleteTab()
         Dim colIDs As List(Of String) = SelectedIDs(gridRecords)
-        If colIDs.Count = 0 OrElse Not ConfirmDelete(colIDs.Count & " selected income entr(ies)") Then Exit Sub
-        Dim objEntry As New IncomeLedgerEntry(frmMain.objCulture)
+        If colIDs.Count = 0 OrElse Not ConfirmDelete(colIDs.Count & IIf(mblnExpense, " selected expense entr(ies)", " selected income entr(ies)").ToString) Then Exit Sub
+        Dim objEntry As LedgerEntry = If(mblnExpense, CType(New ExpenseLedgerEntry(frmMain.objCulture), LedgerEntry), New IncomeLedgerEntry(frmMain.objCulture))
         For Each strID As String In colIDs
             objEntry.ObjectID = strID
             objEntry.Delete()
