@@ -98,6 +98,8 @@ Public Class RealRemind
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         objRealRemind = Nothing
+        ' The schedule was written above; the open Calendar tab reloads it before its next save.
+        frmMain.RefreshTab("Calendar")
     End Sub
 
 #End Region

@@ -98,7 +98,8 @@ Public Class ScheduleHelper
                 objData = Nothing
             End Try
         End If
-
+        ' The open Calendar tab reloads, so that its next save keeps what was saved here.
+        frmMain.RefreshTab("Calendar")
 
     End Sub
 

@@ -37,7 +37,7 @@ Public Class TaskTabsTests
     End Function
 
     'Runs the job while a timer answers the first window of type T that it opens.
-    Private Shared Sub AnsweringWindow(Of T As Form)(ByVal answer As Action(Of T), ByVal job As Action)
+    Friend Shared Sub AnsweringWindow(Of T As Form)(ByVal answer As Action(Of T), ByVal job As Action)
         Using timer As New Timer() With {.Interval = 100}
             AddHandler timer.Tick, Sub()
                                        Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
@@ -55,7 +55,7 @@ Public Class TaskTabsTests
     End Function
 
     'Changes the appointment form's subject and clicks its Save and Close.
-    Private Shared Sub SaveAppointmentAs(ByVal frm As DorvaTor.AppointmentForm, ByVal subject As String)
+    Friend Shared Sub SaveAppointmentAs(ByVal frm As DorvaTor.AppointmentForm, ByVal subject As String)
         Find(Of TextBox)(frm, "txtSubject").Text = subject
         Dim bar = Find(Of ToolBar)(frm, "toolBar1")
         GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(bar, {New ToolBarButtonClickEventArgs(bar.Buttons(0))})
