@@ -201,6 +201,22 @@ Public Class tabNotes
         Print()
     End Sub
 
+    'what is left to print: the name, the general notes and the details
+    Private mstrTextToPrint As String
+
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+        mstrTextToPrint = txtProjectName.Text & vbCrLf & vbCrLf & txtGeneral.Text & vbCrLf & vbCrLf & txtDetails.Text
+    End Sub
+
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        'each page takes as much of the text as fits inside its margins, the rest goes on the next page
+        Dim intChars, intLines As Integer
+        e.Graphics.MeasureString(mstrTextToPrint, txtDetails.Font, e.MarginBounds.Size, StringFormat.GenericTypographic, intChars, intLines)
+        e.Graphics.DrawString(mstrTextToPrint.Substring(0, intChars), txtDetails.Font, Brushes.Black, e.MarginBounds, StringFormat.GenericTypographic)
+        mstrTextToPrint = mstrTextToPrint.Substring(intChars)
+        e.HasMorePages = intChars > 0 And mstrTextToPrint.Length > 0
+    End Sub
+
 #Region "Common Method/Functions"
     Public Overrides ReadOnly Property CardViewImplemented() As Boolean
         Get
