@@ -172,6 +172,8 @@ Partial Public Class frmMain
                         ' built.
                         Application.DoEvents()
                         ShowTab(New tabSchedule(objCulture), TabColors.SCHEDULINGTABSCOLOR, False)
+                    Case "Timeline"
+                        ShowTab(New tabTimeline(objCulture), TabColors.SCHEDULINGTABSCOLOR, False)
                     Case "Task List"
                         ShowTab(New tabTasks(Enumerations.TaskTypeGroups.All, ""), TabColors.TASKSREMINDERSTABSCOLOR, False)
                     Case "Completed Tasks"
@@ -199,6 +201,9 @@ Partial Public Class frmMain
                     Case "SoldRpt"
                         mobjRpt = New rptPropertiesSold(objCulture.DatabaseConnString)
                         ShowReport(False, mobjRpt, "Sold Properties", True, False)
+                    Case "SoldDistributionRpt"
+                        mobjRpt = New rptSoldPropertyDistribution(objCulture.DatabaseConnString)
+                        ShowReport(False, mobjRpt, "Sold Property Distribution", True, False)
                     Case "PurchasedRpt"
                         mobjRpt = New rptPropertiesPurchased(objCulture.DatabaseConnString)
                         ShowReport(False, mobjRpt, "Purchased Properties", True, False)

@@ -715,6 +715,11 @@ Partial Public Class frmMain
         ShowReport(False, mobjRpt, "Sold Properties", True, False)
     End Sub
 
+    Private Sub SoldPropertyDistributionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SoldPropertyDistributionToolStripMenuItem.Click
+        mobjRpt = New rptSoldPropertyDistribution(objCulture.DatabaseConnString)
+        ShowReport(False, mobjRpt, "Sold Property Distribution", True, False)
+    End Sub
+
     Private Sub PurchasedPropertiesByPurchaseDateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchasedPropertiesByPurchaseDateToolStripMenuItem.Click
         mobjRpt = New rptPropertiesPurchased(objCulture.DatabaseConnString)
         ShowReport(False, mobjRpt, "Purchased Properties", True, False)

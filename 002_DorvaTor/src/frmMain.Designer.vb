@@ -61,6 +61,8 @@ Partial Class frmMain
 		Dim ButtonBarItem47 As Janus.Windows.ButtonBar.ButtonBarItem = New Janus.Windows.ButtonBar.ButtonBarItem()
 		Dim ButtonBarItem48 As Janus.Windows.ButtonBar.ButtonBarItem = New Janus.Windows.ButtonBar.ButtonBarItem()
 		Dim ButtonBarItem49 As Janus.Windows.ButtonBar.ButtonBarItem = New Janus.Windows.ButtonBar.ButtonBarItem()
+		Dim ButtonBarItem50 As Janus.Windows.ButtonBar.ButtonBarItem = New Janus.Windows.ButtonBar.ButtonBarItem()
+		Dim ButtonBarItem51 As Janus.Windows.ButtonBar.ButtonBarItem = New Janus.Windows.ButtonBar.ButtonBarItem()
 		Me.mainToolbar = New System.Windows.Forms.ToolStripContainer()
 		Me.menuMain = New System.Windows.Forms.MenuStrip()
 		Me.toolstripMain = New System.Windows.Forms.ToolStrip()
@@ -117,6 +119,7 @@ Partial Class frmMain
 		Me.IncompleteClientTasksToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
 		Me.ListedPropertiesByListDateToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
 		Me.SoldPropertiesBySoldDateToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+		Me.SoldPropertyDistributionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
 		Me.PurchasedPropertiesByPurchaseDateToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
 		Me.toolReportsAccounting = New System.Windows.Forms.ToolStripMenuItem()
 		Me.IncomeAccountingEntriesByDateToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -362,7 +365,7 @@ Partial Class frmMain
 		'
 		'mnuReports
 		'
-		Me.mnuReports.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ActiveClientListingByLastNameToolStripMenuItem, Me.ClientDetailReportToolStripMenuItem, Me.ContactHistoryToolStripMenuItem, Me.IncompleteClientTasksToolStripMenuItem, Me.ListedPropertiesByListDateToolStripMenuItem, Me.SoldPropertiesBySoldDateToolStripMenuItem, Me.PurchasedPropertiesByPurchaseDateToolStripMenuItem, Me.toolReportsAccounting})
+		Me.mnuReports.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ActiveClientListingByLastNameToolStripMenuItem, Me.ClientDetailReportToolStripMenuItem, Me.ContactHistoryToolStripMenuItem, Me.IncompleteClientTasksToolStripMenuItem, Me.ListedPropertiesByListDateToolStripMenuItem, Me.SoldPropertiesBySoldDateToolStripMenuItem, Me.SoldPropertyDistributionToolStripMenuItem, Me.PurchasedPropertiesByPurchaseDateToolStripMenuItem, Me.toolReportsAccounting})
 		Me.mnuReports.Name = "mnuReports"
 		Me.mnuReports.Text = "&Reports"
 		'
@@ -395,6 +398,11 @@ Partial Class frmMain
 		'
 		Me.SoldPropertiesBySoldDateToolStripMenuItem.Name = "SoldPropertiesBySoldDateToolStripMenuItem"
 		Me.SoldPropertiesBySoldDateToolStripMenuItem.Text = "Sold Properties by Sold Date"
+		'
+		'SoldPropertyDistributionToolStripMenuItem
+		'
+		Me.SoldPropertyDistributionToolStripMenuItem.Name = "SoldPropertyDistributionToolStripMenuItem"
+		Me.SoldPropertyDistributionToolStripMenuItem.Text = "Sold Property Distribution"
 		'
 		'PurchasedPropertiesByPurchaseDateToolStripMenuItem
 		'
@@ -637,6 +645,9 @@ Partial Class frmMain
 		ButtonBarItem12.Key = "Calendar"
 		ButtonBarItem12.Text = "Calendar"
 		ButtonBarGroup3.Items.Add(ButtonBarItem12)
+		ButtonBarItem50.Key = "Timeline"
+		ButtonBarItem50.Text = "Timeline"
+		ButtonBarGroup3.Items.Add(ButtonBarItem50)
 		ButtonBarItem13.Key = "Task List"
 		ButtonBarItem13.Text = "Task List"
 		ButtonBarGroup3.Items.Add(ButtonBarItem13)
@@ -712,6 +723,9 @@ Partial Class frmMain
 		ButtonBarItem35.Key = "SoldRpt"
 		ButtonBarItem35.Text = "Sold Properties"
 		ButtonBarGroup6.Items.Add(ButtonBarItem35)
+		ButtonBarItem51.Key = "SoldDistributionRpt"
+		ButtonBarItem51.Text = "Sold Property Distribution"
+		ButtonBarGroup6.Items.Add(ButtonBarItem51)
 		ButtonBarItem36.Key = "PurchasedRpt"
 		ButtonBarItem36.Text = "Purchased Properties"
 		ButtonBarGroup6.Items.Add(ButtonBarItem36)

@@ -69,6 +69,7 @@ Partial Public Class frmMain
     Friend WithEvents ActiveClientListingByLastNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ListedPropertiesByListDateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SoldPropertiesBySoldDateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SoldPropertyDistributionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PurchasedPropertiesByPurchaseDateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ClientDetailReportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents IncomeAccountingEntriesByDateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -253,6 +253,7 @@
         '
         'txtClientName
         '
+        Me.txtClientName.DataField = "ClientName"
         Me.txtClientName.DistinctField = Nothing
         Me.txtClientName.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtClientName.Location = CType(resources.GetObject("txtClientName.Location"), System.Drawing.PointF)
@@ -264,6 +265,7 @@
         '
         'txtMLSNum
         '
+        Me.txtMLSNum.DataField = "MLS #"
         Me.txtMLSNum.DistinctField = Nothing
         Me.txtMLSNum.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtMLSNum.Location = CType(resources.GetObject("txtMLSNum.Location"), System.Drawing.PointF)
@@ -275,6 +277,7 @@
         '
         'txtSoldPrice
         '
+        Me.txtSoldPrice.DataField = "Closing Price"
         Me.txtSoldPrice.DistinctField = Nothing
         Me.txtSoldPrice.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtSoldPrice.Location = CType(resources.GetObject("txtSoldPrice.Location"), System.Drawing.PointF)
@@ -286,6 +289,7 @@
         '
         'txtRegion
         '
+        Me.txtRegion.DataField = "Region"
         Me.txtRegion.DistinctField = Nothing
         Me.txtRegion.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtRegion.Location = CType(resources.GetObject("txtRegion.Location"), System.Drawing.PointF)
@@ -297,6 +301,7 @@
         '
         'txtNeighbourhood
         '
+        Me.txtNeighbourhood.DataField = "Neighbourhood"
         Me.txtNeighbourhood.DistinctField = Nothing
         Me.txtNeighbourhood.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtNeighbourhood.Location = CType(resources.GetObject("txtNeighbourhood.Location"), System.Drawing.PointF)
@@ -308,6 +313,7 @@
         '
         'txtNumBath
         '
+        Me.txtNumBath.DataField = "# Full Bath"
         Me.txtNumBath.DistinctField = Nothing
         Me.txtNumBath.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtNumBath.Location = CType(resources.GetObject("txtNumBath.Location"), System.Drawing.PointF)
@@ -319,6 +325,7 @@
         '
         'txtType
         '
+        Me.txtType.DataField = "Type"
         Me.txtType.DistinctField = Nothing
         Me.txtType.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtType.Location = CType(resources.GetObject("txtType.Location"), System.Drawing.PointF)
@@ -330,6 +337,7 @@
         '
         'txtSoldDate
         '
+        Me.txtSoldDate.DataField = "Sold On"
         Me.txtSoldDate.DistinctField = Nothing
         Me.txtSoldDate.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtSoldDate.Location = CType(resources.GetObject("txtSoldDate.Location"), System.Drawing.PointF)
@@ -341,6 +349,7 @@
         '
         'txtAddress
         '
+        Me.txtAddress.DataField = "Address"
         Me.txtAddress.DistinctField = Nothing
         Me.txtAddress.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtAddress.Location = CType(resources.GetObject("txtAddress.Location"), System.Drawing.PointF)
@@ -352,6 +361,7 @@
         '
         'txtNumBed
         '
+        Me.txtNumBed.DataField = "# Bed"
         Me.txtNumBed.DistinctField = Nothing
         Me.txtNumBed.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtNumBed.Location = CType(resources.GetObject("txtNumBed.Location"), System.Drawing.PointF)
@@ -363,6 +373,7 @@
         '
         'txtSqFeet
         '
+        Me.txtSqFeet.DataField = "Sq Feet"
         Me.txtSqFeet.DistinctField = Nothing
         Me.txtSqFeet.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtSqFeet.Location = CType(resources.GetObject("txtSqFeet.Location"), System.Drawing.PointF)

@@ -42,6 +42,10 @@ Public Class rptSoldPropertyDistribution
         objDA = New DataAccess(Me.mstrDataConnString)
         mobjDR = objDA.blnExecuteSQL(sb.ToString, False)
         objDA = Nothing
+        ' A field for each column: FetchData fills them, and the detail's text boxes show them by DataField.
+        For intColumn As Integer = 0 To mobjDR.FieldCount - 1
+            Me.Fields.Add(mobjDR.GetName(intColumn))
+        Next
 
     End Sub
 
@@ -52,6 +56,9 @@ Public Class rptSoldPropertyDistribution
             eArgs.EOF = True
         Else
             eArgs.EOF = False
+            For Each objField As DataDynamics.ActiveReports.Field In Me.Fields
+                objField.Value = mobjDR(objField.Name)
+            Next
         End If
     End Sub
 

@@ -234,7 +234,6 @@ Partial Class tabSchedule
         Me.toolExport.Name = "toolExport"
         Me.toolExport.Size = New System.Drawing.Size(71, 20)
         Me.toolExport.Text = "Export"
-        Me.toolExport.Visible = False
         '
         'toolExportToOutlook
         '

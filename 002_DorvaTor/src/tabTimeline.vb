@@ -278,6 +278,8 @@ Public Class tabTimeline
 
         'show new item form
         ShowNewItemForm(Nothing, Timeline1.FirstDate, Timeline1.FirstDate.AddMinutes(5))
+        'and save it, as the calendar saves a new appointment
+        Me.Save()
 
     End Sub
 

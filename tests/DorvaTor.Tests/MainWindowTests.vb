@@ -49,10 +49,10 @@ Public Class MainWindowTests
 
         Dim strWindows As String = WindowsOpenedBy(frm, lstClicks)
 
-        Assert.Equal("Notes|Documents|Clients|Hot Prospects List|Contact History|Listed|Expired Listings|Sold|Purchased|Custom|Calendar|Task List|Completed Tasks|Appointments && Meetings|Phone Calls To Make|Emails To Send|Paperwork && Mailings|Reminders|Mailing Labels|Newsletters|Email Templates|Email|Income|Expenses|Commission|Commission This Month|Commission YTD|Commission Value|Form Editor",
+        Assert.Equal("Notes|Documents|Clients|Hot Prospects List|Contact History|Listed|Expired Listings|Sold|Purchased|Custom|Calendar|Timeline|Task List|Completed Tasks|Appointments && Meetings|Phone Calls To Make|Emails To Send|Paperwork && Mailings|Reminders|Mailing Labels|Newsletters|Email Templates|Email|Income|Expenses|Commission|Commission This Month|Commission YTD|Commission Value|Form Editor",
                      String.Join("|", tabs.TabPages.Cast(Of Janus.Windows.UI.Tab.UITabPage)().Select(Function(p) p.Key)))
-        ' Mapping, the tax rate settings, the sixteen reports (the feature sheet among them) and the PDF forms.
-        Assert.Equal("frmMapping frmAccountingSettings" & String.Concat(Enumerable.Repeat(" frmReportViewer", 16)) & " frmPDFViewer", strWindows)
+        ' Mapping, the tax rate settings, the seventeen reports (the feature sheet among them) and the PDF forms.
+        Assert.Equal("frmMapping frmAccountingSettings" & String.Concat(Enumerable.Repeat(" frmReportViewer", 17)) & " frmPDFViewer", strWindows)
     End Sub
 
     <Fact>
@@ -69,8 +69,10 @@ Public Class MainWindowTests
             Dim objItem As ToolStripItem = CType(frm.MainMenuStrip.Items("mnuHelp"), ToolStripMenuItem).DropDownItems(strItem)
             lstClicks.Add(AddressOf objItem.PerformClick)
         Next
+        Dim objReport As ToolStripItem = CType(frm.MainMenuStrip.Items("mnuReports"), ToolStripMenuItem).DropDownItems("SoldPropertyDistributionToolStripMenuItem")
+        lstClicks.Add(AddressOf objReport.PerformClick)
 
-        Assert.Equal("frmContactMgr frmClientGroupMgr frmMasterClientTasksMgr frmTaskTypeMgr frmPriorityMgr frmSeverityMgr frmTemplateTypeMgr frmMailingListMgr frmCountryMgr frmProvinceMgr frmNeighbourhoodLevel1Mgr frmAccountMgr frmAccountingPeriodMgr frmStandardFeesMgr frmSettings frmMortgageCalculator frmRegister frmHelpAbout",
+        Assert.Equal("frmContactMgr frmClientGroupMgr frmMasterClientTasksMgr frmTaskTypeMgr frmPriorityMgr frmSeverityMgr frmTemplateTypeMgr frmMailingListMgr frmCountryMgr frmProvinceMgr frmNeighbourhoodLevel1Mgr frmAccountMgr frmAccountingPeriodMgr frmStandardFeesMgr frmSettings frmMortgageCalculator frmRegister frmHelpAbout frmReportViewer",
                      WindowsOpenedBy(frm, lstClicks))
     End Sub
 
