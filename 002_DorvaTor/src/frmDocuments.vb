@@ -208,12 +208,19 @@ Public Class frmDocuments
   End Sub
 
   Private Sub btnOpenDocument_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenDocument.Click
+    OpenDocument(txtFileName.Text)
+  End Sub
+
+  ''' <summary>
+  ''' Also opens a document pinned to the main window's Files group.
+  ''' </summary>
+  Friend Shared Sub OpenDocument(ByVal argFileName As String)
     ' An empty file name is ignored without a message.
-    If txtFileName.Text = "" Then Return
-    If System.IO.File.Exists(txtFileName.Text) Then
+    If argFileName = "" Then Return
+    If System.IO.File.Exists(argFileName) Then
       Try
         ' Opens the file with the program associated with its type.
-        System.Diagnostics.Process.Start(txtFileName.Text)
+        System.Diagnostics.Process.Start(argFileName)
       Catch ex As Exception
         MessageBox.Show("Could not start the program associated with this filename or document. Error: " & ex.Message, "Cannot Open Document", MessageBoxButtons.OK, MessageBoxIcon.Error)
       End Try

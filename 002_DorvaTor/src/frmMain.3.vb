@@ -84,8 +84,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub buttonbarMain_ItemClick(ByVal sender As Object, ByVal e As Janus.Windows.ButtonBar.ItemEventArgs) Handles buttonbarMain.ItemClick
-        ' Group and item keys are matched as exact strings, and there is no Case Else. An item
-        ' whose key is renamed in the designer does nothing when clicked, with no error.
+        ' Group and item keys are matched as exact strings, and only the Files group has a Case Else
+        ' (its pinned documents). An item whose key is renamed in the designer does nothing when
+        ' clicked, with no error.
         Select Case e.Item.Group.Key
             Case "Files"
                 Select Case e.Item.Key
@@ -93,6 +94,9 @@ Partial Public Class frmMain
                         ShowTab(New tabNotes(objCulture.DatabaseConnString), TabColors.NOTESTABCOLOR, False)
                     Case "Documents"
                         ShowTab(New tabDocuments(""), TabColors.DOCUMENTSTABCOLOR, False)
+                    Case Else
+                        ' A pinned document (CreateNewDocumentButtonItem, key CUSTOMDOCLINK_<id>) holds its file's location in its Tag.
+                        frmDocuments.OpenDocument(e.Item.Tag)
                 End Select
 
             Case "Clients & Hot Prospects"

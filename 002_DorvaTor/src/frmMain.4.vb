@@ -248,6 +248,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub PrintToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PrintToolStripButton.Click
+        If Not CurrentTab Is Nothing Then CurrentTab.PrintTab()
     End Sub
 
     Private Sub mnuNewProject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
