@@ -69,10 +69,8 @@ Public Class MainWindowTests
             Dim objItem As ToolStripItem = CType(frm.MainMenuStrip.Items("mnuHelp"), ToolStripMenuItem).DropDownItems(strItem)
             lstClicks.Add(AddressOf objItem.PerformClick)
         Next
-        Dim objReport As ToolStripItem = CType(frm.MainMenuStrip.Items("mnuReports"), ToolStripMenuItem).DropDownItems("SoldPropertyDistributionToolStripMenuItem")
-        lstClicks.Add(AddressOf objReport.PerformClick)
 
-        Assert.Equal("frmContactMgr frmClientGroupMgr frmMasterClientTasksMgr frmTaskTypeMgr frmPriorityMgr frmSeverityMgr frmTemplateTypeMgr frmMailingListMgr frmCountryMgr frmProvinceMgr frmNeighbourhoodLevel1Mgr frmAccountMgr frmAccountingPeriodMgr frmStandardFeesMgr frmSettings frmMortgageCalculator frmRegister frmHelpAbout frmReportViewer",
+        Assert.Equal("frmContactMgr frmClientGroupMgr frmMasterClientTasksMgr frmTaskTypeMgr frmPriorityMgr frmSeverityMgr frmTemplateTypeMgr frmMailingListMgr frmCountryMgr frmProvinceMgr frmNeighbourhoodLevel1Mgr frmAccountMgr frmAccountingPeriodMgr frmStandardFeesMgr frmSettings frmMortgageCalculator frmRegister frmHelpAbout",
                      WindowsOpenedBy(frm, lstClicks))
     End Sub
 

@@ -208,7 +208,7 @@ Public Class ShellJobsTests
         lstItems.AddRange(lstItems.Where(Function(i) i.HasDropDownItems).ToList().SelectMany(Function(i) i.DropDownItems.OfType(Of ToolStripMenuItem)()))
         Dim lstClicks As List(Of Action) = lstItems.Where(Function(i) Not i.HasDropDownItems).Select(Function(i) CType(AddressOf i.PerformClick, Action)).ToList()
 
-        Assert.Equal(String.Join(" ", Enumerable.Repeat("frmReportViewer", 14)), MainWindowTests.WindowsOpenedBy(frm, lstClicks))
+        Assert.Equal(String.Join(" ", Enumerable.Repeat("frmReportViewer", 15)), MainWindowTests.WindowsOpenedBy(frm, lstClicks))
     End Sub
 
     <Fact>
