@@ -182,8 +182,12 @@ Namespace Enumerations
         AccountingEntryExpense
     End Enum
 
+    ' The fee schedule a fee belongs to: the standard one, a client's purchase fees or a listing's
+    ' sale fees.
     Public Enum FeeType
+        Standard
         Client_Purchase
+        Listing_Sale
     End Enum
 
 End Namespace

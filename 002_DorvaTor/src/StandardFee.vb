@@ -9,10 +9,14 @@ Public Class StandardFee
     Inherits BusinessObject
 
     Private Const TABLENAME As String = "STANDARDFEES"
+    Private Const FEECOLUMNS As String = "FeeName,Description,AccountID,SubAccountID,Amount,IsPercentage,CreateExpenseEntry"
+    ' By fee type: the table of its fees and the column naming the client or listing they belong to.
+    Friend Shared ReadOnly TABLES() As String = {TABLENAME, "PURCHASEFEES", "LISTINGFEES"}
+    Friend Shared ReadOnly PARENTCOLUMNS() As String = {"", "ClientID", "ListingID"}
 
     Public Sub New(ByRef argCulture As Culture, ByVal argFeeType As Enumerations.FeeType)
-        MyBase.New(argCulture, TABLENAME, argCulture.DatabaseConnString)
-        ColumnList = "FeeName,Description,AccountID,SubAccountID,Amount,IsPercentage,CreateExpenseEntry"
+        MyBase.New(argCulture, TABLES(argFeeType), argCulture.DatabaseConnString)
+        ColumnList = If(argFeeType = Enumerations.FeeType.Standard, "", PARENTCOLUMNS(argFeeType) & ",") & FEECOLUMNS
     End Sub
 
     ''' <summary>
@@ -32,10 +36,11 @@ Public Class StandardFee
     End Function
 
     ''' <summary>
-    ''' Copies every standard fee to the client's own fees of the given type, each under a new ID.
+    ''' Copies every standard fee to the own fees of the client or listing (of this object's fee
+    ''' type), each under a new ID.
     ''' </summary>
     Public Sub DuplicateStandardFees(ByVal ClientID As String, ByVal argFeeType As Enumerations.FeeType)
-        Dim strSQL As String = "INSERT INTO PURCHASEFEES (ID,ClientID," & ColumnList & ") SELECT ?,?," & ColumnList & " FROM STANDARDFEES WHERE ID = ?"
+        Dim strSQL As String = "INSERT INTO " & DatabaseTable & " (ID," & ColumnList & ") SELECT ?,?," & FEECOLUMNS & " FROM STANDARDFEES WHERE ID = ?"
         Using objConnection As New OleDbConnection(DataAccObject.DBConnString)
             objConnection.Open()
             For Each drFee As DataRow In DataAccObject.GetDataSet("SELECT ID FROM STANDARDFEES", TABLENAME).Tables(0).Rows

@@ -432,6 +432,32 @@ Partial Public Class frmClientsV2
     Private Sub gridListings_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles gridListings.RowDoubleClick
         EditListing()
     End Sub
+
+    ''' <summary>
+    ''' The Status cell shows whether the property is listed (the home) or sold (the key), or neither.
+    ''' </summary>
+    Private Sub gridListings_FormattingRow(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowLoadEventArgs) Handles gridListings.FormattingRow
+        If e.Row.RowType <> Janus.Windows.GridEX.RowType.Record Then Exit Sub
+        If CBool(e.Row.Cells("Listed").Value) Then
+            e.Row.Cells("Status").Image = ImageList1.Images("icon_home.gif")
+        ElseIf CBool(e.Row.Cells("Sold").Value) Then
+            e.Row.Cells("Status").Image = ImageList1.Images("icon_key.gif")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' In the listings and contact history grids, Enter opens the selected row and Delete deletes
+    ''' the selected rows, as their Edit and Delete buttons do.
+    ''' </summary>
+    Private Sub Grids_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles gridListings.KeyPress, gridMain.KeyPress
+        If e.KeyChar <> ChrW(Keys.Enter) Then Exit Sub
+        If sender Is gridListings Then EditListing() Else EditContactHistory()
+    End Sub
+
+    Private Sub Grids_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles gridListings.KeyUp, gridMain.KeyUp
+        If e.KeyCode <> Keys.Delete Then Exit Sub
+        If sender Is gridListings Then DeleteListing() Else btnDeleteContactHist_Click(sender, e)
+    End Sub
 #End Region
 
 End Class

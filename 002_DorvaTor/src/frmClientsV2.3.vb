@@ -146,6 +146,23 @@ Partial Public Class frmClientsV2
         objBO = Nothing
     End Sub
 
+    ''' <summary>
+    ''' A country chosen after loading lists its own provinces or states.
+    ''' </summary>
+    Private Sub cboCountry_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCountry.SelectedIndexChanged
+        If mblnDoneLoading AndAlso cboCountry.SelectedIndex >= 0 Then ListProvinces(mobjCountryIDs(cboCountry.SelectedIndex).ToString, cboProvState, mobjProvinceIDs)
+    End Sub
+
+    ''' <summary>
+    ''' Fills a province/state list (the client window's or the listing window's) with the provinces
+    ''' or states of the country argCountryID, after a blank item.
+    ''' </summary>
+    Friend Shared Sub ListProvinces(ByVal argCountryID As String, ByVal cboProvState As Janus.Windows.EditControls.UIComboBox, ByVal arrProvinceIDs As ArrayList)
+        Dim objBO As New BusinessObject(frmMain.objCulture, "CUSTOMER", frmMain.objCulture.DatabaseConnString)
+        objBO.InitListUI("SELECT ID, (ABBREVIATION & ' - ' & NAME) AS [PROV] FROM PROVINCE WHERE COUNTRYID = """ & argCountryID.Replace("""", """""") & _
+            """ ORDER BY PROVINCE.ABBREVIATION;", "PROV", cboProvState, arrProvinceIDs, frmMain.objCulture.DatabaseConnString, True)
+    End Sub
+
     Private Sub SetupHardCodedCountryIcons()
         For Each objItem As Janus.Windows.EditControls.UIComboBoxItem In cboCountry.Items
             ' Matching uses the upper-cased display text, so case differences still match but any

@@ -47,14 +47,8 @@ Partial Public Class frmClientsV2
             txtHomePurchaseNotes.Text = DBNz(dr("HomePurchaseNotes"))
             chkIsPurchased.Checked = dr("IsPurchased")
             chkRealRemindPurchaseDate.Checked = dr("RealRemindPurchaseDate")
+            mblnRealRemind_PurchaseDateEnabled = chkRealRemindPurchaseDate.Checked
             optOverrideStdFees.Checked = dr("OverrideStandardFees")
-            If optOverrideStdFees.Checked Then
-                gridFees.RowFormatStyle.FontStrikeout = Janus.Windows.GridEX.TriState.True
-                gridFees.SelectedFormatStyle.FontStrikeout = Janus.Windows.GridEX.TriState.True
-            Else
-                gridFees.RowFormatStyle.FontStrikeout = Janus.Windows.GridEX.TriState.False
-                gridFees.SelectedFormatStyle.FontStrikeout = Janus.Windows.GridEX.TriState.False
-            End If
             SetFeesDisabledLabelMessage()
         Loop
         dr.Close()
@@ -203,7 +197,7 @@ Partial Public Class frmClientsV2
     ''' After asking, deletes the grid's selected records (their ID in the first column) through the
     ''' business object; False when nothing was deleted.
     ''' </summary>
-    Private Function DeleteSelectedRows(ByVal argGrid As Janus.Windows.GridEX.GridEX, ByVal argRecord As BusinessObject) As Boolean
+    Friend Shared Function DeleteSelectedRows(ByVal argGrid As Janus.Windows.GridEX.GridEX, ByVal argRecord As BusinessObject) As Boolean
 
         If argGrid.SelectedItems.Count = 0 Then Return False
         If argGrid.SelectedItems.Count > 1 Then

@@ -215,6 +215,7 @@ Partial Public Class frmClientsV2
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         If Me.Save Then
             mblnDirty = False
+            mblnRealRemind_PurchaseDateEnabled = chkRealRemindPurchaseDate.Checked
 
             ' Reminders are rerun only for dates whose enabled state differs from the TMP copy.
             If mblnTMPRealRemind_ListingDateEnabled <> mblnRealRemind_ListingDateEnabled Then
@@ -452,6 +453,10 @@ Partial Public Class frmClientsV2
         End If
 
     End Sub
+    Private Sub ClientCommissionCtlPurchase_CommissionParametersChangedEvent() Handles ClientCommissionCtlPurchase.CommissionParametersChangedEvent
+        Me.RefreshCommissionPurchaseCalculations()
+    End Sub
+
     ''' <summary>
     ''' The "More..." menu shows one of the main window's tabs for this client and closes this screen.
     ''' </summary>

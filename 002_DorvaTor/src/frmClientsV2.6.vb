@@ -8,11 +8,18 @@ Partial Public Class frmClientsV2
 
 #Region " Fees Grid Management "
     ''' <summary>
-    ''' Rebinds the fees grid to the standard fee schedule. With argResetColumns False it keeps the
-    ''' user's column widths and row, so the first call needs True.
+    ''' Rebinds the fees grid to this client's own purchase fees (PURCHASEFEES).
     ''' </summary>
     Private Sub RefreshFeesGrid(Optional ByVal argResetColumns As Boolean = False)
-        Me.SuspendLayout()
+        RefreshFeesGrid(gridFees, FeeType.Client_Purchase, ObjectID, argResetColumns)
+    End Sub
+
+    ''' <summary>
+    ''' Rebinds a Fees tab's grid (the client window's or the listing window's) to the own fees of
+    ''' the client or listing argParentID. With argResetColumns False it keeps the user's column
+    ''' widths and row, so the first call needs True.
+    ''' </summary>
+    Friend Shared Sub RefreshFeesGrid(ByVal gridFees As Janus.Windows.GridEX.GridEX, ByVal argFeeType As FeeType, ByVal argParentID As String, ByVal argResetColumns As Boolean)
 
         Dim intOldFeeColWidth As Integer
         Dim intOldDescriptionColWidth As Integer
@@ -33,25 +40,24 @@ Partial Public Class frmClientsV2
         Dim objDataSet As New DataSet
 
         Dim objCommand As New StringBuilder
-        objCommand.Append("SELECT STANDARDFEES.ID AS [ID], STANDARDFEES.FeeName AS [Fee], STANDARDFEES.Description AS [Description], ")
-        objCommand.Append("STANDARDFEES.Amount AS [Amount], STANDARDFEES.IsPercentage AS [Percentage] ")
-        objCommand.Append("FROM STANDARDFEES ORDER BY STANDARDFEES.FeeName;")
+        objCommand.Append("SELECT ID, FeeName AS [Fee], Description, Amount, IsPercentage AS [Percentage] ")
+        objCommand.Append("FROM " & StandardFee.TABLES(argFeeType) & " WHERE " & StandardFee.PARENTCOLUMNS(argFeeType) & " = ? ORDER BY FeeName;")
 
         objConnection.ConnectionString = frmMain.objCulture.DatabaseConnString
         objDataAdapter.SelectCommand = New OleDbCommand(objCommand.ToString(), objConnection)
+        objDataAdapter.SelectCommand.Parameters.AddWithValue("?", If(argParentID, ""))
 
         Try
             objDataAdapter.Fill(objDataSet)
         Catch oleEx As System.Data.OleDb.OleDbException
             MessageBox.Show("A database error occurred during grid refresh: " + oleEx.Message, "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Me.ResumeLayout()
             Exit Sub
         End Try
 
         gridFees.ClearStructure()
         gridFees.SetDataBinding(objDataSet, objDataSet.Tables(0).TableName)
         gridFees.RetrieveStructure()
-        gridFees.RootTable.Columns("Percentage").ColumnType = Janus.Windows.GridEX.ColumnType.CheckBox
+        gridFees.RootTable.Columns("Percentage").ColumnType = Janus.Windows.GridEX.ColumnType.Image
 
         gridFees.RootTable.Columns("ID").Visible = False
         If argResetColumns Then
@@ -67,25 +73,103 @@ Partial Public Class frmClientsV2
             End If
         End If
 
-        Me.ResumeLayout()
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 
         objConnection.Close()
         objConnection = Nothing
     End Sub
 
-    ''' <summary>
-    ''' Tells why the fees listed are not deducted: the settings leave fees out of the commission
-    ''' calculations, or this client's own fees replace the standard ones.
-    ''' </summary>
     Private Sub SetFeesDisabledLabelMessage()
+        ShowFeesOverride(optOverrideStdFees.Checked, gridFees, lblFeesDisabled, btnNewFee, btnEditFee, btnDeleteFee, btnDuplicateStdFees)
+    End Sub
+
+    ''' <summary>
+    ''' Shows on a Fees tab whether the own fees listed are deducted ("Deduct These Specific Fees"),
+    ''' and then open to change, or struck out while the standard fees are deducted; and tells why
+    ''' fees are not deducted: the settings leave them out of the calculations, or the own fees
+    ''' replace the standard ones.
+    ''' </summary>
+    Friend Shared Sub ShowFeesOverride(ByVal argOverride As Boolean, ByVal gridFees As Janus.Windows.GridEX.GridEX, ByVal lblFeesDisabled As LinkLabel, ByVal ParamArray argButtons() As Button)
+        gridFees.RowFormatStyle.FontStrikeout = If(argOverride, Janus.Windows.GridEX.TriState.False, Janus.Windows.GridEX.TriState.True)
+        gridFees.SelectedFormatStyle.FontStrikeout = gridFees.RowFormatStyle.FontStrikeout
+        gridFees.Enabled = argOverride
+        For Each btnFee As Button In argButtons
+            btnFee.Enabled = argOverride
+        Next
         If frmMain.objCulture.CommissionCalcsIncludeStandardFees = False Then
             lblFeesDisabled.Text = "Fees are not deducted: the settings leave them out of remuneration calculations."
-        ElseIf optOverrideStdFees.Checked Then
-            lblFeesDisabled.Text = "The Standard Fees are not deducted: this client's own fees replace them."
+        ElseIf argOverride Then
+            lblFeesDisabled.Text = "The Standard Fees are not deducted: the own fees listed replace them."
         Else
             lblFeesDisabled.Text = ""
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Runs a Fees tab's command, told by the control that raised it (New, Edit or a double-click on
+    ''' a row, Delete, Duplicate Standard Fees), on the own fees of the client or listing
+    ''' argParentID, through the Standard Fees manager's fee dialog. True when the fees changed.
+    ''' </summary>
+    Friend Shared Function RunFeeCommand(ByVal sender As Control, ByVal gridFees As Janus.Windows.GridEX.GridEX, ByVal argFeeType As FeeType, ByVal argParentID As String) As Boolean
+        Select Case sender.Name
+            Case "btnNewFee"
+                Return New frmStandardFee(DialogMode.NewRecord, Nothing, argFeeType, argParentID).ShowDialog() = DialogResult.OK
+            Case "btnDeleteFee"
+                Return DeleteSelectedRows(gridFees, New StandardFee(frmMain.objCulture, argFeeType))
+            Case "btnDuplicateStdFees"
+                Call New StandardFee(frmMain.objCulture, argFeeType).DuplicateStandardFees(argParentID, argFeeType)
+                Return True
+        End Select
+        If gridFees.SelectedItems.Count = 0 OrElse gridFees.SelectedItems(0).RowType <> Janus.Windows.GridEX.RowType.Record Then Return False
+        Return New frmStandardFee(DialogMode.EditRecord, gridFees.SelectedItems(0).GetRow().Cells("ID").Text, argFeeType, argParentID).ShowDialog() = DialogResult.OK
+    End Function
+
+    ''' <summary>
+    ''' A percentage fee shows the accept icon in its Percentage cell, as the active period does in
+    ''' the accounting period manager.
+    ''' </summary>
+    Friend Shared Sub FormatFeeRow(ByVal e As Janus.Windows.GridEX.RowLoadEventArgs)
+        If e.Row.RowType <> Janus.Windows.GridEX.RowType.Record Then Exit Sub
+        e.Row.Cells("Percentage").Image = If(CBool(e.Row.Cells("Percentage").Value), My.Resources.icon_accept, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the Options window at its Commission tab, where fees are taken into the remuneration
+    ''' calculations or left out.
+    ''' </summary>
+    Friend Shared Sub ShowFeesSettings()
+        Dim frm As New frmSettings(frmMain.objCulture, frmMain.tabBaseCollection)
+        frm.tabSettings.SelectedTab = frm.tabCommission
+        frm.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' New, Edit (or a double-click), Delete and Duplicate Standard Fees on this client's own fees; a
+    ''' new client is saved before fees are added to it. The remuneration follows the fees.
+    ''' </summary>
+    Private Sub FeeCommand_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNewFee.Click, btnEditFee.Click, gridFees.RowDoubleClick, btnDeleteFee.Click, btnDuplicateStdFees.Click
+        If (sender Is btnNewFee OrElse sender Is btnDuplicateStdFees) AndAlso Not SavedBeforeAdding("Fees") Then Exit Sub
+        If RunFeeCommand(sender, gridFees, FeeType.Client_Purchase, ObjectID) Then
+            RefreshFeesGrid()
+            RefreshCommissionPurchaseCalculations()
+        End If
+    End Sub
+
+    Private Sub optOverrideStdFees_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optOverrideStdFees.CheckedChanged
+        SetFeesDisabledLabelMessage()
+        If Not mblnDoneLoading Then Exit Sub
+        mblnDirty = True
+        RefreshCommissionPurchaseCalculations()
+    End Sub
+
+    Private Sub gridFees_FormattingRow(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowLoadEventArgs) Handles gridFees.FormattingRow
+        FormatFeeRow(e)
+    End Sub
+
+    Private Sub lblFeesDisabled_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lblFeesDisabled.LinkClicked
+        ShowFeesSettings()
+        SetFeesDisabledLabelMessage()
+        RefreshCommissionPurchaseCalculations()
     End Sub
 #End Region
 

@@ -54,7 +54,14 @@ Partial Public Class frmListing
 
         mblnCommissionReadyToCalculate = True
         LoadClientCommissionTable(mobjObjectID)
+        frmClientsV2.RefreshFeesGrid(gridFees, Enumerations.FeeType.Listing_Sale, mobjObjectID, True)
+        SetFeesDisabledLabelMessage()
         mblnDoneLoading = True
+
+        ' OK reruns RealRemind for the dates whose box differs from these loaded values.
+        mblnTMPRealRemind_ListingDateEnabled = chkRealRemindListingDate.Checked
+        mblnTMPRealRemind_SaleDateEnabled = chkRealRemindDateofSale.Checked
+        mblnTMPRealRemind_PossessionDateEnabled = chkRealRemindPossessionDate.Checked
     End Sub
 
     Private Sub PopulateComboBoxes()
@@ -167,6 +174,13 @@ Partial Public Class frmListing
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         If Save() Then
+            mblnRealRemind_ListingDateEnabled = chkRealRemindListingDate.Checked
+            mblnRealRemind_SaleDateEnabled = chkRealRemindDateofSale.Checked
+            mblnRealRemind_PossessionDateEnabled = chkRealRemindPossessionDate.Checked
+            ' RunRealRemind takes its date flags by position: listing, possession, sale, purchase.
+            If mblnTMPRealRemind_ListingDateEnabled <> mblnRealRemind_ListingDateEnabled Then RealRemind.RunRealRemind(mobjClientID, frmMain.objCulture.DatabaseConnString, mblnRealRemind_ListingDateEnabled, False, False, False)
+            If mblnTMPRealRemind_SaleDateEnabled <> mblnRealRemind_SaleDateEnabled Then RealRemind.RunRealRemind(mobjClientID, frmMain.objCulture.DatabaseConnString, False, False, mblnRealRemind_SaleDateEnabled, False)
+            If mblnTMPRealRemind_PossessionDateEnabled <> mblnRealRemind_PossessionDateEnabled Then RealRemind.RunRealRemind(mobjClientID, frmMain.objCulture.DatabaseConnString, False, mblnRealRemind_PossessionDateEnabled, False, False)
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         End If

@@ -663,4 +663,76 @@ Partial Public Class frmListing
         End If
     End Sub
 
+    ''' <summary>
+    ''' A new client made from "..." is added to the client list and chosen.
+    ''' </summary>
+    Private Sub btnNewClient_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNewClient.Click
+        Dim frmClient As New frmClientsV2(Nothing, DialogMode.NewRecord, frmMain.tabBaseCollection, Nothing, False)
+        If frmClient.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim objBO As New BusinessObject(frmMain.objCulture, "CUSTOMER_HOME", frmMain.objCulture.DatabaseConnString)
+        objBO.InitListUI("SELECT ID, LastName & ', ' & FirstName As ClientName FROM CUSTOMER ORDER BY LastName, FirstName;", "ClientName", cboClient, mobjClientIDs, frmMain.objCulture.DatabaseConnString, False)
+        cboClient.SelectedIndex = mobjClientIDs.IndexOf(frmClient.ObjectID)
+    End Sub
+
+    ''' <summary>
+    ''' The listing belongs to the client chosen at once, so a showing or open house scheduled before
+    ''' saving is the chosen client's.
+    ''' </summary>
+    Private Sub cboClient_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboClient.SelectedIndexChanged
+        If Not mblnShowClientUI OrElse cboClient.SelectedIndex < 0 Then Exit Sub
+        mobjClientID = mobjClientIDs(cboClient.SelectedIndex).ToString
+        If mblnDoneLoading Then mblnDirty = True
+    End Sub
+
+    ''' <summary>
+    ''' A country chosen after loading lists its own provinces or states, as in the client window.
+    ''' </summary>
+    Private Sub cboCountry_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCountry.SelectedIndexChanged
+        If Not mblnDoneLoading OrElse cboCountry.SelectedIndex < 0 Then Exit Sub
+        frmClientsV2.ListProvinces(mobjCountryIDs(cboCountry.SelectedIndex).ToString, cboProvState, mobjProvinceIDs)
+        mblnDirty = True
+    End Sub
+
+    Private Sub homePhotos_PicturesHaveChanged(ByVal ImagesArray As ArrayList) Handles homePhotos.PicturesHaveChanged
+        If mblnDoneLoading Then mblnDirty = True
+    End Sub
+
+#Region " Fees on Sale tab "
+    ''' <summary>
+    ''' New, Edit (or a double-click), Delete and Duplicate Standard Fees on this listing's own fees,
+    ''' as in the client window; a new listing is saved before fees are added to it.
+    ''' </summary>
+    Private Sub FeeCommand_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNewFee.Click, btnEditFee.Click, gridFees.RowDoubleClick, btnDeleteFee.Click, btnDuplicateStdFees.Click
+        If mobjObjectID Is Nothing AndAlso (sender Is btnNewFee OrElse sender Is btnDuplicateStdFees) Then
+            If MessageBox.Show("This Property Listing must be saved before adding Fees to it.  Do you want to save it now?", "Save Property Listing", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes OrElse Not Save() Then Exit Sub
+            Mode = DialogMode.EditRecord
+        End If
+        If frmClientsV2.RunFeeCommand(sender, gridFees, FeeType.Listing_Sale, mobjObjectID) Then
+            frmClientsV2.RefreshFeesGrid(gridFees, FeeType.Listing_Sale, mobjObjectID, False)
+            RefreshCommissionCalculations()
+        End If
+    End Sub
+
+    Private Sub SetFeesDisabledLabelMessage()
+        frmClientsV2.ShowFeesOverride(optOverrideStdFees.Checked, gridFees, lblFeesDisabled, btnNewFee, btnEditFee, btnDeleteFee, btnDuplicateStdFees)
+    End Sub
+
+    Private Sub optOverrideStdFees_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optOverrideStdFees.CheckedChanged
+        SetFeesDisabledLabelMessage()
+        If Not mblnDoneLoading Then Exit Sub
+        mblnDirty = True
+        RefreshCommissionCalculations()
+    End Sub
+
+    Private Sub gridFees_FormattingRow(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowLoadEventArgs) Handles gridFees.FormattingRow
+        frmClientsV2.FormatFeeRow(e)
+    End Sub
+
+    Private Sub lblFeesDisabled_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lblFeesDisabled.LinkClicked
+        frmClientsV2.ShowFeesSettings()
+        SetFeesDisabledLabelMessage()
+        RefreshCommissionCalculations()
+    End Sub
+#End Region
+
 End Class

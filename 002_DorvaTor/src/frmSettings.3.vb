@@ -699,7 +699,7 @@ Partial Public Class frmSettings
     ''' <summary>
     ''' A change made after the form has loaded marks its tab for saving.
     ''' </summary>
-    Private Sub GeneralTab_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtName.TextChanged, txtAddress.TextChanged, txtCity.TextChanged, txtPostCode.TextChanged, txtEmail.TextChanged, txtTelephone.TextChanged, txtFax.TextChanged, txtCellular.TextChanged, cboCountryUser.SelectedItemChanged, cboProvStateUser.SelectedItemChanged, optSuppressSaveYes.CheckedChanged, optSuppressWelcomeYes.CheckedChanged
+    Private Sub GeneralTab_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtName.TextChanged, txtAddress.TextChanged, txtCity.TextChanged, txtPostCode.TextChanged, txtEmail.TextChanged, txtTelephone.TextChanged, txtFax.TextChanged, txtCellular.TextChanged, cboCountryUser.SelectedItemChanged, cboProvStateUser.SelectedItemChanged, optSuppressSaveYes.CheckedChanged, optSuppressSaveNo.CheckedChanged, optSuppressWelcomeYes.CheckedChanged, optSuppressWelcomeNo.CheckedChanged
         If mblnFormDoneLoading Then mblnGeneralSettingsTabIsDirty = True
     End Sub
 

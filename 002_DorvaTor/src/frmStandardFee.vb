@@ -1,20 +1,25 @@
 ''' <summary>
-''' Adds or edits a standard fee (STANDARDFEES) that frmStandardFeesMgr shows: a flat amount or a
-''' percentage of the gross, with the account and sub-account its expense entry is filed under.
+''' Adds or edits a standard fee (STANDARDFEES) that frmStandardFeesMgr shows, or a client's or
+''' listing's own fee (argFeeType, argParentID) of its Fees tab: a flat amount or a percentage of the
+''' gross, with the account and sub-account its expense entry is filed under.
 ''' </summary>
 Public Class frmStandardFee
     Inherits dlgBaseDialog
 
     Private mstrObjectID As String = ""
+    Private mFeeType As Enumerations.FeeType
+    Private mstrParentID As String
     ' Parallel to the items of each combo: entry i holds the ID of item i ("" for the blank first item).
     Private mobjAccountIDs As New ArrayList
     Private mobjSubAccountIDs As New ArrayList
 
-    Public Sub New(ByVal argMode As Enumerations.DialogMode, ByVal ObjectId As String)
+    Public Sub New(ByVal argMode As Enumerations.DialogMode, ByVal ObjectId As String, Optional ByVal argFeeType As Enumerations.FeeType = Enumerations.FeeType.Standard, Optional ByVal argParentID As String = "")
         MyBase.New(argMode, "Standard Fee")
         InitializeComponent()
+        mFeeType = argFeeType
+        mstrParentID = argParentID
 
-        Dim objFee As New StandardFee(frmMain.objCulture, Enumerations.FeeType.Client_Purchase)
+        Dim objFee As New StandardFee(frmMain.objCulture, mFeeType)
         objFee.InitListUI("SELECT ID, AccountName FROM ACCOUNTLEVEL1 ORDER BY AccountName", "AccountName", cboAccount, mobjAccountIDs, _
                           frmMain.objCulture.DatabaseConnString, True)
         LoadSubAccounts()
@@ -56,7 +61,7 @@ Public Class frmStandardFee
             Return False
         End If
 
-        Dim objFee As New StandardFee(frmMain.objCulture, Enumerations.FeeType.Client_Purchase)
+        Dim objFee As New StandardFee(frmMain.objCulture, mFeeType)
         Dim strName As String = """" & txtName.Text.Replace("""", """""") & """"
         Dim strDescr As String = """" & txtDescr.Text.Replace("""", """""") & """"
         Dim strAccount As String = """" & mobjAccountIDs(Math.Max(cboAccount.SelectedIndex, 0)).ToString().Replace("""", """""") & """"
@@ -64,7 +69,7 @@ Public Class frmStandardFee
         Dim strAmount As String = CDbl(txtAmount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
 
         If Mode = Enumerations.DialogMode.NewRecord Then
-            Return objFee.Save(strName & "," & strDescr & "," & strAccount & "," & strSubAccount & "," & strAmount & "," & _
+            Return objFee.Save(If(mFeeType = Enumerations.FeeType.Standard, "", """" & mstrParentID.Replace("""", """""") & """,") & strName & "," & strDescr & "," & strAccount & "," & strSubAccount & "," & strAmount & "," & _
                                chkIsPercentage.Checked & "," & chkCreateExpenseEntry.Checked)
         End If
         Return objFee.ReSave("SET FeeName = " & strName & ", Description = " & strDescr & ", AccountID = " & strAccount & _

@@ -17,7 +17,7 @@ Public Class frmStandardFeesMgr
     End Sub
 
     Protected Overrides Function NewBusinessObject() As BusinessObject
-        Return New StandardFee(CultureObject, Enumerations.FeeType.Client_Purchase)
+        Return New StandardFee(CultureObject, Enumerations.FeeType.Standard)
     End Function
 
     Friend Overrides Sub NewRecord()

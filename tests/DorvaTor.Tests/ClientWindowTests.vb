@@ -83,7 +83,7 @@ Public Class ClientWindowTests
     End Sub
 
     <Fact>
-    Public Sub ExistingClientShowsTheStandardFeesAndTheRemunerationLessThem()
+    Public Sub ExistingClientsRemunerationIsLessTheStandardFees()
         Dim strConn As String = BaseDialogTests.MainWindowDatabase()
         Dim objData As New DorvaTor.DataAccess(strConn)
         objData.blnExecuteSQL("INSERT INTO STANDARDFEES (ID, FeeName, Amount, IsPercentage) VALUES (""f1"", ""Desk"", 200, False)")
@@ -94,7 +94,6 @@ Public Class ClientWindowTests
         Using frm As DorvaTor.frmClientsV2 = ClientWindow(DorvaTor.Enumerations.DialogMode.EditRecord, strID)
             frm.Show()
             Assert.Equal("Edit Client - Bea Buyer", frm.Text)
-            Assert.Equal(New Object() {"Desk", "Franchise"}, Column(frm, "gridFees", "Fee"))
             ' 5% of 100000 is 5000; the fees are 200 plus 10% of 5000.
             Dim lstRows As List(Of Object) = Column(frm, "gridCommissionPurchase", "Description")
             Dim lstAmounts As List(Of Object) = Column(frm, "gridCommissionPurchase", "Amount")
@@ -145,9 +144,9 @@ Public Class ClientWindowTests
         Using frm As DorvaTor.frmClientsV2 = ClientWindow(DorvaTor.Enumerations.DialogMode.EditRecord, strID)
             frm.Show()
             Assert.True(Find(Of RadioButton)(frm, "optOverrideStdFees").Checked)
-            ' The standard fees are listed struck out, and the label tells why.
-            Assert.Equal(New Object() {"Desk"}, Column(frm, "gridFees", "Fee"))
-            Assert.Equal(Janus.Windows.GridEX.TriState.True, Find(Of Janus.Windows.GridEX.GridEX)(frm, "gridFees").RowFormatStyle.FontStrikeout)
+            ' The client's own fees are listed, and the label tells that they replace the standard ones.
+            Assert.Equal(New Object() {"Referral"}, Column(frm, "gridFees", "Fee"))
+            Assert.Equal(Janus.Windows.GridEX.TriState.False, Find(Of Janus.Windows.GridEX.GridEX)(frm, "gridFees").RowFormatStyle.FontStrikeout)
             Assert.Contains("own fees", Find(Of LinkLabel)(frm, "lblFeesDisabled").Text)
             Dim lstRows As List(Of Object) = Column(frm, "gridCommissionPurchase", "Description")
             Assert.Equal(50.0, Column(frm, "gridCommissionPurchase", "Amount")(lstRows.IndexOf("Less Fees")))
