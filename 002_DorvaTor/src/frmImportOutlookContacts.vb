@@ -250,8 +250,9 @@ Public Class frmImportOutlookContacts
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Only the client mappers are passed on, together with m_Type.
-        Dim objAddEditModifyContact As frmImportingContactsDialog = New frmImportingContactsDialog(m_objMappedClients, Me.m_Type, frmMain.tabBaseCollection)
+        ' The mappers of the chosen type are passed on, together with m_Type.
+        m_Type = If(Me.optOtherContacts.Checked, Enumerations.ContactMapperType.OtherContact, Enumerations.ContactMapperType.Client)
+        Dim objAddEditModifyContact As frmImportingContactsDialog = New frmImportingContactsDialog(If(m_Type = Enumerations.ContactMapperType.OtherContact, m_objMappedOtherContacts, m_objMappedClients), Me.m_Type, frmMain.tabBaseCollection)
         objAddEditModifyContact.ShowDialog()
     End Sub
 End Class

@@ -58,12 +58,18 @@ Public Class frmImportingContactsDialog
 
     Private Sub SaveClient(ByVal argMapper As ClientMapper)
         Dim objClient As New Client(frmMain.objCulture)
-        Execute("INSERT INTO CUSTOMER (ID, FirstName, LastName, Address1, Address2, City, PostCode, Telephone, FaxNumber, Cellular, " & _
+        ' The country and province come as text: a name, an abbreviation, or the province as the
+        ' client window lists it ("ON - Ontario"); the client keeps the IDs of their rows.
+        Dim objCountryID As Object = Execute("SELECT ID FROM COUNTRY WHERE Name = ? OR Abbreviation = ?", argMapper.Country, argMapper.Country)
+        Dim objProvinceID As Object = Execute("SELECT ID FROM PROVINCE WHERE Name = ? OR Abbreviation = ? OR Abbreviation & ' - ' & Name = ?", _
+                                              argMapper.ProvinceState, argMapper.ProvinceState, argMapper.ProvinceState)
+        ' With no birthday, today's date, which the client window saves for a new client.
+        Execute("INSERT INTO CUSTOMER (ID, FirstName, LastName, Address1, Address2, City, CountryID, ProvStateID, PostCode, Telephone, FaxNumber, Cellular, " & _
                 "EmailAddress, DateOfBirth, ClientNum, EmployerCompany, Notes, PostCodeMask, CreateDate, CreateUser, LastUpdatedDate, LastUpdatedUser, ActiveFlag, GroupID) " & _
-                "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", _
+                "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", _
                 objClient.ObjectID, argMapper.FirstName, argMapper.LastName, argMapper.Address1, argMapper.Address2, argMapper.City, _
-                argMapper.PostCode, argMapper.Telephone, argMapper.Fax, argMapper.Cellular, argMapper.EmailAddress, _
-                If(argMapper.Birthday = Date.MinValue, CObj(DBNull.Value), argMapper.Birthday), argMapper.ClientNum, argMapper.EmployerCompany, _
+                objCountryID, objProvinceID, argMapper.PostCode, argMapper.Telephone, argMapper.Fax, argMapper.Cellular, argMapper.EmailAddress, _
+                If(argMapper.Birthday = Date.MinValue, Today, argMapper.Birthday), argMapper.ClientNum, argMapper.EmployerCompany, _
                 argMapper.Notes, Client.DeterminePostCodeMask(If(argMapper.Country, "")), Now, "IMPORT", Now, "IMPORT", True, mstrGroupsToAssign)
     End Sub
 
@@ -76,14 +82,15 @@ Public Class frmImportingContactsDialog
                 argMapper.WebsiteURL, argMapper.Notes, argMapper.Cellular, Client.DeterminePostCodeMask(If(argMapper.Country, "")))
     End Sub
 
-    Private Shared Sub Execute(ByVal argSQL As String, ByVal ParamArray argValues() As Object)
+    'Runs the SQL with the values as its parameters; gives the first column of its first row, if any.
+    Private Shared Function Execute(ByVal argSQL As String, ByVal ParamArray argValues() As Object) As Object
         Using objConnection As New OleDbConnection(frmMain.objCulture.DatabaseConnString)
             Dim objCommand As New OleDbCommand(argSQL, objConnection)
             For Each objValue As Object In argValues
                 objCommand.Parameters.AddWithValue("?", If(objValue, DBNull.Value))
             Next
             objConnection.Open()
-            objCommand.ExecuteNonQuery()
+            Return objCommand.ExecuteScalar()
         End Using
-    End Sub
+    End Function
 End Class

@@ -17,24 +17,30 @@ Public Class ImportExportJobsTests
         End While
     End Sub
 
-    <Fact>
-    Public Sub ActImportSavesTheCheckedRowsAsClientsUnderTheChosenFields()
-        Dim strConnection As String = BaseDialogTests.MainWindowDatabase()
+    'Imports the lines of a CSV file as clients, the columns under the fields given, with one row
+    'ticked (row 0 of the window holds the fields, row 1 the file's first line).
+    Friend Shared Sub ImportCsvClients(ByVal strLines() As String, ByVal strFields() As String, ByVal intRow As Integer)
         Dim strFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".csv")
-        File.WriteAllLines(strFile, {"First Name,Last Name,City,E-mail", "Ann,Lee,Leeds,ann@example.com", "Bob,Ray,York,bob@example.com"})
-
+        File.WriteAllLines(strFile, strLines)
         Using frm As New DorvaTor.frmImportACTContacts(New DorvaTor.ActImporter(strFile).Import())
             frm.Show()
             Dim grid As DataGridView = CType(frm.Controls.Find("dataGrid", True)(0), DataGridView)
-            grid.Rows(0).Cells(1).Value = "First Name"
-            grid.Rows(0).Cells(2).Value = "Last Name"
-            grid.Rows(0).Cells(4).Value = "Email"
-            grid.Rows(3).Cells(0).Value = True
+            For intColumn As Integer = 1 To strFields.Length
+                grid.Rows(0).Cells(intColumn).Value = strFields(intColumn - 1)
+            Next
+            grid.Rows(intRow).Cells(0).Value = True
             DatabaseTests.AnsweringMessageBoxes(Sub()
                                                     CType(frm.Controls.Find("btnOK", True)(0), Button).PerformClick()
                                                     WaitUntilClosed(frm)
                                                 End Sub, "Yes")
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ActImportSavesTheCheckedRowsAsClientsUnderTheChosenFields()
+        Dim strConnection As String = BaseDialogTests.MainWindowDatabase()
+        ImportCsvClients({"First Name,Last Name,City,E-mail", "Ann,Lee,Leeds,ann@example.com", "Bob,Ray,York,bob@example.com"},
+                         {"First Name", "Last Name", "(Not Imported)", "Email"}, 3)
 
         Dim objRows As DataTable = New DorvaTor.DataAccess(strConnection).GetDataSet("SELECT FirstName, LastName, City, EmailAddress FROM CUSTOMER", "CUSTOMER").Tables(0)
         Assert.Equal({"Bob Ray  bob@example.com"}, From r In objRows.Rows.Cast(Of DataRow)() Select String.Join(" ", r.ItemArray.Select(Function(v) DorvaTor.DataAccess.DBNz(v))))
