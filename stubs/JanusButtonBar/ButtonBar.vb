@@ -264,25 +264,29 @@ Public Class ButtonBar
         Return mSelectedGroup.Items.List.Find(Function(i) i.Bounds.Contains(p))
     End Function
 
+    ''' <summary>The item under the pointer when the button went down, found before a header opens its group.</summary>
+    Private mPressed As ButtonBarItem
+
     Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+        mPressed = ItemAt(e.Location)
         For Each h In ArrangeItems()
             If h.Value.Contains(e.Location) Then
                 SelectedGroup = h.Key
                 Exit For
             End If
         Next
-        Dim item = ItemAt(e.Location)
-        If item IsNot Nothing AndAlso item.Enabled Then
-            SelectedItem = item
+        If mPressed IsNot Nothing AndAlso mPressed.Enabled Then
+            SelectedItem = mPressed
             Invalidate()
         End If
         MyBase.OnMouseDown(e)
     End Sub
 
+    ''' <summary>Only a click that went down on the item opens it; a header click only opens its group.</summary>
     Protected Overrides Sub OnMouseClick(e As MouseEventArgs)
         MyBase.OnMouseClick(e)
         Dim item = ItemAt(e.Location)
-        If e.Button = MouseButtons.Left AndAlso item IsNot Nothing AndAlso item.Enabled Then RaiseEvent ItemClick(Me, New ItemEventArgs(item))
+        If e.Button = MouseButtons.Left AndAlso item IsNot Nothing AndAlso item Is mPressed AndAlso item.Enabled Then RaiseEvent ItemClick(Me, New ItemEventArgs(item))
     End Sub
 
     Protected Overrides Sub OnMouseMove(e As MouseEventArgs)

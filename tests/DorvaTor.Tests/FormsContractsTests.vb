@@ -53,7 +53,9 @@ Public Class FormsContractsTests
         For y As Integer = 0 To bar.Height Step 4
             Dim item As Janus.Windows.ButtonBar.ButtonBarItem = bar.GetType().GetMethod("ItemAt", flags).Invoke(bar, {New Point(10, y)})
             If item IsNot Nothing AndAlso item.Text = text Then
-                bar.GetType().GetMethod("OnMouseClick", flags).Invoke(bar, {New MouseEventArgs(MouseButtons.Left, 1, 10, y, 0)})
+                Dim objArgs As New MouseEventArgs(MouseButtons.Left, 1, 10, y, 0)
+                bar.GetType().GetMethod("OnMouseDown", flags).Invoke(bar, {objArgs})
+                bar.GetType().GetMethod("OnMouseClick", flags).Invoke(bar, {objArgs})
                 Exit Sub
             End If
         Next
