@@ -724,6 +724,13 @@ Public Class GridEX
         If mView.IsCurrentCellDirty AndAlso TypeOf mView.CurrentCell Is DataGridViewCheckBoxCell Then mView.CommitEdit(DataGridViewDataErrorContexts.Commit)
     End Sub
 
+    ''' <summary>A right click on a cell being edited opens the grid's menu, not the edit box's own, so its row commands run on the row, which stays selected.</summary>
+    Private Sub mView_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles mView.EditingControlShowing
+        If mView.ContextMenuStrip Is Nothing Then Return
+        e.Control.ContextMenu = Nothing
+        e.Control.ContextMenuStrip = mView.ContextMenuStrip
+    End Sub
+
     Private Sub mView_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles mView.DataError
         e.ThrowException = False
         e.Cancel = True
