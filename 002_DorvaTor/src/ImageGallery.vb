@@ -161,8 +161,11 @@ Public Class ImageGallery : Inherits System.Windows.Forms.UserControl
 		'clearly states that this method raises NO EXCEPTION...! (Anyway general errors
 		'are caught inside and no exception is raised. Always check out .NET documentation
 		'don't trust it completely.)
+		' Through a managed stream, whose path MONO_IOMAP maps; libgdiplus would take the name as it is.
 		Try
-			objPictureBox.Image.Save(DestinationFileName)
+			Using objStream As New FileStream(DestinationFileName, FileMode.Create)
+				objPictureBox.Image.Save(objStream, objPictureBox.Image.RawFormat)
+			End Using
 		Catch ex As Exception
 
 		End Try
@@ -183,7 +186,7 @@ Public Class ImageGallery : Inherits System.Windows.Forms.UserControl
 		'Takes care of nonexistent files.
 		If File.Exists(argLocation) Then
 			' The thumbnail is scaled to exactly the box size, so the aspect ratio is not kept.
-			objPictureBox.Image = Image.FromFile(argLocation).GetThumbnailImage(objPictureBox.Width, objPictureBox.Height, Callback, CallbackData)
+			objPictureBox.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(argLocation))).GetThumbnailImage(objPictureBox.Width, objPictureBox.Height, Callback, CallbackData)
 			ToolTip1.SetToolTip(objPictureBox, argLocation)
 		Else
 			' Size mode matters only for the placeholder, since real thumbnails already match the

@@ -10,7 +10,7 @@ Public Class frmImageViewer
         Me.Text = imagePath
         If IO.File.Exists(imagePath) Then
             ' A copy in memory, so the file is not kept locked while the window is open.
-            Using objImage As Image = Image.FromFile(imagePath)
+            Using objImage As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(imagePath)))
                 picImage.Image = New Bitmap(objImage)
             End Using
         End If

@@ -72,7 +72,7 @@ Public Class rptAccountingEntriesExpenseByAccount
 
         'Get company logo from file if it exists
         If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo") Then
-            picCompanyLogo.Image = Image.FromFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")
+            picCompanyLogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")))
         End If
 
     End Sub

@@ -56,7 +56,7 @@ Public Class rptAccountingEntriesExpenseByAccountCurrentPeriod
 
         ' The logo is shown only when this file exists; otherwise the footer picture stays empty.
         If System.IO.File.Exists(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo") Then
-            Me.picCompanyLogo.Image = Image.FromFile(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")
+            Me.picCompanyLogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")))
         End If
     End Sub
 

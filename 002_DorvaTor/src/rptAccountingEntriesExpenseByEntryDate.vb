@@ -68,8 +68,8 @@ Public Class rptAccountingEntriesExpenseByEntryDate
     ' The logo is optional; without the file the footer picture stays empty.
     If System.IO.File.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _
                                         "\DorvaTor\CompanyLogo") = True Then
-      Me.picCompanyLogo.Image = Image.FromFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _
-                                        "\DorvaTor\CompanyLogo")
+      Me.picCompanyLogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _
+                                        "\DorvaTor\CompanyLogo")))
     End If
 
   End Sub

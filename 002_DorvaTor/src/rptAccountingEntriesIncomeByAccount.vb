@@ -39,7 +39,7 @@ Public Class rptAccountingEntriesIncomeByAccount
 
         ' The logo is loaded only when the file exists; otherwise picCompanyLogo stays empty.
         If File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo") = True Then
-            picCompanyLogo.Image = Image.FromFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")
+            picCompanyLogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")))
         End If
     End Sub
 

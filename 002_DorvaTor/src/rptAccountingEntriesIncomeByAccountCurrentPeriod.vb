@@ -70,8 +70,8 @@ Public Class rptAccountingEntriesIncomeByAccountCurrentPeriod
         ' The logo is shown only when this file exists; otherwise the footer picture stays empty.
         If System.IO.File.Exists(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) _
             & "\DorvaTor\CompanyLogo") Then
-            Me.picCompanyLogo.Image = Image.FromFile(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) _
-            & "\DorvaTor\CompanyLogo")
+            Me.picCompanyLogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) _
+            & "\DorvaTor\CompanyLogo")))
         End If
 
     End Sub

@@ -65,7 +65,7 @@ Public Class rptAccountingTaxReport
 
         ' The logo is optional. The footer picture stays empty when the file is absent.
         If IO.File.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo") Then
-            picCompanyLogo.Image = Image.FromFile(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")
+            picCompanyLogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")))
         End If
     End Sub
 

@@ -70,9 +70,8 @@ Partial Public Class rptClientDetails
 
         ' The logo is optional. Without this file the picture control stays empty.
         If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo") = True Then
-            ' Image.FromFile keeps the file open while the image lives, and a file that isn't a
-            ' readable image throws here, so the report is never built.
-            picCompanyLogo.Image = System.Drawing.Image.FromFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")
+            ' A file that isn't a readable image throws here, so the report is never built.
+            picCompanyLogo.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")))
         End If
 
     End Sub

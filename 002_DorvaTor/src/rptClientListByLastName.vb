@@ -13,9 +13,8 @@ Public Class rptClientListByLastName
 
         ' Add any initialization after the InitializeComponent() call.
         If System.IO.File.Exists(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo") Then
-            ' Image.FromFile keeps the logo file locked until the image is disposed. With no file,
-            ' the logo area stays empty.
-            picCompanyLogo.Image = System.Drawing.Image.FromFile(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")
+            ' With no file, the logo area stays empty.
+            picCompanyLogo.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")))
         End If
     End Sub
 

@@ -19,8 +19,7 @@ Public Class rptPropertiesListing
         If System.IO.File.Exists(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & _
             "\DorvaTor\CompanyLogo") = True Then
 
-            ' Image.FromFile keeps the file open for as long as the image exists.
-            Me.picCompanyLogo.Image = System.Drawing.Image.FromFile(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")
+            Me.picCompanyLogo.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")))
 
         End If
 

@@ -13,9 +13,9 @@ Public Class rptPropertiesPurchased
         'This call is required by the Windows Form Designer.
         InitializeComponent()
         mstrDataConnString = argDataConnString
-        ' The logo is optional. Image.FromFile keeps the file locked while the image is alive.
+        ' The logo is optional.
         If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo") Then
-            Me.picCompanyLogo.Image = Image.FromFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")
+            Me.picCompanyLogo.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")))
         End If
     End Sub
 

@@ -16,9 +16,8 @@ Public Class rptPropertiesSold
         mstrDataConnString = argDataConnString
 
         ' The logo is loaded only when the file exists; without it the footer picture stays empty.
-        ' Image.FromFile keeps the file locked while the image is held.
         If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo") Then
-            Me.picCompanyLogo.Image = System.Drawing.Image.FromFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")
+            Me.picCompanyLogo.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")))
         End If
 
 

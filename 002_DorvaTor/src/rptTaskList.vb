@@ -49,10 +49,9 @@ Public Class rptTaskList
         Me.InitializeComponent()
         mTaskType = TaskType
         mstrDataConnString = argDataConnString
-        ' If no logo file exists, the logo picture stays empty. Image.FromFile keeps the file open
-        ' for as long as the image is alive.
+        ' If no logo file exists, the logo picture stays empty.
         If System.IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo") Then
-            picCompanyLogo.Image = System.Drawing.Image.FromFile(Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")
+            picCompanyLogo.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo")))
         End If
     End Sub
     Private Sub RefreshDataReader() Implements IDynamicReport.RefreshDataReader
