@@ -268,14 +268,14 @@ INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('CommissionStateProvTaxRate', '7
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('CommissionTaxRateDefault', '18');
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultAirConditioning', '0');
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultBasementType', '0');
-INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultClientType', '0');
+INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultClientType', '1');       -- Prospect (a position in the list's ORDER BY)
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultHeatingType', '0');
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultHomeStyle', '0');
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultLegalRelationship', '0');
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultParkingType', '0');
-INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultPayFrequency', '0');
+INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultPayFrequency', '1');     -- Monthly
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultPropertyCondition', '0');
-INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultPropertyType', '0');
+INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultPropertyType', '1');     -- Detached
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultProvince', '0');
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultCity', NULL);
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('DefaultCountry', '0');
@@ -334,12 +334,17 @@ INSERT INTO TASKTYPE (ID, TypeName) VALUES ('c074d5d5-c5ea-4415-84df-c0a4f1532d4
 INSERT INTO EXPENSEEFFORT (ID, Name) VALUES ('2e62c3e9-7ec0-49d0-9474-7138e1cdbcd4', 'Sale');
 INSERT INTO EXPENSEEFFORT (ID, Name) VALUES ('c2037a72-63d1-4276-9e4f-8d6ca7a65f9b', 'Purchase');
 INSERT INTO EXPENSEEFFORT (ID, Name) VALUES ('c4e4db29-abbd-4c13-93be-23bb328a15da', 'Listing');
--- One row in each lookup that the editors take an ID from (their values are not fixed by the code).
+-- One row in each lookup that the editors take an ID from (their values are not fixed by the code),
+-- and the values the program's texts name: client types of the e-mail template types (Buyer, Seller),
+-- the mortgage calculator's payment frequencies, the Condo Property Schedule's condo.
 INSERT INTO COUNTRY (ID, Name, Abbreviation) VALUES ('3c3f4f7e-1d9b-4f0e-9a51-2f6a8d0c7b11', 'Canada', 'CA');
 INSERT INTO PROVINCE (ID, Name, Abbreviation, CountryID) VALUES ('6b0e1f52-88a4-4d3e-b0c2-91d7e5a4c3f2', 'Ontario', 'ON', '3c3f4f7e-1d9b-4f0e-9a51-2f6a8d0c7b11');
-INSERT INTO CUSTOMERTYPE (ID, TypeDescr) VALUES ('0f8c2a6e-5b1d-4c7a-9e3f-4a2b6c8d0e11', 'Prospect');
-INSERT INTO PAYFREQ (ID, PayFreqName) VALUES ('1a9d3b7f-6c2e-4d8b-8f40-5b3c7d9e1f22', 'Monthly');
-INSERT INTO PROPERTYTYPE (ID, PropertyType) VALUES ('2b0e4c80-7d3f-4e9c-9051-6c4d8e0f2a33', 'Detached');
+INSERT INTO CUSTOMERTYPE (ID, TypeDescr) VALUES ('0f8c2a6e-5b1d-4c7a-9e3f-4a2b6c8d0e11', 'Prospect'),
+  ('c3f6c7a6-7ac5-49a3-8b34-1818413e4e8f', 'Buyer'), ('394f2b0a-b856-4ea6-a55a-3843854dace7', 'Seller');
+INSERT INTO PAYFREQ (ID, PayFreqName) VALUES ('1a9d3b7f-6c2e-4d8b-8f40-5b3c7d9e1f22', 'Monthly'),
+  ('2d9c0609-a7a6-4488-8e11-7f8954b9f4fd', 'Semi-monthly'), ('b7ef97fd-eeba-46f6-a63e-65e70c4a4eb9', 'Bi-weekly'), ('de20dfd9-e235-46a9-aef4-482f2877a037', 'Weekly');
+INSERT INTO PROPERTYTYPE (ID, PropertyType) VALUES ('2b0e4c80-7d3f-4e9c-9051-6c4d8e0f2a33', 'Detached'),
+  ('95007048-178b-486b-8a77-4e0556630870', 'Condo');
 INSERT INTO HOMESTYLE (ID, HomeStyle) VALUES ('3c1f5d91-8e40-4fad-a162-7d5e9f1a3b44', 'Bungalow');
 INSERT INTO HEATTYPE (ID, HeatType) VALUES ('4d206ea2-9f51-40be-b273-8e6f0a2b4c55', 'Forced Air');
 INSERT INTO AIRCONDTYPE (ID, AirCondType) VALUES ('5e317fb3-a062-41cf-8384-9f701b3c5d66', 'Central');
