@@ -113,7 +113,7 @@ Public Class AutoUpdateInstaller
         mstrTargetDestinationPath = TargetDestinationPath
 
         Try
-            My.Computer.Network.DownloadFile(InstallerURL, TargetDestinationPath, "", "", True, 100, True, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
+            My.Computer.Network.DownloadFile(InstallerURL, TargetDestinationPath, "", "", False, 100, True, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
         Catch OperationCancelException As OperationCanceledException
             MessageBox.Show("You have cancelled the update process.", "Download Cancelled", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ReturnValue = False
