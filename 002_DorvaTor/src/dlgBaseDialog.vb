@@ -38,4 +38,23 @@ Public Class dlgBaseDialog
     Protected Overridable Function Save() As Boolean
         Return False
     End Function
+
+    'Under Mono a button's DialogResult closes the modal dialog before the button's Click handler
+    'runs, so the dialog would ask to save what OK is about to save, and save it twice. OK buttons
+    'give the dialog their result after their Click handlers instead, as on Windows.
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        GiveOKAfterClick(Me)
+        MyBase.OnLoad(e)
+    End Sub
+
+    Private Sub GiveOKAfterClick(ByVal argParent As Control)
+        For Each objControl As Control In argParent.Controls
+            Dim objButton As Button = TryCast(objControl, Button)
+            If objButton IsNot Nothing AndAlso objButton.DialogResult = DialogResult.OK Then
+                objButton.DialogResult = DialogResult.None
+                AddHandler objButton.Click, Sub() If DialogResult = DialogResult.None Then DialogResult = DialogResult.OK
+            End If
+            GiveOKAfterClick(objControl)
+        Next
+    End Sub
 End Class

@@ -24,7 +24,7 @@ Public Class EmailJobsTests
     End Function
 
     ''' <summary>Runs the job while a timer hands each window of type T, as it opens, to the answer.</summary>
-    Private Shared Sub Answering(Of T As Form)(ByVal answer As Action(Of T), ByVal job As Action)
+    Friend Shared Sub Answering(Of T As Form)(ByVal answer As Action(Of T), ByVal job As Action)
         Using timer As New Timer() With {.Interval = 100}
             AddHandler timer.Tick, Sub()
                                        For Each f In Application.OpenForms.OfType(Of T)().ToList()

@@ -150,16 +150,10 @@ Public Class JanusUIFormsTests
             Dim intRows As Integer = grid.RowCount
 
             ' Add: the country dialog opens empty; what is typed there becomes a row of the list.
-            ' (Under Mono the OK button's DialogResult closes the dialog before its Click handler
-            ' saves, so the unsaved-changes question comes up too: "No", as the handler saves.)
             Answering(Sub(dlg)
-                          If TypeOf dlg Is DorvaTor.frmCountry Then
-                              Find(Of TextBox)(dlg, "txtName").Text = "Atlantis"
-                              Find(Of TextBox)(dlg, "txtAbbrev").Text = "AT"
-                              Press(dlg, "OK")
-                          Else
-                              Press(dlg, "No")
-                          End If
+                          Find(Of TextBox)(dlg, "txtName").Text = "Atlantis"
+                          Find(Of TextBox)(dlg, "txtAbbrev").Text = "AT"
+                          Press(dlg, "OK")
                       End Sub, Sub() ClickTask(bar, "Add"))
             Assert.True(objData.RecordExists("COUNTRY", "ID", "WHERE Name = ""Atlantis"""))
             Assert.Equal(intRows + 1, grid.RowCount)

@@ -7,14 +7,14 @@ Imports Janus.Windows.GridEX
 <Collection("User folder")>
 Public Class ListManagerGridTests
 
-    Private Shared Function FriendMember(ByVal target As Object, ByVal name As String) As Object
+    Friend Shared Function FriendMember(ByVal target As Object, ByVal name As String) As Object
         Dim flags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
         Dim p = target.GetType().GetProperty(name, flags)
         If p IsNot Nothing Then Return p.GetValue(target)
         Return target.GetType().GetField(name, flags).GetValue(target)
     End Function
 
-    Private Shared Function CallFriend(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+    Friend Shared Function CallFriend(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
         Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
     End Function
 
