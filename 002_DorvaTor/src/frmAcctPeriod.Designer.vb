@@ -24,6 +24,7 @@ Partial Class frmAcctPeriod
         Me.dtpStart = New System.Windows.Forms.DateTimePicker()
         Me.lblEnd = New System.Windows.Forms.Label()
         Me.dtpEnd = New System.Windows.Forms.DateTimePicker()
+        Me.chkActive = New System.Windows.Forms.CheckBox()
         Me.OK_Button = New System.Windows.Forms.Button()
         Me.Cancel_Button = New System.Windows.Forms.Button()
         Me.SuspendLayout()
@@ -88,30 +89,38 @@ Partial Class frmAcctPeriod
         Me.dtpEnd.Size = New System.Drawing.Size(120, 21)
         Me.dtpEnd.TabIndex = 3
         '
+        'chkActive
+        '
+        Me.chkActive.AutoSize = True
+        Me.chkActive.Location = New System.Drawing.Point(100, 122)
+        Me.chkActive.Name = "chkActive"
+        Me.chkActive.TabIndex = 4
+        Me.chkActive.Text = "Active"
+        '
         'OK_Button
         '
-        Me.OK_Button.Location = New System.Drawing.Point(160, 128)
+        Me.OK_Button.Location = New System.Drawing.Point(160, 152)
         Me.OK_Button.Name = "OK_Button"
         Me.OK_Button.Size = New System.Drawing.Size(67, 23)
-        Me.OK_Button.TabIndex = 4
+        Me.OK_Button.TabIndex = 5
         Me.OK_Button.Text = "OK"
         '
         'Cancel_Button
         '
         Me.Cancel_Button.CausesValidation = False
         Me.Cancel_Button.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Cancel_Button.Location = New System.Drawing.Point(233, 128)
+        Me.Cancel_Button.Location = New System.Drawing.Point(233, 152)
         Me.Cancel_Button.Name = "Cancel_Button"
         Me.Cancel_Button.Size = New System.Drawing.Size(67, 23)
-        Me.Cancel_Button.TabIndex = 5
+        Me.Cancel_Button.TabIndex = 6
         Me.Cancel_Button.Text = "Cancel"
         '
         'frmAcctPeriod
         '
         Me.AcceptButton = Me.OK_Button
         Me.CancelButton = Me.Cancel_Button
-        Me.ClientSize = New System.Drawing.Size(312, 163)
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblName, Me.txtName, Me.lblDescr, Me.txtDescr, Me.lblStart, Me.dtpStart, Me.lblEnd, Me.dtpEnd, Me.OK_Button, Me.Cancel_Button})
+        Me.ClientSize = New System.Drawing.Size(312, 187)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblName, Me.txtName, Me.lblDescr, Me.txtDescr, Me.lblStart, Me.dtpStart, Me.lblEnd, Me.dtpEnd, Me.chkActive, Me.OK_Button, Me.Cancel_Button})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
@@ -129,6 +138,7 @@ Partial Class frmAcctPeriod
     Friend WithEvents dtpStart As System.Windows.Forms.DateTimePicker
     Friend WithEvents lblEnd As System.Windows.Forms.Label
     Friend WithEvents dtpEnd As System.Windows.Forms.DateTimePicker
+    Friend WithEvents chkActive As System.Windows.Forms.CheckBox
     Public WithEvents OK_Button As System.Windows.Forms.Button
     Public WithEvents Cancel_Button As System.Windows.Forms.Button
 

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Adds or edits an accounting period (ACCOUNTINGPERIOD) for frmAccountingPeriodMgr. A new period
-''' starts inactive; the manager marks the active one.
+''' Adds or edits an accounting period (ACCOUNTINGPERIOD) for frmAccountingPeriodMgr. Its Active box
+''' makes the period the active one (the others become inactive) or takes it off.
 ''' </summary>
 Public Class frmAcctPeriod
     Inherits dlgBaseDialog
@@ -28,6 +28,7 @@ Public Class frmAcctPeriod
             txtDescr.Text = DataAccess.DBNz(dataRead("PeriodDescr"))
             If Not IsDBNull(dataRead("StartDate")) Then dtpStart.Value = CDate(dataRead("StartDate"))
             If Not IsDBNull(dataRead("EndDate")) Then dtpEnd.Value = CDate(dataRead("EndDate"))
+            chkActive.Checked = CBool(dataRead("IsActive"))
         End While
 
         dataRead.Close()
@@ -47,9 +48,19 @@ Public Class frmAcctPeriod
         Dim strEnd As String = "CDATE(""" & dtpEnd.Value.Date.ToString & """)"
 
         If Mode = Enumerations.DialogMode.NewRecord Then
-            Return objPeriod.Save(strName & "," & strDescr & "," & strStart & "," & strEnd & ",False")
+            If Not objPeriod.Save(strName & "," & strDescr & "," & strStart & "," & strEnd & ",False") Then Return False
+            mstrObjectID = objPeriod.ObjectID
+        ElseIf Not objPeriod.ReSave("SET PeriodName = " & strName & ", PeriodDescr = " & strDescr & ", StartDate = " & strStart & ", EndDate = " & strEnd & " WHERE ID = """ & mstrObjectID.Replace("""", """""") & """") Then
+            Return False
         End If
-        Return objPeriod.ReSave("SET PeriodName = " & strName & ", PeriodDescr = " & strDescr & ", StartDate = " & strStart & ", EndDate = " & strEnd & " WHERE ID = """ & mstrObjectID.Replace("""", """""") & """")
+
+        ' One period is active at a time: making this one active makes the others inactive.
+        If chkActive.Checked Then
+            AccountingPeriod.MakePeriodActive(frmMain.objCulture.DatabaseConnString, mstrObjectID)
+        Else
+            AccountingPeriod.MakePeriodInActive(frmMain.objCulture.DatabaseConnString, mstrObjectID)
+        End If
+        Return True
     End Function
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click

@@ -51,4 +51,47 @@ Public Class ManagerDialogsTests
         Assert.Empty(objDialog.OwnedForms)
     End Sub
 
+    ''' <summary>Opens the period dialog through the manager's job, sets it and presses OK; returns whether its Active box was shown ticked.</summary>
+    Private Shared Function AnswerPeriod(ByVal frm As Form, ByVal job As String, ByVal values As Action(Of DorvaTor.frmAcctPeriod)) As Boolean
+        Dim blnShownActive As Boolean
+        EmailJobsTests.Answering(Of DorvaTor.frmAcctPeriod)(
+            Sub(dlg)
+                blnShownActive = CType(dlg.Controls.Find("chkActive", True)(0), CheckBox).Checked
+                values(dlg)
+                CType(dlg.Controls.Find("OK_Button", True)(0), Button).PerformClick()
+            End Sub, Sub() ListManagerGridTests.CallFriend(frm, job))
+        Return blnShownActive
+    End Function
+
+    <Fact>
+    Public Sub TheActiveBoxLeavesOnePeriodActiveAndANewEntryDefaultsToIt()
+        Dim culture = AccountingDialogsTests.CultureOnFreshDatabase()
+        Dim Active As Func(Of String) = Function() DorvaTor.Culture.GetTextField("ACCOUNTINGPERIOD", "PeriodName", "IsActive = True", culture.DatabaseConnString, "", "")
+        Dim Tick As Action(Of Form) = Sub(dlg) CType(dlg.Controls.Find("chkActive", True)(0), CheckBox).Checked = True
+        Using frm As New DorvaTor.frmAccountingPeriodMgr(culture)
+            frm.Show()
+            Application.DoEvents()
+            For Each intYear As Integer In {2024, 2025}
+                AnswerPeriod(frm, "NewRecord", Sub(dlg)
+                                                   dlg.Controls.Find("txtName", True)(0).Text = "FY " & intYear
+                                                   CType(dlg.Controls.Find("dtpEnd", True)(0), DateTimePicker).Value = New Date(intYear, 12, 31)
+                                                   Tick(dlg)
+                                               End Sub)
+            Next
+            Assert.Equal(1L, DorvaTor.Culture.GetRecordCount("ACCOUNTINGPERIOD", "IsActive = True", culture.DatabaseConnString))
+            Assert.Equal("FY 2025", Active())
+
+            ' The list is ordered by end date: FY 2024 first, shown inactive; ticked, it becomes the only active one.
+            CType(ListManagerGridTests.FriendMember(frm, "gridManage"), GridEX).Row = 0
+            Assert.False(AnswerPeriod(frm, "EditRecord", Tick))
+            Assert.Equal(1L, DorvaTor.Culture.GetRecordCount("ACCOUNTINGPERIOD", "IsActive = True", culture.DatabaseConnString))
+            Assert.Equal("FY 2024", Active())
+            Assert.True(AnswerPeriod(frm, "EditRecord", Tick))
+        End Using
+        ' A new entry is put in the active period.
+        Using frm As New DorvaTor.frmLedgerEntry(DorvaTor.Enumerations.DialogMode.NewRecord, False, Nothing, Nothing)
+            Assert.Equal("FY 2024", frm.Controls.Find("cboPeriod", True)(0).Text)
+        End Using
+    End Sub
+
 End Class
