@@ -384,9 +384,35 @@ Partial Public Class frmSubAccountMgr
 
 #End Region
 
+#Region " SaveAllData "
+
+    Friend Overrides Sub SaveAllData(ByVal CloseFormAfterSave As Boolean)
+
+        Dim changes As DataTable = m_dataSet.Tables(0).GetChanges()
+
+        ' The cells typed in the grid are written back through the adapter's SELECT.
+        If changes IsNot Nothing AndAlso changes.Rows.Count > 0 Then
+            Try
+                Dim cb As New OleDbCommandBuilder(m_dataAdapter)
+                m_dataAdapter.Update(m_dataSet.Tables(0))
+                SetExplorerBarStatusItem("groupStatus", "Status", "Data Saved")
+            Catch ex As Exception
+                MessageBox.Show("An error occurred while trying to update the database:" & vbCrLf & ex.Message, _
+                                "Database Errors", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
+            End Try
+        End If
+
+        Me.DirtyState = Enumerations.DirtyState.NotDirty
+        If CloseFormAfterSave Then Me.Close()
+
+    End Sub
+
+#End Region
+
 #Region " gridManage_CellValueChanged "
 
-    Private Sub gridManage_CellValueChanged(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.ColumnActionEventArgs)
+    Private Sub gridManage_CellValueChanged(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.ColumnActionEventArgs) Handles gridManage.CellValueChanged
 
         Me.DirtyState = Enumerations.DirtyState.IsDirty
 

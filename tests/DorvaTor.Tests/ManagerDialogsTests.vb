@@ -94,4 +94,20 @@ Public Class ManagerDialogsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ASubAccountTypedInTheGridIsSavedWhenTheManagerClosesWithYes()
+        Dim culture = AccountingDialogsTests.CultureOnFreshDatabase()
+        Dim data As New DorvaTor.DataAccess(culture.DatabaseConnString)
+        data.blnExecuteSQL("INSERT INTO ACCOUNTLEVEL2 (ID, AccountName, GLCode, ParentAccountID) VALUES (""s1"", ""Paper"", ""5100"", ""acct1"")")
+        data.Close()
+        Dim frm As New DorvaTor.frmSubAccountMgr(culture, "acct1", "Office")
+        frm.Show()
+        Application.DoEvents()
+        MoreListManagersTests.TypeInCell(CType(ListManagerGridTests.FriendMember(frm, "gridManage"), GridEX), 0, "Sub-Account Name", "Stationery")
+        ' Closing asks to save the typed cell; Yes saves it and closes.
+        Assert.Equal(1, DatabaseTests.AnsweringMessageBoxes(Sub() frm.Close(), "Yes"))
+        Assert.True(frm.IsDisposed)
+        Assert.Equal("Stationery", DorvaTor.Culture.GetTextField("ACCOUNTLEVEL2", "AccountName", "ID = ""s1""", culture.DatabaseConnString, "", ""))
+    End Sub
+
 End Class

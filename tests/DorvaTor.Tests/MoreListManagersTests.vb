@@ -54,7 +54,7 @@ Public Class MoreListManagersTests
         End Using
     End Sub
 
-    Private Shared Sub TypeInCell(ByVal grid As GridEX, ByVal row As Integer, ByVal column As String, ByVal value As String)
+    Friend Shared Sub TypeInCell(ByVal grid As GridEX, ByVal row As Integer, ByVal column As String, ByVal value As String)
         Dim view = grid.Controls.OfType(Of DataGridView)().First()
         view.CurrentCell = view.Rows(row).Cells(column)
         view.BeginEdit(True)
