@@ -154,7 +154,7 @@ Partial Public Class frmClientsV2
     End Sub
 
     ''' <summary>
-    ''' Fills a province/state list (the client window's or the listing window's) with the provinces
+    ''' Fills a province/state list (of the client, listing or Options window) with the provinces
     ''' or states of the country argCountryID, after a blank item.
     ''' </summary>
     Friend Shared Sub ListProvinces(ByVal argCountryID As String, ByVal cboProvState As Janus.Windows.EditControls.UIComboBox, ByVal arrProvinceIDs As ArrayList)

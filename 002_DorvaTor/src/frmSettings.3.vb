@@ -745,13 +745,11 @@ Partial Public Class frmSettings
     ''' </summary>
     Private Sub cboCountry_SelectedItemChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCountryUser.SelectedItemChanged, cboCountry.SelectedItemChanged
         If Not mblnFormDoneLoading Then Exit Sub
-        Dim objBO As New BusinessObject(frmMain.objCulture, "CUSTOMER", frmMain.objCulture.DatabaseConnString)
         If sender Is cboCountryUser Then
-            objBO.InitListUI("SELECT ID, (ABBREVIATION & ' - ' & NAME) AS [PROV] FROM PROVINCE WHERE COUNTRYID = """ & mobjUserCountryIDs(cboCountryUser.SelectedIndex).ToString & """ ORDER BY PROVINCE.ABBREVIATION;", "PROV", cboProvStateUser, mobjUserProvinceIDs, frmMain.objCulture.DatabaseConnString, True)
+            frmClientsV2.ListProvinces(mobjUserCountryIDs(cboCountryUser.SelectedIndex).ToString, cboProvStateUser, mobjUserProvinceIDs)
         Else
-            objBO.InitListUI("SELECT ID, (ABBREVIATION & ' - ' & NAME) AS [PROV] FROM PROVINCE WHERE COUNTRYID = """ & mobjCountryIDs(cboCountry.SelectedIndex).ToString & """ ORDER BY PROVINCE.ABBREVIATION;", "PROV", cboProvState, mobjProvinceIDs, frmMain.objCulture.DatabaseConnString, True)
+            frmClientsV2.ListProvinces(mobjCountryIDs(cboCountry.SelectedIndex).ToString, cboProvState, mobjProvinceIDs)
         End If
-        objBO = Nothing
     End Sub
 
     ''' <summary>
