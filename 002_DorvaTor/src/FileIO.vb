@@ -35,4 +35,15 @@ Public Class FileIO
         End If
     End Function
 
+    'open a file or a web address with the desktop's program for it; under Mono on Unix shell
+    'execution never starts xdg-open, so xdg-open is started directly with it as its one argument
+    Public Shared Sub OpenWithDesktop(ByVal FileOrURL As String)
+        If Environment.OSVersion.Platform <> PlatformID.Unix Then
+            Process.Start(FileOrURL)
+            Return
+        End If
+        If File.Exists(FileOrURL) Then FileOrURL = FileOrURL.Replace("\"c, Path.DirectorySeparatorChar)
+        Process.Start(New ProcessStartInfo("xdg-open", """" & FileOrURL.Replace("\", "\\").Replace("""", "\""") & """") With {.UseShellExecute = False})
+    End Sub
+
 End Class

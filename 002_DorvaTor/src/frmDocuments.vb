@@ -220,7 +220,7 @@ Public Class frmDocuments
     If System.IO.File.Exists(argFileName) Then
       Try
         ' Opens the file with the program associated with its type.
-        System.Diagnostics.Process.Start(argFileName)
+        FileIO.OpenWithDesktop(argFileName)
       Catch ex As Exception
         MessageBox.Show("Could not start the program associated with this filename or document. Error: " & ex.Message, "Cannot Open Document", MessageBoxButtons.OK, MessageBoxIcon.Error)
       End Try

@@ -174,7 +174,7 @@ Partial Public Class frmEmailTemplate
     Private Sub InWebBrowserToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InWebBrowserToolStripMenuItem.Click
         If My.Computer.FileSystem.DirectoryExists(frmMain.objCulture.TempFileLocation) = False Then My.Computer.FileSystem.CreateDirectory(frmMain.objCulture.TempFileLocation)
         My.Computer.FileSystem.WriteAllText(frmMain.objCulture.TempFileLocation & "\preview.html", htmlEditor.DocumentHtml, False)
-        Process.Start(frmMain.objCulture.TempFileLocation & "\preview.html")
+        FileIO.OpenWithDesktop(frmMain.objCulture.TempFileLocation & "\preview.html")
     End Sub
 #End Region
 

@@ -36,7 +36,7 @@ Public Class frmMapping
         If lstAddresses.SelectedIndex < 0 Then Exit Sub
         Dim strURL As String = mobjURLs(lstAddresses.SelectedIndex).ToString
         Try
-            Process.Start(strURL)
+            FileIO.OpenWithDesktop(strURL)
         Catch ex As Exception
             MessageBox.Show("The map could not be opened in a web browser: " & ex.Message & vbCrLf & strURL, "Mapping", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

@@ -288,7 +288,7 @@ Public Class frmPDFViewer
             objForm.PDFDocument.ReleaseStream()
 
             ' Starting a .pdf path opens it in the application Windows has associated with PDFs.
-            Process.Start(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\Pdf\" & objForm.PDFSourceFileName & strUUID & ".pdf")
+            FileIO.OpenWithDesktop(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\Pdf\" & objForm.PDFSourceFileName & strUUID & ".pdf")
             objForm.PDFDocument = Nothing
             objForm = Nothing
         Catch ex As Exception
@@ -338,7 +338,7 @@ Public Class frmPDFViewer
             Dim strUUID As String = newID.ToString()
             objForm.PDFDocument.Save(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\Pdf\" & objForm.PDFSourceFileName & strUUID & ".pdf")
             objForm.PDFDocument.ReleaseStream()
-            Process.Start(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\Pdf\" & objForm.PDFSourceFileName & strUUID & ".pdf")
+            FileIO.OpenWithDesktop(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\Pdf\" & objForm.PDFSourceFileName & strUUID & ".pdf")
             objForm.PDFDocument = Nothing
             objForm = Nothing
         Catch ex As Exception
@@ -384,7 +384,7 @@ Public Class frmPDFViewer
             Dim strUUID As String = newID.ToString()
             objForm.PDFDocument.Save(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\Pdf\" & objForm.PDFSourceFileName & strUUID & ".pdf")
             objForm.PDFDocument.ReleaseStream()
-            Process.Start(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\Pdf\" & objForm.PDFSourceFileName & strUUID & ".pdf")
+            FileIO.OpenWithDesktop(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\Pdf\" & objForm.PDFSourceFileName & strUUID & ".pdf")
             objForm.PDFDocument = Nothing
             objForm = Nothing
         Catch ex As Exception

@@ -183,4 +183,36 @@ Public Class ListingDocumentJobsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub OpenDocumentHandsTheFileToTheDesktopOpener()
+        ' A desktop opener first in PATH that writes down what it is given.
+        Dim strFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "desktop " & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(strFolder)
+        Dim strLog As String = IO.Path.Combine(strFolder, "opened.log")
+        IO.File.WriteAllText(IO.Path.Combine(strFolder, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s\n' ""$@"" > '" & strLog & ".part' && mv '" & strLog & ".part' '" & strLog & "'" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & IO.Path.Combine(strFolder, "xdg-open") & """").WaitForExit()
+        IO.File.WriteAllText(IO.Path.Combine(strFolder, "offer letter.txt"), "Offer")
+        Dim strConn As String = BaseDialogTests.MainWindowDatabase()
+        Dim objData As New DorvaTor.DataAccess(strConn)
+        ' Stored as the program stores a path built with backslashes.
+        objData.blnExecuteSQL("INSERT INTO DOCLINK (ID, FilePath, FileName, Description) VALUES (""d1"", """ & strFolder & "\offer letter.txt"", ""offer letter.txt"", ""Offer"")")
+        objData.Close()
+        Dim strPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", strFolder & IO.Path.PathSeparator & strPath)
+        Try
+            Using frm As New DorvaTor.frmDocuments(Nothing, DorvaTor.Enumerations.DialogMode.EditRecord, "d1")
+                frm.Show()
+                Assert.Equal(0, DatabaseTests.AnsweringMessageBoxes(Sub() Find(Of Button)(frm, "btnOpenDocument").PerformClick()))
+            End Using
+            For intWait As Integer = 1 To 50
+                If IO.File.Exists(strLog) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal({IO.Path.Combine(strFolder, "offer letter.txt")}, IO.File.ReadAllLines(strLog))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", strPath)
+            IO.Directory.Delete(strFolder, True)
+        End Try
+    End Sub
+
 End Class
