@@ -57,15 +57,4 @@ Public Class dlgBaseDialog
             GiveOKAfterClick(objControl)
         Next
     End Sub
-
-    'Under Mono a message box shown while the dialog is open (its save question) is owned by the
-    'dialog and never disposed; at the program's end the finalizer thread disposes them, and the
-    'dialog is laid out again with fonts already finalized, which ends the process. The dialog
-    'lets its message boxes go, on the window thread, once it is closed.
-    Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
-        For Each objOwned As Form In OwnedForms
-            objOwned.Dispose()
-        Next
-        MyBase.OnFormClosed(e)
-    End Sub
 End Class

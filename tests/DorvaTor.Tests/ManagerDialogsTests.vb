@@ -34,20 +34,26 @@ Public Class ManagerDialogsTests
         ' Under Mono the save question of an open dialog is owned by the dialog, and the closed
         ' dialog stays reachable until the program ends (Mono's ErrorProvider keeps a window for
         ' it). There the finalizers dispose both, and the dialog is laid out again with fonts
-        ' already finalized (GDI+ InvalidParameter ends the process), unless it has let its
-        ' message boxes go.
+        ' already finalized (GDI+ InvalidParameter ends the process), unless the program's start
+        ' (My.Application's Startup) has had every window let its message boxes go when closed.
+        Dim hook = CType([Delegate].CreateDelegate(GetType(EventHandler), GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyApplication").GetMethod("WatchOpenForms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)), EventHandler)
+        AddHandler Application.Idle, hook
         Dim objDialog As Form = Nothing
-        Using frm As New DorvaTor.frmProvinceMgr(AccountingDialogsTests.CultureOnFreshDatabase())
-            frm.Show()
-            Application.DoEvents()
-            EmailJobsTests.Answering(Of DorvaTor.frmProvince)(
-                Sub(dlg)
-                    objDialog = dlg
-                    dlg.Controls.Find("txtName", True)(0).Text = "Yukon"
-                    CType(dlg.Controls.Find("Cancel_Button", True)(0), Button).PerformClick()
-                End Sub,
-                Sub() Assert.Equal(1, DatabaseTests.AnsweringMessageBoxes(Sub() ListManagerGridTests.CallFriend(frm, "NewRecord"), "No")))
-        End Using
+        Try
+            Using frm As New DorvaTor.frmProvinceMgr(AccountingDialogsTests.CultureOnFreshDatabase())
+                frm.Show()
+                Application.DoEvents()
+                EmailJobsTests.Answering(Of DorvaTor.frmProvince)(
+                    Sub(dlg)
+                        objDialog = dlg
+                        dlg.Controls.Find("txtName", True)(0).Text = "Yukon"
+                        CType(dlg.Controls.Find("Cancel_Button", True)(0), Button).PerformClick()
+                    End Sub,
+                    Sub() Assert.Equal(1, DatabaseTests.AnsweringMessageBoxes(Sub() ListManagerGridTests.CallFriend(frm, "NewRecord"), "No")))
+            End Using
+        Finally
+            RemoveHandler Application.Idle, hook
+        End Try
         Assert.Empty(objDialog.OwnedForms)
     End Sub
 
