@@ -41,7 +41,8 @@ Public Class dlgBaseDialog
 
     'Under Mono a button's DialogResult closes the modal dialog before the button's Click handler
     'runs, so the dialog would ask to save what OK is about to save, and save it twice. OK buttons
-    'give the dialog their result after their Click handlers instead, as on Windows.
+    'give the dialog their result after their Click handlers instead, as on Windows. Cancel buttons
+    'leave it to their Click handlers, which close the dialog, so its save question comes once.
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         GiveOKAfterClick(Me)
         MyBase.OnLoad(e)
@@ -53,6 +54,8 @@ Public Class dlgBaseDialog
             If objButton IsNot Nothing AndAlso objButton.DialogResult = DialogResult.OK Then
                 objButton.DialogResult = DialogResult.None
                 AddHandler objButton.Click, Sub() If DialogResult = DialogResult.None Then DialogResult = DialogResult.OK
+            ElseIf objButton IsNot Nothing AndAlso objButton.DialogResult = DialogResult.Cancel Then
+                objButton.DialogResult = DialogResult.None
             End If
             GiveOKAfterClick(objControl)
         Next

@@ -141,7 +141,7 @@ Public Class frmTemplateType
     Private Sub Cancel_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
         Me.Close()
     End Sub
-    Private Sub TextFieldsChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TextFieldsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtName.TextChanged
         If mblnDoneLoading Then mblnDirty = True
     End Sub
 

@@ -30,6 +30,27 @@ Public Class ManagerDialogsTests
     End Sub
 
     <Fact>
+    Public Sub TemplateGroupNameTypedThenCancelAsksOnceAndCancelOnTheQuestionKeepsTheDialog()
+        Using frm As New DorvaTor.frmTemplateTypeMgr(AccountingDialogsTests.CultureOnFreshDatabase())
+            frm.Show()
+            Application.DoEvents()
+            Dim intBoxes As Integer = -1
+            Dim blnStillOpen As Boolean
+            EmailJobsTests.Answering(Of DorvaTor.frmTemplateType)(
+                Sub(dlg)
+                    dlg.Controls.Find("txtName", True)(0).Text = "Prospects"
+                    Dim btnCancel = CType(dlg.Controls.Find("Cancel_Button", True)(0), Button)
+                    intBoxes = DatabaseTests.AnsweringMessageBoxes(Sub() btnCancel.PerformClick(), "Cancel")
+                    blnStillOpen = dlg.Visible
+                    DatabaseTests.AnsweringMessageBoxes(Sub() btnCancel.PerformClick(), "No")
+                End Sub,
+                Sub() ListManagerGridTests.CallFriend(frm, "EditRecord"))
+            Assert.Equal(1, intBoxes)
+            Assert.True(blnStillOpen)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AClosedDialogKeepsNoMessageBoxForTheFinalizer()
         ' Under Mono the save question of an open dialog is owned by the dialog, and the closed
         ' dialog stays reachable until the program ends (Mono's ErrorProvider keeps a window for
