@@ -19,7 +19,7 @@ Public Class NewItemForm
         StartPosition = FormStartPosition.CenterParent
         AutoSize = True
         AutoSizeMode = AutoSizeMode.GrowAndShrink
-        Dim btnOK As New Button With {.Text = "OK", .DialogResult = DialogResult.OK}
+        Dim btnOK As New Button With {.Text = "OK"}
         Dim btnCancel As New Button With {.Text = "Cancel", .DialogResult = DialogResult.Cancel}
         Dim layout As New TableLayoutPanel With {.ColumnCount = 2, .AutoSize = True, .Padding = New Padding(8)}
         layout.Controls.AddRange(New Control() {New Label With {.Text = "Text", .AutoSize = True}, txtText, New Label With {.Text = "Start", .AutoSize = True}, dtpStart, New Label With {.Text = "End", .AutoSize = True}, dtpEnd, btnOK, btnCancel})
@@ -29,7 +29,8 @@ Public Class NewItemForm
         AddHandler btnOK.Click, Sub()
                                     If dtpEnd.Value < dtpStart.Value Then
                                         MessageBox.Show(Me, "The end cannot come before the start.", Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                                        DialogResult = DialogResult.None
+                                    Else
+                                        DialogResult = DialogResult.OK
                                     End If
                                 End Sub
     End Sub

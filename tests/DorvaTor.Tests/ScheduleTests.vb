@@ -77,15 +77,22 @@ Public Class ScheduleTests
         Dim objCulture As New DorvaTor.Culture() With {.DatabaseConnString = mstrConn}
         Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
         Using objTab As New DorvaTor.tabTimeline(objCulture), objTimer As New Timer With {.Interval = 100}
-            ' The user types the entry into the new-entry window and presses OK.
+            ' The user types the entry into the new-entry window with an end before the start and
+            ' presses OK (refused, the window stays), then sets the end right and presses OK again.
+            Dim intTries As Integer = 0
             AddHandler objTimer.Tick, Sub()
                                           For Each objForm As DorvaTor.NewItemForm In Application.OpenForms.OfType(Of DorvaTor.NewItemForm)().ToList()
+                                              objTimer.Stop()
                                               objForm.Controls(0).Controls.OfType(Of TextBox)().First().Text = "Listing photos"
+                                              Dim dtpStartEnd = objForm.Controls(0).Controls.OfType(Of DateTimePicker)().ToArray()
+                                              intTries += 1
+                                              dtpStartEnd(1).Value = dtpStartEnd(0).Value.AddMinutes(If(intTries = 1, -60, 5))
                                               objForm.AcceptButton.PerformClick()
+                                              objTimer.Start()
                                           Next
                                       End Sub
             objTimer.Start()
-            CType(GetType(DorvaTor.tabTimeline).GetProperty("toolNewAppointment", flags).GetValue(objTab), ToolStripButton).PerformClick()
+            Assert.Equal(1, DatabaseTests.AnsweringMessageBoxes(Sub() CType(GetType(DorvaTor.tabTimeline).GetProperty("toolNewAppointment", flags).GetValue(objTab), ToolStripButton).PerformClick(), "OK"))
             objTab.SaveTab()
         End Using
         Using objTab As New DorvaTor.tabTimeline(objCulture)
