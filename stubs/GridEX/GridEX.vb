@@ -708,7 +708,7 @@ Public Class GridEX
 #End Region
 
 #Region "View events"
-    ''' <summary>An edited cell writes its value into the bound row, then CellValueChanged is raised.</summary>
+    ''' <summary>An edited cell writes its value into the bound row, then CellValueChanged is raised; an edit that leaves the value as it was raises nothing.</summary>
     Private Sub mView_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles mView.CellValueChanged
         If mLoading OrElse e.RowIndex < 0 OrElse e.RowIndex >= mRows.Count OrElse e.ColumnIndex < 0 Then Return
         Dim r As GridEXRow = mRows(e.RowIndex)
@@ -716,6 +716,7 @@ Public Class GridEX
         Dim col As GridEXColumn = CType(mView.Columns(e.ColumnIndex).Tag, GridEXColumn)
         Dim v As Object = mView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
         If v Is Nothing OrElse (TypeOf v Is String AndAlso CStr(v) = "" AndAlso mData.Columns.Contains(col.DataMember) AndAlso mData.Columns(col.DataMember).DataType IsNot GetType(String)) Then v = DBNull.Value
+        If Object.Equals(r.Cells.Find(col).Value, v) Then Return
         r.Cells.Find(col).Value = v
         RaiseEvent CellValueChanged(Me, New ColumnActionEventArgs(col))
     End Sub
