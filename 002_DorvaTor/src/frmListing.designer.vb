@@ -1389,9 +1389,9 @@ Partial Class frmListing
         Me.lblFeesDisabled.ForeColor = System.Drawing.Color.Black
         Me.lblFeesDisabled.Location = New System.Drawing.Point(205, 23)
         Me.lblFeesDisabled.Name = "lblFeesDisabled"
-        Me.lblFeesDisabled.Size = New System.Drawing.Size(624, 13)
+        Me.lblFeesDisabled.Size = New System.Drawing.Size(624, 16)
         Me.lblFeesDisabled.TabIndex = 118
-        Me.lblFeesDisabled.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblFeesDisabled.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'optOverrideStdFees
         '
