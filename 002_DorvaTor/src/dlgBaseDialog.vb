@@ -60,4 +60,12 @@ Public Class dlgBaseDialog
             GiveOKAfterClick(objControl)
         Next
     End Sub
+
+    'Mono validates the fields when a window closes and refuses the closing when one fails its
+    'check; Windows doesn't for a modal dialog, whose Cancel buttons close it whatever the fields
+    'hold. The dialog's own Closing handlers still decide.
+    Protected Overrides Sub OnClosing(ByVal e As System.ComponentModel.CancelEventArgs)
+        If Modal Then e.Cancel = False
+        MyBase.OnClosing(e)
+    End Sub
 End Class

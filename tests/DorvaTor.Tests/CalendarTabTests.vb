@@ -219,6 +219,29 @@ Public Class CalendarTabTests
         Assert.Equal(1, DorvaTor.Culture.GetRecordCount("SCHEDULE", "ID IS NOT NULL", mstrConn))
     End Sub
 
+    'Cancel closes the modal dialog whatever its fields hold, as on Windows, though the empty name fails its check.
+    <Fact>
+    Public Sub AddNewScheduleWithTheNameEmptyClosesOnCancel()
+        Dim intTicks As Integer = 0
+        Using objForm As New DorvaTor.frmSchedule(DorvaTor.Enumerations.DialogMode.NewRecord), objTimer As New Timer With {.Interval = 100}
+            AddHandler objTimer.Tick, Sub()
+                                          intTicks += 1
+                                          If intTicks = 1 Then Part(Of Button)(objForm, "Cancel_Button").PerformClick()
+                                          If intTicks = 10 Then
+                                              'Still open: a name lets it close, so the test ends.
+                                              objTimer.Stop()
+                                              Part(Of TextBox)(objForm, "txtCustomName").Text = "Left open"
+                                              objForm.Close()
+                                          End If
+                                      End Sub
+            objTimer.Start()
+            Assert.Equal(DialogResult.Cancel, objForm.ShowDialog())
+            objTimer.Stop()
+        End Using
+        Assert.True(intTicks < 10, "The dialog stayed open after Cancel")
+        Assert.Equal(0, DorvaTor.Culture.GetRecordCount("SCHEDULE", "ID IS NOT NULL", mstrConn))
+    End Sub
+
     <Fact>
     Public Sub ToolbarPreviousAndNextMoveTheCalendarTabsDate()
         Dim objForms As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
