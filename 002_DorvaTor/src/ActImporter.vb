@@ -33,19 +33,20 @@ Public Class ActImporter
 			' Create an instance of the TextFieldParser class and 
 			' specify the file to open and the delimiter.
 			Dim strArrFields() As String
-			Dim parser As New TextFieldParser(Me.m_strACTFile)
-			parser.SetDelimiters(strArrDelimiters)
-			While Not parser.EndOfData
-				Try
-					' Process the current record.
-					strArrFields = parser.ReadFields()
-				Catch ex As Exception
-					MessageBox.Show("Cannot read the export file.  Ensure that the file is indeed a csv file that is properly comma-delimited.", "Cannot read CSV file", MessageBoxButtons.OK, MessageBoxIcon.Error)
-					' A malformed line yields Nothing rather than the rows read so far.
-					Return Nothing
-				End Try
-				mACTRecords.Add(strArrFields)
-			End While
+			Using parser As New TextFieldParser(Me.m_strACTFile)
+				parser.SetDelimiters(strArrDelimiters)
+				While Not parser.EndOfData
+					Try
+						' Process the current record.
+						strArrFields = parser.ReadFields()
+					Catch ex As Exception
+						MessageBox.Show("Cannot read the export file.  Ensure that the file is indeed a csv file that is properly comma-delimited.", "Cannot read CSV file", MessageBoxButtons.OK, MessageBoxIcon.Error)
+						' A malformed line yields Nothing rather than the rows read so far.
+						Return Nothing
+					End Try
+					mACTRecords.Add(strArrFields)
+				End While
+			End Using
 
 		Catch ex As Exception
 			Throw
