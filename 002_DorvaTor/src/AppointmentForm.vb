@@ -81,9 +81,12 @@ Public Class AppointmentForm
         ' Cleared after Appointment is assigned, because loading values into the controls fires
         ' TextChanged and CheckedChanged handlers that set mHasChanged.
         mHasChanged = False
-        InitializeClientCombo()
-
         SetReadOnly(mblnIsReadOnly)
+        If Not mblnIsReadOnly Then InitializeClientCombo()
+        If mblnAppointmentIsShared = True Then
+            chkCreateTask.Enabled = False
+            chkReminder.Enabled = False
+        End If
 
         ' Modal. The result is OK after a save or a delete.
         Me.ShowDialog()
@@ -266,9 +269,9 @@ Public Class AppointmentForm
         ' mobjClientIDs, or the lookup throws.
         If objReminder.Save("""" & SqlText(Me.txtSubject.Text) & """, """ & SqlText(Me.txtDescriptionRich.Text) & """, """ & SqlText(mobjClientIDs(cboClient.SelectedIndex).ToString()) & """, CDATE(""" & jsccStartTime.Value.Subtract(Reminder.GetSnoozeLevel(cboReminderOptions.Text)) & """), " & True & ", " & False & ", " & False & ", """", """ & SqlText(TaskID) & """") = False Then
             objReminder = Nothing
+        Else
+            mstrReminderID = objReminder.ObjectID
         End If
-
-        mstrReminderID = objReminder.ObjectID
         ScheduleHelper.RefreshRemindersTabs()
     End Sub
 
@@ -384,20 +387,19 @@ Public Class AppointmentForm
         If (range.Start < Date.Now) Then
             If infoMessage.Length > 0 Then
                 pnlInfo.Height += lblInfo.Height - 4
-                infoMessage += "  This appointment occurs in the past"
-            Else
-                Dim appointments As ScheduleAppointment() = _
-                    mSchedule.GetAppointmentsFromRange(range)
+            End If
+            infoMessage += "  This appointment occurs in the past"
+        Else
+            Dim appointments As ScheduleAppointment() = _
+                mSchedule.GetAppointmentsFromRange(range)
 
-                ' The range can return this appointment itself, so a single hit counts as a
-                ' conflict only when it is another appointment.
-                If appointments.Length > 1 OrElse (appointments.Length = 1 AndAlso Not appointments(0) Is mAppointment) Then
-                    If infoMessage.Length > 0 Then
-                        pnlInfo.Height += lblInfo.Height - 4
-                    End If
-                    infoMessage += "  Conflicts with another appointment in your Calendar"
+            ' The range can return this appointment itself, or for a series its own occurrence, so a
+            ' single hit counts as a conflict only when it is another appointment.
+            If appointments.Length > 1 OrElse (appointments.Length = 1 AndAlso Not appointments(0) Is mAppointment AndAlso Not appointments(0).MasterAppointment Is mAppointment) Then
+                If infoMessage.Length > 0 Then
+                    pnlInfo.Height += lblInfo.Height - 4
                 End If
-
+                infoMessage += "  Conflicts with another appointment in your Calendar"
             End If
         End If
 
@@ -1000,6 +1002,7 @@ Public Class AppointmentForm
         Dim frmClient As frmClientsV2 = New frmClientsV2(Nothing, 0, Nothing, Nothing, False)
 
         frmClient.ShowDialog()   'was .Show() "modeless"
+        frmClient.Dispose()
         Dim objBusinessObj As New BusinessObject(frmMain.objCulture, "TASK", frmMain.objCulture.DatabaseConnString)
         'populate combobox and create mirror arraylist of client IDs for referencing
         objBusinessObj.InitListUI("SELECT ID, LastName & ', ' & FirstName As ClientName FROM CUSTOMER ORDER BY LastName, FirstName;", "ClientName", cboClient, mobjClientIDs, frmMain.objCulture.DatabaseConnString, True)

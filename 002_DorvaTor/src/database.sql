@@ -311,7 +311,7 @@ INSERT INTO REALREMINDTYPE (ID, Name) VALUES ('a6394ca3-f89a-4de9-82dd-dcdf8e0d8
 INSERT INTO REALREMINDTYPE (ID, Name) VALUES ('506c8287-813f-4eea-b3bd-d425dccb1d6c', 'Possession Date');
 INSERT INTO REALREMINDTYPE (ID, Name) VALUES ('7a19a942-3d6a-4460-9ac4-9eb990c039c7', 'Date of Sale');
 INSERT INTO REALREMINDTYPE (ID, Name) VALUES ('8c377b52-3e91-4ab8-a710-6987e2686e5d', 'Date of Purchase');
--- names matched literally by AppointmentForm.vb:292-306, rptTaskList.vb:133-139, HistoryItem.vb:257-292, Severity.URL.SharedCalendar.SharedClient.vb:273-307
+-- names matched literally by AppointmentForm.vb:295-309, rptTaskList.vb:133-139, HistoryItem.vb:257-292, Severity.URL.SharedCalendar.SharedClient.vb:273-307
 INSERT INTO TASKTYPE (ID, TypeName) VALUES ('ec52800b-cf13-4719-a65d-38d597b3b434', 'Appointment');
 INSERT INTO TASKTYPE (ID, TypeName) VALUES ('a42e2bdd-aa93-4579-bb4e-b43459cceea3', 'Call To');
 INSERT INTO TASKTYPE (ID, TypeName) VALUES ('8a03078d-d4ad-4d32-bfed-4ace84a0e247', 'Call From');
