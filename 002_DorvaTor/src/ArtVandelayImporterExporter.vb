@@ -105,7 +105,7 @@ Public Class ArtVandelayImporterExporter
                 sbSQL.Append(QuoteText(mobjTableReader.Item("TemplateName")) & ", ")
                 sbSQL.Append(QuoteText(mobjTableReader.Item("TemplateDescr")) & ", ")
                 sbSQL.Append(QuoteText(mobjTableReader.Item("DocumentHTML")) & ", ")
-                sbSQL.Append(mobjTableReader.Item("UseHTML").ToString() & ", ")
+                sbSQL.Append(LiteralText(mobjTableReader.Item("UseHTML")) & ", ")
                 sbSQL.Append(Chr(34) & "" & Chr(34) & ", ")
                 sbSQL.Append(QuoteText(mobjTableReader.Item("Subject")) & ");")
                 objDAO.blnExecuteSQL(sbSQL.ToString, False)
@@ -139,9 +139,9 @@ Public Class ArtVandelayImporterExporter
                 'Bug 4, dated 11/19/07
                 sbSQL.Append("INSERT INTO EMAILTEMPLATE_TYPE (ID, TYPECODE, TEMPLATETYPE, ISREADONLY) VALUES (")
                 sbSQL.Append(QuoteText(mobjTableReader.Item("EMAILTEMPLATE_TYPE.ID")) & ", ")
-                sbSQL.Append(mobjTableReader.Item("TypeCode").ToString() & ", ")
+                sbSQL.Append(LiteralText(mobjTableReader.Item("TypeCode")) & ", ")
                 sbSQL.Append(QuoteText(mobjTableReader.Item("TemplateType")) & ", ")
-                sbSQL.Append(mobjTableReader.Item("IsReadOnly").ToString() & "); ")
+                sbSQL.Append(LiteralText(mobjTableReader.Item("IsReadOnly")) & "); ")
                 objDAO.blnExecuteSQL(sbSQL.ToString, False)
             End If
 
@@ -155,7 +155,7 @@ Public Class ArtVandelayImporterExporter
                 sbSQL.Append(QuoteText(mobjTableReader.Item("TemplateDescr")) & ", ")
                 sbSQL.Append(QuoteText(mobjTableReader.Item("TemplateTypeID")) & ", ")
                 sbSQL.Append(QuoteText(mobjTableReader.Item("DocumentHTML")) & ", ")
-                sbSQL.Append(mobjTableReader.Item("UseHTML").ToString() & ", ")
+                sbSQL.Append(LiteralText(mobjTableReader.Item("UseHTML")) & ", ")
                 sbSQL.Append(Chr(34) & "" & Chr(34) & ", ")
                 sbSQL.Append(QuoteText(mobjTableReader.Item("Subject")) & ");")
                 objDAO.blnExecuteSQL(sbSQL.ToString, False)
@@ -174,6 +174,20 @@ Public Class ArtVandelayImporterExporter
     'Wraps a value in double quotes for SQL, doubling any embedded double quotes.
     Private Shared Function QuoteText(ByVal Value As Object) As String
         Return Chr(34) & Convert.ToString(Value).Replace(Chr(34), Chr(34) & Chr(34)) & Chr(34)
+    End Function
+
+    'Returns a boolean or numeric value as an unquoted SQL literal; an empty value (a null, which
+    'the export leaves out) gives Null.
+    Private Shared Function LiteralText(ByVal Value As Object) As String
+        Dim strValue As String = Convert.ToString(Value).Trim()
+        Dim blnParsed As Boolean
+        Dim decParsed As Decimal
+        If strValue = "" Then Return "Null"
+        If Boolean.TryParse(strValue, blnParsed) OrElse _
+           Decimal.TryParse(strValue, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, decParsed) Then
+            Return strValue
+        End If
+        Throw New FormatException("The value '" & strValue & "' is not a valid boolean or numeric value.")
     End Function
 
 End Class
