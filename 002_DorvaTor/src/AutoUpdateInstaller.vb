@@ -119,8 +119,9 @@ Public Class AutoUpdateInstaller
             ReturnValue = False
             Return ReturnValue ' do not retry.
         Catch operationAbortedException As Data.OperationAbortedException
-            MessageBox.Show("The update process aborted, or an error has occurred during download.", "Download Aborted", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            DownloadInstaller(InstallerURL, TargetDestinationPath)
+            If MessageBox.Show("The update process aborted, or an error has occurred during download.", "Download Aborted", MessageBoxButtons.RetryCancel, MessageBoxIcon.Warning) = System.Windows.Forms.DialogResult.Retry Then
+                Return DownloadInstaller(InstallerURL, TargetDestinationPath)
+            End If
             ReturnValue = False
             Return ReturnValue
         Catch webEx As System.Net.WebException
