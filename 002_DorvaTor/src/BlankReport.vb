@@ -27,9 +27,10 @@ Public Class BlankReport
 
         Catch ex As System.Exception
             MessageBox.Show("Error: " & Err.Description, "HTML Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            i = i + 1
             Exit Sub
         End Try
-        ' The index advances only after the HTML has been assigned.
+        ' The index advances after the HTML has been assigned, or after a failed page is skipped.
         i = i + 1
         ' Break after each detail so every HTML string lands on its own printed page.
         Me.Detail1.NewPage = DataDynamics.ActiveReports.NewPage.After
