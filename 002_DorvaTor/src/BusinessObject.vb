@@ -80,10 +80,11 @@ Public Class BusinessObject
         'Delete the object itself
         m_strSQL = "DELETE FROM " & m_strDatabaseTable & " WHERE ID = " & SqlString(ObjectID) & ";"
 
-        m_objDA.blnExecuteSQL(m_strSQL, False)
+        Dim blnSuccessful As Boolean = m_objDA.blnExecuteSQL(m_strSQL, False) IsNot Nothing
 
         'Close reader and open objects
         m_objDA.Close()
+        Return blnSuccessful
 
     End Function
 
@@ -250,13 +251,13 @@ Public Class BusinessObject
 
         IDsList.Clear()
         DisplayUI.Items.Clear()
+        DisplayUI.BeginUpdate()
 
         Try
             rdr = objData.blnExecuteSQL(SelectStmtSQL, False)
             If rdr Is Nothing Then
                 Exit Sub
             End If
-            DisplayUI.BeginUpdate()
             If IncludeBlankFirstRow Then
                 DisplayUI.Items.Add("")
                 IDsList.Add("")
@@ -266,10 +267,10 @@ Public Class BusinessObject
                 DisplayUI.Items.Add(DataAccess.DBNz(rdr(DisplayColumnName)))
                 IDsList.Add(rdr("ID"))
             Loop
-            DisplayUI.EndUpdate()
         Catch objEx As Exception
             MessageBox.Show("Error: " & objEx.Message, "Cannot initialize combo box", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            DisplayUI.EndUpdate()
             objData.Close()
             objData = Nothing
         End Try
