@@ -95,6 +95,8 @@ Public Class Client
                 Exit Do
             End If
         Loop
+        rdr.Close()
+        da.Close()
 
         Return dblTotal
     End Function
@@ -119,6 +121,8 @@ Public Class Client
             arrImageListing(intImageCount) = rdr("ImageFilePath").ToString
             intImageCount += 1
         Loop
+        rdr.Close()
+        da.Close()
         Return arrImageListing
     End Function
     Public Shared Function GetFeatureSheetListingPhotos(ByVal argListingID As String) As String()
@@ -141,6 +145,8 @@ Public Class Client
             arrImageListing(intImageCount) = rdr("ImageFilePath").ToString
             intImageCount += 1
         Loop
+        rdr.Close()
+        da.Close()
         Return arrImageListing
     End Function
 
