@@ -84,6 +84,10 @@ Public Class ClientORIG
        G = CDbl(objReader("SumOfAmount"))
        Exit Do
      Loop
+     objReader.Close()
+     objReader = Nothing
+     objDA.Close()
+     objDA = Nothing
      Return G
    End Function
 
@@ -105,6 +109,10 @@ Public Class ClientORIG
        strArrResults(intCount) = objReader("ImageFilePath").ToString
        intCount += 1
      Loop
+     objReader.Close()
+     objReader = Nothing
+     objDA.Close()
+     objDA = Nothing
 
      Return strArrResults
    End Function
