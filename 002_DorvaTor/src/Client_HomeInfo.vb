@@ -208,6 +208,14 @@ Public Class Client_HomeInfo
             End If
             Exit While
         End While
+
+        ' Close the data connection
+        If rResult IsNot Nothing Then
+            rResult.Close()
+        End If
+        rResult = Nothing
+        DataAccess.Close()
+
         Return dblExpense
     End Function
 
