@@ -129,8 +129,8 @@ Public Class Culture
 
     'EMAIL CONFIGURATION
     Private mMailSendMethod As DorvaTor.Enumerations.MailSendMethod
-    Private mstrEmailSubjectDefault As String = "Real Estate Agent <typeyour@addresshere.com>"
-    Private mstrEmailFromAddressDefault As String = "Your Real Estate Property"
+    Private mstrEmailSubjectDefault As String = "Your Real Estate Property"
+    Private mstrEmailFromAddressDefault As String = "Real Estate Agent <typeyour@addresshere.com>"
     Private mstrEmailNameDefault As String = "Your Name"
     Private mstrSMTPOutServerName As String = "mail.yourisp.com"
     Private mintSMTPPort As Integer = 25
@@ -1606,19 +1606,19 @@ SkipProcessing:
         Dim CountryArray() As String = Split(arg_strCountry, " ")
         Dim PostCodeArray() As String = Split(arg_strPostCode, " ")
         For Each X As String In AddressArray
-            GetMappingURL &= X & "+"
+            GetMappingURL &= Uri.EscapeDataString(X) & "+"
         Next
         For Each X As String In CityArray
-            GetMappingURL &= X & "+"
+            GetMappingURL &= Uri.EscapeDataString(X) & "+"
         Next
         For Each X As String In ProvStateArray
-            GetMappingURL &= X & "+"
+            GetMappingURL &= Uri.EscapeDataString(X) & "+"
         Next
         For Each X As String In CountryArray
-            GetMappingURL &= X & "+"
+            GetMappingURL &= Uri.EscapeDataString(X) & "+"
         Next
         For Each X As String In PostCodeArray
-            GetMappingURL &= X & "+"
+            GetMappingURL &= Uri.EscapeDataString(X) & "+"
         Next
         Return MapURL & GetMappingURL
     End Function

@@ -250,8 +250,8 @@ CREATE TABLE MailingLabel (
 -- Defaults below are the Culture.vb field initialisers (lines 127-148); KeyName matching is case-sensitive (Select Case, Option Compare Binary).
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('SuppressSaveWarnings', 'False');
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('SuppressStartPage', 'False');
-INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('EmailSubjectDefault', 'Real Estate Agent <typeyour@addresshere.com>');
-INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('EmailFromAddressDefault', 'Your Real Estate Property');
+INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('EmailSubjectDefault', 'Your Real Estate Property');
+INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('EmailFromAddressDefault', 'Real Estate Agent <typeyour@addresshere.com>');
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('EmailNameDefault', 'Your Name');
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('SMTPOutServer', 'mail.yourisp.com');
 INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('SMTPPort', '25');
