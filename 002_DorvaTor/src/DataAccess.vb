@@ -168,6 +168,7 @@ Public Class DataAccess
                 bResult = False
             End If
         End While
+        objDataReader.Close()
 
         Return bResult
     End Function
