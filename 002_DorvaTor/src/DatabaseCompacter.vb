@@ -37,9 +37,6 @@ Public Class DatabaseCompacter
 
         Cursor.Current = Cursors.Default
 
-
-        MessageBox.Show("Successfully compressed data.", "Compression complete", MessageBoxButtons.OK, MessageBoxIcon.Information)
-
         'delete the backup file
         Try
             My.Computer.FileSystem.DeleteFile(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\database_bak.mdb")
@@ -51,9 +48,12 @@ Public Class DatabaseCompacter
         Try
             If (objDataAccess.Close) Then
                 File.Copy(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\database_comp.mdb", strCurrentDatabasePath, True)
+                MessageBox.Show("Successfully compressed data.", "Compression complete", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Else
+                MessageBox.Show("The database is improperly locked by the application.  Compression cannot be performed.", "Data Compression Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
         Catch ex As Exception
-            MessageBox.Show("Could not remove database temp files: " & ex.Message, "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show("Cannot compress database: " & ex.Message, "Cannot compress database.", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         Try
