@@ -37,7 +37,7 @@ Public Class DatabaseUpdate
                                     "ALTER TABLE CUSTOMER_BUYER ADD COLUMN OverrideStandardFees YESNO", _
                                     "ALTER TABLE CUSTOMER_HOME ADD COLUMN OverrideStandardFees YESNO", _
                                     "ALTER TABLE CUSTOMER ADD COLUMN SharingStatus SHORT NOT NULL", _
-                                    "UPDATE CUSTOMER SET SharingStatus = 0" _
+                                    "UPDATE CUSTOMER SET SharingStatus = 0 WHERE SharingStatus IS NULL" _
                                    }
         For Each s As String In strSQL
             objDataAccess.blnExecuteSQL(s, True)
