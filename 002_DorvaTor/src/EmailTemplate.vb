@@ -323,7 +323,11 @@ Public Class EmailTemplate_DataFields
                     Return frmMain.objCulture.UserFax
                 End If
             Case AppSettingsFields(9).ToString
-                Return frmMain.objCulture.UserCellular
+                If frmMain.objCulture.UserCellular = "(   )    -" Then
+                    Return ""
+                Else
+                    Return frmMain.objCulture.UserCellular
+                End If
 
             Case OtherDataFields(0).ToString
                 ' MMM gives the current culture's abbreviated month name, so the text varies
