@@ -44,7 +44,8 @@ Public Class NetworkDatabase
     End Sub
     ''' <summary>
     ''' The local database is closed first so the file can be copied. File.Copy overwrites any file
-    ''' already at the network path. Returns False only when an exception is thrown.
+    ''' already at the network path. Returns False when the local database cannot be closed or an
+    ''' exception is thrown.
     ''' </summary>
     Friend Function CopyLocalDatabaseToNetworkLocation(ByVal arg_strNetworkFile As String) As Boolean
         Dim objLocalDB As New DorvaTor.DataAccess(mobjCulture.DatabaseConnString)
@@ -59,6 +60,7 @@ Public Class NetworkDatabase
             Else
                 'If it is not successful, alert the user.
                 MessageBox.Show("The DorvaTor Accelerator database is still open by the program.  This operation cannot be performed.", "File Copy Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Return False
             End If
         Catch Excep As Exception
             MessageBox.Show("An error occurred while copying the new network database file: " & Excep.Message, "Network Copy Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
