@@ -48,7 +48,7 @@ Public Class Province
 
         objProvince = New Province(frmMain.objCulture)
 
-        objProvince.Save(Chr(34) & ProvName & Chr(34) & "," & Chr(34) & ProvName & Chr(34) & "," & Chr(34) & strCountryID & Chr(34))
+        objProvince.Save(Chr(34) & Replace(ProvName, Chr(34), Chr(34) & Chr(34)) & Chr(34) & "," & Chr(34) & Replace(ProvName, Chr(34), Chr(34) & Chr(34)) & Chr(34) & "," & Chr(34) & strCountryID & Chr(34))
 
     End Sub
 
