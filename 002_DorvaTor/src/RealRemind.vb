@@ -29,14 +29,16 @@ Public Class RealRemind
         rs = objDA.blnExecuteSQL("SELECT ID FROM CUSTOMER", False)
 
         ' This reader stays open while each nested call opens its own connections.
-        While rs.Read
-            Call RunRealRemind(rs("ID"), argDataConnString)
-        End While
-
-        rs.Close()
-        rs = Nothing
-        objDA.Close()
-        objDA = Nothing
+        Try
+            While rs.Read
+                Call RunRealRemind(rs("ID"), argDataConnString)
+            End While
+        Finally
+            rs.Close()
+            rs = Nothing
+            objDA.Close()
+            objDA = Nothing
+        End Try
     End Sub
 
     Public Shared Sub RunRealRemind(ByVal ClientID As String, ByVal argDataConnString As String)
@@ -190,11 +192,14 @@ Public Class RealRemind
             ' all rows are merged.
             If Not readerScheduleRecords Is Nothing Then
                 While readerScheduleRecords.Read()
-                    schDropList.LoadAppointments(ScheduleHelper.GetXMLStream(ScheduleHelper.AddDblQuotes((DataAccess.DBNz(readerScheduleRecords("ScheduleDataXML"))))))
+                    If DataAccess.DBNz(readerScheduleRecords("ScheduleDataXML")) <> "" Then schDropList.LoadAppointments(ScheduleHelper.GetXMLStream(ScheduleHelper.AddDblQuotes((DataAccess.DBNz(readerScheduleRecords("ScheduleDataXML"))))))
                 End While
+            Else
+                Exit Sub
             End If
 
         Catch ex As Exception
+            Exit Sub
         Finally
             objDARecords.Close()
             objDARecords = Nothing
@@ -287,11 +292,14 @@ Public Class RealRemind
 
             If Not readerScheduleRecords Is Nothing Then
                 While readerScheduleRecords.Read()
-                    schDropList.LoadAppointments(ScheduleHelper.GetXMLStream(ScheduleHelper.AddDblQuotes((DataAccess.DBNz(readerScheduleRecords("ScheduleDataXML"))))))
+                    If DataAccess.DBNz(readerScheduleRecords("ScheduleDataXML")) <> "" Then schDropList.LoadAppointments(ScheduleHelper.GetXMLStream(ScheduleHelper.AddDblQuotes((DataAccess.DBNz(readerScheduleRecords("ScheduleDataXML"))))))
                 End While
+            Else
+                Exit Sub
             End If
 
         Catch ex As Exception
+            Exit Sub
         Finally
             objDARecords.Close()
             objDARecords = Nothing

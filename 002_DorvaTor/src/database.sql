@@ -306,7 +306,7 @@ INSERT INTO SCHEDULESETTINGS (KeyName, KeyValue) VALUES ('ScheduleWorkDayStartTi
 INSERT INTO ACCOUNTINGSETTINGS (KeyName, KeyValue) VALUES ('IncomeGSTRate','0'), ('IncomeProvStateTaxRate','0'), ('ExpenseGSTRate','0'), ('ExpenseProvStateTaxRate','0');
 INSERT INTO COMMISSION_CONFIG VALUES ('d59bc5fd-34fb-4678-a346-75893835181d', 1, 0, 0, 0, 0, 0, 0, 0, '0', '0'); -- exactly one row, no NULLs (Culture.vb:1263-1272 has no null checks; CurrencyFlat/Tiered are combo indexes, CommissionRates.vb:84-85)
 INSERT INTO PROJECT (ID, ProjectName, ProjectDescr, ProjectNotes, IsDefault) VALUES ('dd5ba2fc-f794-4913-b5fb-4718388f6d59', '', '', '', 1); -- tabNotes.vb:117-130 assigns the three texts without null checks
--- names matched literally by RealRemind.vb:61-97, 354-363
+-- names matched literally by RealRemind.vb:63-99, 362-371
 INSERT INTO REALREMINDTYPE (ID, Name) VALUES ('a6394ca3-f89a-4de9-82dd-dcdf8e0d8926', 'Listing Date');
 INSERT INTO REALREMINDTYPE (ID, Name) VALUES ('506c8287-813f-4eea-b3bd-d425dccb1d6c', 'Possession Date');
 INSERT INTO REALREMINDTYPE (ID, Name) VALUES ('7a19a942-3d6a-4460-9ac4-9eb990c039c7', 'Date of Sale');
