@@ -10,7 +10,7 @@ Imports DorvaTor.DataOperations
 Public Class RegionFileReader
 
     Private mstrFileName As String = ""
-    Private Regions() As String
+    Private Regions() As String = New String() {}
     Private Neighbourhoods As New ArrayList
 
 #Region " REGION: NEW_INSTANCE "
@@ -49,8 +49,8 @@ Public Class RegionFileReader
                     'read the entire file, recognizing the first records as the regions and the rest as
                     'the neighbourhoods for each region, in sequence by region.
                     CurrentRecordFields = MyReader.ReadFields
-                    ' An empty file leaves Regions unset, and WriteToDatabase then reads
-                    ' Regions.Length on it.
+                    ' An empty file leaves Regions as an empty array, so WriteToDatabase
+                    ' writes no regions.
                     If CurrentRecord = 1 Then
                         Regions = CurrentRecordFields
                     Else
