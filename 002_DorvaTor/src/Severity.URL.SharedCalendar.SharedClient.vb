@@ -60,7 +60,7 @@ Public Class ScheduleHelper
     End Function
 
     Friend Shared Function GetXMLStream(ByVal xmlData As String) As IO.Stream
-        Dim byteArray() As Byte = System.Text.Encoding.ASCII.GetBytes(xmlData)
+        Dim byteArray() As Byte = System.Text.Encoding.UTF8.GetBytes(xmlData)
         Dim strmXMLInput As New IO.MemoryStream(byteArray)
         Return strmXMLInput
     End Function
@@ -329,11 +329,11 @@ Public Class ScheduleHelper
         End If
         If objSchedule.Appointments.Contains(arg_strID) Then
             objSchedule.Appointments.Item(arg_strID).FormatStyle.FontStrikeout = 2
+            ScheduleHelper.SaveSchedule(objSchedule)
         End If
-        ScheduleHelper.SaveSchedule(objSchedule)
     End Sub
 
-    Public Shared Sub GetAppointments(ByRef objScheduleControl As Janus.Windows.Schedule.Schedule)
+    Public Shared Function GetAppointments(ByRef objScheduleControl As Janus.Windows.Schedule.Schedule) As Boolean
         Dim objData As New DataAccess(frmMain.objCulture.DatabaseConnString)
         Dim strSQL As String
         Dim objDataReader As System.Data.OleDb.OleDbDataReader
@@ -343,21 +343,23 @@ Public Class ScheduleHelper
             objDataReader = objData.blnExecuteSQL(strSQL, False)
 
             If objDataReader Is Nothing Then
-                Exit Sub
+                Return False
             Else
                 While objDataReader.Read()
                     System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
-                    objScheduleControl.LoadAppointments(ScheduleHelper.GetXMLStream(ScheduleHelper.AddDblQuotes(DataAccess.DBNz(objDataReader("ScheduleDataXML")))))
+                    If DataAccess.DBNz(objDataReader("ScheduleDataXML")) <> "" Then objScheduleControl.LoadAppointments(ScheduleHelper.GetXMLStream(ScheduleHelper.AddDblQuotes(DataAccess.DBNz(objDataReader("ScheduleDataXML")))))
                     System.Windows.Forms.Cursor.Current = Cursors.Default
                 End While
             End If
         Catch expThrown As Exception
-            ' exit sub without displaying any msgbox
+            ' return False without displaying any msgbox
+            Return False
         Finally
             objData.Close()
             objData = Nothing
         End Try
-    End Sub
+        Return True
+    End Function
 
     Public Shared Sub RefreshTasksTabs()
         If Not frmMain.tabBaseCollection Is Nothing Then

@@ -1,7 +1,6 @@
 ' Stand-in for the appointment file format of the Janus Schedule control library
 ' (Janus.Windows.Schedule): this replacement's own XML for SaveAppointments/LoadAppointments. It is
-' written in ASCII (other characters as character references), since callers read it back through
-' ASCII bytes.
+' written in ASCII (other characters as character references).
 Imports System.Globalization
 Imports System.IO
 Imports System.Xml
