@@ -258,10 +258,10 @@ Public Class frmAccountingPeriodMgr
         Dim Cnxn As New OleDb.OleDbConnection
 
         ' Build Data adapter for the main grid
-        m_dataAdapter = New OleDb.OleDbDataAdapter
+        Dim newAdapter As New OleDb.OleDbDataAdapter
 
         ' Create a DataSet object to hold the recordset records:
-        m_dataSet = New DataSet
+        Dim newDataSet As New DataSet
         Dim strBuilder As New System.Text.StringBuilder
         ' ID must stay the first selected column, because Copy, Edit and Delete read the record ID
         ' from Cells(0) even though the column is hidden.
@@ -270,17 +270,21 @@ Public Class frmAccountingPeriodMgr
 
         Cnxn.ConnectionString = frmMain.objCulture.DatabaseConnString
         ' Create the select command
-        m_dataAdapter.SelectCommand = New OleDb.OleDbCommand(strBuilder.ToString, Cnxn)
+        newAdapter.SelectCommand = New OleDb.OleDbCommand(strBuilder.ToString, Cnxn)
 
         ' Load data into the dataset
         Try
 
-            m_dataAdapter.Fill(m_dataSet)
+            newAdapter.Fill(newDataSet)
         Catch Excep As OleDb.OleDbException
+            Me.ResumeLayout()
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             MessageBox.Show("A database error occurred during grid refresh: " & Excep.Message, "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' On a fill failure the grid keeps its previous binding and data.
             Exit Sub
         End Try
+        m_dataAdapter = newAdapter
+        m_dataSet = newDataSet
 
         Me.gridManage.ClearStructure()
         ' Fill names the new table "Table", which matches the DataMember in the design-time
@@ -357,10 +361,12 @@ Public Class frmAccountingPeriodMgr
         ' Has the dataset changed?
         If Not changes Is Nothing AndAlso changes.Rows.Count > 0 Then
             Save()
-            Me.DirtyState = Enumerations.DirtyState.NotDirty
+            If m_dataSet.Tables(0).GetChanges Is Nothing Then
+                Me.DirtyState = Enumerations.DirtyState.NotDirty
 
-            If CloseFormAfterSave = True Then
-                Me.Close()
+                If CloseFormAfterSave = True Then
+                    Me.Close()
+                End If
             End If
         End If
     End Sub
