@@ -258,6 +258,8 @@ Public Class frmClientGroupMgr
                     "Database Error", _
                     Windows.Forms.MessageBoxButtons.OK, _
                     Windows.Forms.MessageBoxIcon.Error)
+            Me.ResumeLayout()
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             Exit Sub
         End Try
 
@@ -322,9 +324,11 @@ Public Class frmClientGroupMgr
             ' No changes
             Exit Sub
         End If
-        Save()
         ' Reset the dirty flag
         DirtyState = Enumerations.DirtyState.NotDirty
+        Save()
+        ' Save marks the form dirty again when the update does not succeed
+        If DirtyState = Enumerations.DirtyState.IsDirty Then Exit Sub
         If CloseFormAfterSave Then
             Me.Close()
         End If
