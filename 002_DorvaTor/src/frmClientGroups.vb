@@ -63,7 +63,10 @@ Public Class frmClientGroups
             Dim response As DialogResult
             response = MessageBox.Show("Changes to this Client Group record have not been saved.  Do you wish to save your changes?", "Save Client Group", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
             If response = Windows.Forms.DialogResult.Yes Then
-                Call Save()
+                If Not Save() Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Exit Sub
             ElseIf response = Windows.Forms.DialogResult.No Then
@@ -136,7 +139,7 @@ Public Class frmClientGroups
         Me.Close()
     End Sub
 
-    Private Sub TextFieldsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextFieldsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtName.TextChanged
         If mblnDoneLoading = True Then
             mblnDirty = True
         End If
