@@ -112,8 +112,11 @@ Public Class frmClientNote
 
             Select Case MessageBox.Show("Changes to this Comment have not been saved.  Do you wish to save your changes?", "Save Comment", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 Case Windows.Forms.DialogResult.Yes
-                    Save()
-                    Me.DialogResult = System.Windows.Forms.DialogResult.OK
+                    If Save() Then
+                        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+                    Else
+                        e.Cancel = True
+                    End If
                 Case Windows.Forms.DialogResult.No, Windows.Forms.DialogResult.None
                     Exit Sub
                 Case Windows.Forms.DialogResult.Cancel
