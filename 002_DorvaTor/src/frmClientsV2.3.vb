@@ -274,76 +274,81 @@ Partial Public Class frmClientsV2
         Else
             aRecord = objClient.GetRecord(argObjectId)
         End If
-        ' With no reader the tab keeps its current values.
-        If aRecord Is Nothing Then Exit Sub
-        Do Until aRecord.Read = False
-            'Mask Manipulation first
-            txtTelephone.Mask = DataAccess.DBNz(aRecord.Item("TelephoneMask"))
-            txtCell.Mask = DataAccess.DBNz(aRecord.Item("CellularMask"))
-            txtFax.Mask = DataAccess.DBNz(aRecord.Item("FaxMask"))
-            txtPostCode.Mask = DataAccess.DBNz(aRecord.Item("PostCodeMask"))
+        Try
+            ' With no reader the tab keeps its current values.
+            If aRecord Is Nothing Then Exit Sub
+            Do Until aRecord.Read = False
+                'Mask Manipulation first
+                txtTelephone.Mask = DataAccess.DBNz(aRecord.Item("TelephoneMask"))
+                txtCell.Mask = DataAccess.DBNz(aRecord.Item("CellularMask"))
+                txtFax.Mask = DataAccess.DBNz(aRecord.Item("FaxMask"))
+                txtPostCode.Mask = DataAccess.DBNz(aRecord.Item("PostCodeMask"))
 
-            'Apply data values from Database to bound controls
-            txtAddress1.Text = DataAccess.DBNz(aRecord.Item("Address1"))
-            txtAddress2.Text = DataAccess.DBNz(aRecord.Item("Address2"))
-            ' Each text value is applied after its mask has been set above, so the value is laid
-            ' out by the new mask.
-            txtCell.Text = DataAccess.DBNz(aRecord.Item("Cellular"))
-            txtCity.Text = DataAccess.DBNz(aRecord.Item("City"))
-            ' ToString turns a DBNull date into an empty string instead of failing.
-            txtCreateDate.Text = aRecord.Item("CreateDate").ToString
-            txtCreatedBy.Text = DataAccess.DBNz(aRecord.Item("CreateUser"))
-            txtClientNum.Text = DataAccess.DBNz(aRecord.Item("ClientNum"))
-            txtFirstName.Text = DataAccess.DBNz(aRecord.Item("FirstName"))
-            txtLastName.Text = DataAccess.DBNz(aRecord.Item("LastName"))
-            txtLastUpdated.Text = aRecord.Item("LastUpdatedDate")
-            txtSalary.Text = DataAccess.DBNz(aRecord.Item("Salary"))
-            txtEmailAddress.Text = DataAccess.DBNz(aRecord.Item("EmailAddress"))
-            txtTelephone.Text = DataAccess.DBNz(aRecord.Item("Telephone"))
-            txtFax.Text = DataAccess.DBNz(aRecord.Item("FaxNumber"))
-            txtEmployerOrCompany.Text = DataAccess.DBNz(aRecord.Item("EmployerCompany"))
-            txtUpdatedBy.Text = DataAccess.DBNz(aRecord.Item("LastUpdatedUser"))
-            txtPostCode.Text = DataAccess.DBNz(aRecord.Item("PostCode"))
-            cboDateOfBirth.Value = CDate(aRecord.Item("DateOfBirth"))
-            ' The same column drives both the stored flag and the checkbox, so the two start in
-            ' step.
-            mblnUseCustomCommissionPurchase = CBool(aRecord.Item("UseCustomCommissionPurchase"))
-            chkOverridePurchase.Checked = CBool(aRecord.Item("UseCustomCommissionPurchase"))
-            SetActiveFlags(CBool(aRecord.Item("ActiveFlag")))
-            SetHotProspectFlags(CBool(aRecord.Item("HotProspect")))
+                'Apply data values from Database to bound controls
+                txtAddress1.Text = DataAccess.DBNz(aRecord.Item("Address1"))
+                txtAddress2.Text = DataAccess.DBNz(aRecord.Item("Address2"))
+                ' Each text value is applied after its mask has been set above, so the value is laid
+                ' out by the new mask.
+                txtCell.Text = DataAccess.DBNz(aRecord.Item("Cellular"))
+                txtCity.Text = DataAccess.DBNz(aRecord.Item("City"))
+                ' ToString turns a DBNull date into an empty string instead of failing.
+                txtCreateDate.Text = aRecord.Item("CreateDate").ToString
+                txtCreatedBy.Text = DataAccess.DBNz(aRecord.Item("CreateUser"))
+                txtClientNum.Text = DataAccess.DBNz(aRecord.Item("ClientNum"))
+                txtFirstName.Text = DataAccess.DBNz(aRecord.Item("FirstName"))
+                txtLastName.Text = DataAccess.DBNz(aRecord.Item("LastName"))
+                txtLastUpdated.Text = aRecord.Item("LastUpdatedDate")
+                txtSalary.Text = DataAccess.DBNz(aRecord.Item("Salary"))
+                txtEmailAddress.Text = DataAccess.DBNz(aRecord.Item("EmailAddress"))
+                txtTelephone.Text = DataAccess.DBNz(aRecord.Item("Telephone"))
+                txtFax.Text = DataAccess.DBNz(aRecord.Item("FaxNumber"))
+                txtEmployerOrCompany.Text = DataAccess.DBNz(aRecord.Item("EmployerCompany"))
+                txtUpdatedBy.Text = DataAccess.DBNz(aRecord.Item("LastUpdatedUser"))
+                txtPostCode.Text = DataAccess.DBNz(aRecord.Item("PostCode"))
+                If Not IsDBNull(aRecord.Item("DateOfBirth")) Then
+                    cboDateOfBirth.Value = CDate(aRecord.Item("DateOfBirth"))
+                End If
+                ' The same column drives both the stored flag and the checkbox, so the two start in
+                ' step.
+                mblnUseCustomCommissionPurchase = CBool(aRecord.Item("UseCustomCommissionPurchase"))
+                chkOverridePurchase.Checked = CBool(aRecord.Item("UseCustomCommissionPurchase"))
+                SetActiveFlags(CBool(aRecord.Item("ActiveFlag")))
+                SetHotProspectFlags(CBool(aRecord.Item("HotProspect")))
 
-            ' Only IndexOutOfRangeException is swallowed. It skips the remaining lookups in this
-            ' block for the row, while other exceptions propagate.
-            Try
-                ' Lists are selected by display text, so each ID is first turned into the same
-                ' text the list shows.
-                cboPayFreq.SelectedItem = Culture.GetTextField("PAYFREQ", "PAYFREQNAME", "ID=""" & DataAccess.DBNz(aRecord.Item("PayFrequencyID")) & """", My.Forms.frmMain.objCulture.DatabaseConnString, "", "")
-                'Country
-                cboCountry.SelectedValue = Culture.GetTextField("COUNTRY", "NAME", "ID=""" & DataAccess.DBNz(aRecord.Item("CountryID")) & """", My.Forms.frmMain.objCulture.DatabaseConnString, "", "")
+                ' Only IndexOutOfRangeException is swallowed. It skips the remaining lookups in this
+                ' block for the row, while other exceptions propagate.
+                Try
+                    ' Lists are selected by display text, so each ID is first turned into the same
+                    ' text the list shows.
+                    cboPayFreq.SelectedItem = Culture.GetTextField("PAYFREQ", "PAYFREQNAME", "ID=""" & DataAccess.DBNz(aRecord.Item("PayFrequencyID")) & """", My.Forms.frmMain.objCulture.DatabaseConnString, "", "")
+                    'Country
+                    cboCountry.SelectedValue = Culture.GetTextField("COUNTRY", "NAME", "ID=""" & DataAccess.DBNz(aRecord.Item("CountryID")) & """", My.Forms.frmMain.objCulture.DatabaseConnString, "", "")
 
-                'Default the province list on country change
-                objClient.InitListUI("SELECT ID, (ABBREVIATION & ' - ' & NAME) AS [PROV] " _
-                    & "FROM PROVINCE " _
-                    & "WHERE COUNTRYID = """ _
-                    & mobjCountryIDs(CInt(cboCountry.SelectedIndex)).ToString() _
-                    & """ ORDER BY PROVINCE.ABBREVIATION;", _
-                    "PROV", cboProvState, mobjProvinceIDs, My.Forms.frmMain.objCulture.DatabaseConnString, False)
+                    'Default the province list on country change
+                    objClient.InitListUI("SELECT ID, (ABBREVIATION & ' - ' & NAME) AS [PROV] " _
+                        & "FROM PROVINCE " _
+                        & "WHERE COUNTRYID = """ _
+                        & mobjCountryIDs(CInt(cboCountry.SelectedIndex)).ToString() _
+                        & """ ORDER BY PROVINCE.ABBREVIATION;", _
+                        "PROV", cboProvState, mobjProvinceIDs, My.Forms.frmMain.objCulture.DatabaseConnString, False)
 
-                ' ProvState
-                cboProvState.SelectedValue = Culture.GetTextField("PROVINCE", "ABBREVIATION & "" - "" & NAME AS [PROV]", "ID=""" & DataAccess.DBNz(aRecord.Item("ProvStateID")) & """", My.Forms.frmMain.objCulture.DatabaseConnString, "PROV", "")
-                'Type
-                cboType.SelectedItem = Culture.GetTextField("CUSTOMERTYPE", "TypeDescr", "ID=""" & DataAccess.DBNz(aRecord.Item("TypeID")) & """", My.Forms.frmMain.objCulture.DatabaseConnString, "", "")
-                'GROUPS
-                lblAssignedToGroups.Text = Client.GetGroupAssignments(argObjectId)
-            Catch ex As System.IndexOutOfRangeException
-            End Try
+                    ' ProvState
+                    cboProvState.SelectedValue = Culture.GetTextField("PROVINCE", "ABBREVIATION & "" - "" & NAME AS [PROV]", "ID=""" & DataAccess.DBNz(aRecord.Item("ProvStateID")) & """", My.Forms.frmMain.objCulture.DatabaseConnString, "PROV", "")
+                    'Type
+                    cboType.SelectedItem = Culture.GetTextField("CUSTOMERTYPE", "TypeDescr", "ID=""" & DataAccess.DBNz(aRecord.Item("TypeID")) & """", My.Forms.frmMain.objCulture.DatabaseConnString, "", "")
+                    'GROUPS
+                    lblAssignedToGroups.Text = Client.GetGroupAssignments(argObjectId)
+                Catch ex As System.IndexOutOfRangeException
+                End Try
 
-        Loop
-        ' The reader is closed before the client's data access object that produced it.
-        aRecord.Close()
-        aRecord = Nothing
-        objClient.DataAccObject.Close()
-        objClient = Nothing
+            Loop
+        Finally
+            ' The reader is closed before the client's data access object that produced it.
+            If aRecord IsNot Nothing Then aRecord.Close()
+            aRecord = Nothing
+            If objClient.DataAccObject IsNot Nothing Then objClient.DataAccObject.Close()
+            objClient = Nothing
+        End Try
     End Sub
     Private Sub PopulateBuyerInfoTab(ByVal argObjectId As String)
         Dim objBuyer As New Client_BuyerInfo(My.Forms.frmMain.objCulture)
