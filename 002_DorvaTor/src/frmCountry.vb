@@ -10,6 +10,7 @@ Public Class frmCountry
         ElseIf Me.Mode = Enumerations.DialogMode.EditRecord Then
             ReSave()
         End If
+        Return txtName.Text.Length > 0 AndAlso txtAbbrev.Text.Length > 0
     End Function
 
     Public Sub New(ByVal argMode As Enumerations.DialogMode, Optional ByVal ObjectId As String = Nothing)
@@ -62,8 +63,11 @@ Public Class frmCountry
             Select Case dlgRes
                 Case DialogResult.Yes
                     ' Save changes and continue closing form
-                    Me.Save()
-                    Me.DialogResult = DialogResult.OK
+                    If Me.Save() Then
+                        Me.DialogResult = DialogResult.OK
+                    Else
+                        e.Cancel = True
+                    End If
                 Case DialogResult.Cancel
                     ' Do not close form - allow user to continue editing
                     e.Cancel = True
@@ -137,9 +141,9 @@ Public Class frmCountry
 
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Me.Save()
+        If Not Me.Save() Then Exit Sub
         mblnDirty = False
-
+        Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
 
