@@ -107,8 +107,11 @@ Public Class frmCustomFields
         If mblnDirty = True And frmMain.objCulture.SuppressSaveWarnings = False Then
             Select Case MessageBox.Show("Changes to the Custom Fields for this client have not been saved.  Do you wish to save your changes?", "Save Client Custom Fields", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 Case Windows.Forms.DialogResult.Yes
-                    Save()
-                    DialogResult = Windows.Forms.DialogResult.OK
+                    If Save() Then
+                        DialogResult = Windows.Forms.DialogResult.OK
+                    Else
+                        e.Cancel = True
+                    End If
                 Case Windows.Forms.DialogResult.No
                     'close without doing anything
                 Case Windows.Forms.DialogResult.Cancel
@@ -200,13 +203,16 @@ Public Class frmCustomFields
         ' A ticked "No Date" box disables its combo, and the save then writes MAGICNULLDATE for
         ' that date.
         cboDate1.Enabled = Not chkBlankDate1.Checked
+        If mblnDoneLoading Then mblnDirty = True
     End Sub
     Private Sub chkBlankDate2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBlankDate2.CheckedChanged
         cboDate2.Enabled = Not chkBlankDate2.Checked
+        If mblnDoneLoading Then mblnDirty = True
     End Sub
 
     Private Sub chkBlankDate3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBlankDate3.CheckedChanged
         cboDate3.Enabled = Not chkBlankDate3.Checked
+        If mblnDoneLoading Then mblnDirty = True
     End Sub
 
 End Class
