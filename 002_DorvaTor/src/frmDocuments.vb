@@ -122,8 +122,11 @@ Public Class frmDocuments
                                   MessageBoxIcon.Question, _
                                   MessageBoxDefaultButton.Button1)
         Case DialogResult.Yes
-          Me.Save()
-          Me.DialogResult = Windows.Forms.DialogResult.OK
+          If Me.Save() Then
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+          Else
+            e.Cancel = True
+          End If
         Case DialogResult.No
         Case DialogResult.Cancel
           ' Keeps the dialog open.
