@@ -5,6 +5,7 @@
 Public Class frmDynamicFields
     Private mobjCallingEditor As frmEmailTemplate
     Private mobjCallingLabelEditor As frmMailingLabel
+    Private mrectDragBox As System.Drawing.Rectangle = System.Drawing.Rectangle.Empty
 
     Public Sub New(ByRef argHTMLEditor As frmEmailTemplate)
         ' This call is required by the Windows Form Designer.
@@ -49,6 +50,19 @@ Public Class frmDynamicFields
     Private Sub lstDynamicData_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstDynamicData.MouseDown
         'COPY DATA FROM LIST BOX TO EMAIL BODY VIA DRAG AND DROP
         If sender Is Nothing Then Exit Sub
+
+        ' The drag starts only once the mouse leaves this box, so clicks and double-clicks reach the list.
+        If e.Button = MouseButtons.Left Then
+            mrectDragBox = New System.Drawing.Rectangle(New System.Drawing.Point(e.X - SystemInformation.DragSize.Width \ 2, e.Y - SystemInformation.DragSize.Height \ 2), SystemInformation.DragSize)
+        Else
+            mrectDragBox = System.Drawing.Rectangle.Empty
+        End If
+    End Sub
+
+    Private Sub lstDynamicData_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstDynamicData.MouseMove
+        If sender Is Nothing Then Exit Sub
+        If e.Button <> MouseButtons.Left OrElse mrectDragBox = System.Drawing.Rectangle.Empty OrElse mrectDragBox.Contains(e.X, e.Y) Then Exit Sub
+        mrectDragBox = System.Drawing.Rectangle.Empty
 
         With CType(sender, ListBox)
             Dim oneItem As String
