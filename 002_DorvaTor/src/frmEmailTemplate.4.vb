@@ -106,7 +106,10 @@ Partial Public Class frmEmailTemplate
         If Dirty And (frmMain.objCulture.SuppressSaveWarnings = False) Then
             Select Case MessageBox.Show("Changes to this Template have not been saved.  Do you wish to save your changes?", "Save Template", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 Case DialogResult.Yes
-                    Save()
+                    If Not Save() Then
+                        e.Cancel = True
+                        Exit Sub
+                    End If
                     mobjRefreshableObject.RefreshMe()
                     DialogResult = Windows.Forms.DialogResult.OK
                 Case DialogResult.No
