@@ -110,7 +110,7 @@ Partial Public Class frmEmailTemplate
                 PopulateData(argEditingItem)
                 m_objEditingNewsletterItem = argEditingItem
             End If
-            Me.Text = "Newsletter Editor - " & m_strNewsletterFilename
+            Me.Text = "Newsletter Editor - " & txtName.Text
             lblStatusDescr.Text = "Make changes to this Newsletter Template and click OK to save."
 
         ElseIf argMode = Enumerations.DialogMode.NewRecord Then
