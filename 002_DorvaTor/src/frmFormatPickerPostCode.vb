@@ -28,6 +28,7 @@ Public Class frmFormatPickerPostCode
                 optPostCodeCanada.Checked = False
                 optPostCodeUSA.Checked = False
                 txtCustomPostCodeMask.Enabled = True
+                txtCustomPostCodeMask.Text = currentFormat
         End Select
     End Sub
 
