@@ -80,7 +80,7 @@ Public Class frmGroupAssignment
             Exit Sub
         Else
             Dim intCounter As Integer = 0
-            ReDim mstrSelectedGroupIDs(cboGroupList.CheckedItems.Count)
+            ReDim mstrSelectedGroupIDs(cboGroupList.CheckedItems.Count - 1)
             For Each intIndex As Integer In cboGroupList.CheckedIndices
                 mstrSelectedGroupIDs(intCounter) = mobjClientGroups.Item(intIndex)
                 mstrSelectedGroupIDsList = mstrSelectedGroupIDsList & mobjClientGroups.Item(intIndex) & "|"
