@@ -66,24 +66,36 @@ Public Class frmImportOutlookContacts
         Dim i As Integer
 
         Try
-            For Each objOutlookContact In m_objOutlookContacts
-                objClientContact = Me.GetClientMapperObject(objOutlookContact)
-                objClientContact.Checked = True
-                If objClientContact IsNot Nothing Then
-                    m_objMappedClients.Add(objClientContact)
-                End If
+            For i = 0 To m_objOutlookContacts.Count - 1
+                objClientContact = Nothing
+                Try
+                    objOutlookContact = m_objOutlookContacts(i)
+                    objClientContact = Me.GetClientMapperObject(objOutlookContact)
+                    If objClientContact IsNot Nothing Then
+                        objClientContact.Checked = True
+                    End If
+                Catch ex As Exception
+                    objClientContact = Nothing
+                End Try
+                m_objMappedClients.Add(objClientContact)
             Next
         Catch ex As Exception
 
         End Try
 
         Try
-            For Each objOutlookContact In m_objOutlookContacts
-                objOther = Me.GetOtherContactMapperObject(objOutlookContact)
-                objOther.Checked = True
-                If objOther IsNot Nothing Then
-                    m_objMappedOtherContacts.Add(objOther)
-                End If
+            For i = 0 To m_objOutlookContacts.Count - 1
+                objOther = Nothing
+                Try
+                    objOutlookContact = m_objOutlookContacts(i)
+                    objOther = Me.GetOtherContactMapperObject(objOutlookContact)
+                    If objOther IsNot Nothing Then
+                        objOther.Checked = True
+                    End If
+                Catch ex As Exception
+                    objOther = Nothing
+                End Try
+                m_objMappedOtherContacts.Add(objOther)
             Next
         Catch ex As Exception
 
@@ -134,12 +146,12 @@ Public Class frmImportOutlookContacts
         If m_blnDoneLoading = False Then
             Exit Sub
         End If
-        If (Me.lstSourceContacts.IsHandleCreated = False) Or (Me.lstSourceContacts.CheckedItems.Count = 0) Then Exit Sub
+        If Me.lstSourceContacts.IsHandleCreated = False Then Exit Sub
         Dim objContact As ClientMapper = CType(m_objMappedClients.Item(e.Index), ClientMapper)
-        objContact.Checked = e.NewValue
+        If objContact IsNot Nothing Then objContact.Checked = e.NewValue
 
         Dim objOtherContact As OtherContactMapper = CType(m_objMappedOtherContacts.Item(e.Index), OtherContactMapper)
-        objOtherContact.Checked = e.NewValue
+        If objOtherContact IsNot Nothing Then objOtherContact.Checked = e.NewValue
 
     End Sub
 
