@@ -427,10 +427,10 @@ Partial Public Class frmListing
             "HomeStyleID = """ & mobjHomeStyleTypeIDs.Item(cboHomeStyle.SelectedIndex).ToString & """, " & _
             "RegionID = """ & strRegionID & """, " & _
             "YearBuilt = """ & Replace(txtYearBuilt.Text, """", """""") & """, " & _
-            "SquareFootage = " & txtSquareFootage.Text & ", " & _
-            "NumBedrooms = " & txtNumBedrooms.Text & ", " & _
-            "NumFullBath = " & txtNumFullBathrooms.Text & ", " & _
-            "NumHalfBath = " & txtNumHalfBathrooms.Text & ", " & _
+            "SquareFootage = " & CDec(txtSquareFootage.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
+            "NumBedrooms = " & CDec(txtNumBedrooms.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
+            "NumFullBath = " & CDec(txtNumFullBathrooms.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
+            "NumHalfBath = " & CDec(txtNumHalfBathrooms.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
             "HeatTypeID = """ & mobjHeatTypeIDs.Item(cboHeatType.SelectedIndex).ToString & """, " & _
             "ACTypeID = """ & mobjAirCondTypeIDs.Item(cboACType.SelectedIndex).ToString & """, " & _
             "BasementTypeID = """ & mobjBasementTypeIDs.Item(cboBasementType.SelectedIndex).ToString & """, " & _
@@ -444,7 +444,7 @@ Partial Public Class frmListing
             "HomeListingDate = CDATE(""" & cboListingDate.Value.ToShortDateString & """), " & _
             "ListingExpiryDate = CDATE(""" & cboListingExpiryDate.Value.ToShortDateString & """), " & _
             "HomeSaleDate = CDATE(""" & cboSaleDate.Value.ToShortDateString & """), " & _
-            "HomeSalePrice = " & txtSalePrice.Text & ", " & _
+            "HomeSalePrice = " & CDec(txtSalePrice.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
             "LotSize = """ & Replace(txtLotSize.Text, """", """""") & """, " & _
             "PropertyTypeID = """ & mobjPropertyTypeIDs.Item(cboPropertyType.SelectedIndex).ToString & """, " & _
             "MLSNumbers = """ & Replace(txtMLSNumHome.Text, """", """""") & """, " & _
@@ -452,7 +452,7 @@ Partial Public Class frmListing
             "CurrentlySold = " & chkCurrentlySold.Checked & ", " & _
             "IsDoubleEnded = " & chkDoubleEnded.Checked & ", " & _
             "DoubleEndedClientID = """ & strDoubleEndedClientID & """, " & _
-            "ListingPrice = " & txtListingPrice.Text & ", " & _
+            "ListingPrice = " & CDec(txtListingPrice.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
             "RealRemindListingDate = " & chkRealRemindListingDate.Checked & ", " & _
             "RealRemindSaleDate = " & chkRealRemindDateofSale.Checked & ", " & _
             "RealRemindPossessionDate = " & chkRealRemindPossessionDate.Checked & ", " & _
