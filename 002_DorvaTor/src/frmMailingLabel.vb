@@ -299,14 +299,18 @@ Public Class frmMailingLabel
 
     ''' <summary>
     ''' This runs for Cancel, OK and the window's close box alike. Yes saves, refreshes the owner
-    ''' and closes with OK. No closes and discards the edits. Cancel keeps the form open.
+    ''' and closes with OK, or keeps the form open when the save fails. No closes and discards the
+    ''' edits. Cancel keeps the form open.
     ''' SuppressSaveWarnings skips the prompt, and unsaved edits are then dropped.
     ''' </summary>
     Private Sub Form_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         If Dirty And Not DorvaTor.frmMain.objCulture.SuppressSaveWarnings Then
             Select Case MessageBox.Show("Changes to this Template have not been saved.  Do you wish to save your changes?", "Save Template", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 Case Windows.Forms.DialogResult.Yes
-                    Save()
+                    If Not Save() Then
+                        e.Cancel = True
+                        Exit Sub
+                    End If
                     mobjRefreshableObject.RefreshMe()
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 Case Windows.Forms.DialogResult.No
