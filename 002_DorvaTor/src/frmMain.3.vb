@@ -75,6 +75,7 @@ Partial Public Class frmMain
     Private Sub mnuHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpAbout.Click
         Dim frmAbout As New frmHelpAbout
         frmAbout.ShowDialog()
+        frmAbout.Dispose()
     End Sub
 
     Private Sub mnuManageSuppliers_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuManageSuppliers.Click
