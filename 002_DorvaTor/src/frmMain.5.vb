@@ -72,12 +72,12 @@ Partial Public Class frmMain
         message.Append("# Processors: " & Environment.ProcessorCount & Environment.NewLine)
         message.Append("DorvaTor Accelerator: " & My.Application.Info.Version.Major.ToString & "." _
        & My.Application.Info.Version.Minor.ToString & "." _
-       & My.Application.Info.Version.Revision.ToString & "." _
-       & My.Application.Info.Version.Build.ToString & Environment.NewLine)
+       & My.Application.Info.Version.Build.ToString & "." _
+       & My.Application.Info.Version.Revision.ToString & Environment.NewLine)
         message.Append(".NET Version: " & Environment.Version.Major.ToString & "." _
     & Environment.Version.Minor.ToString & "." _
-    & Environment.Version.Revision.ToString & "." _
-    & Environment.Version.Build.ToString & Environment.NewLine)
+    & Environment.Version.Build.ToString & "." _
+    & Environment.Version.Revision.ToString & Environment.NewLine)
 
         message.Append(Environment.NewLine)
         message.Append(Environment.NewLine)
