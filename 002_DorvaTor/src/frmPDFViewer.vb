@@ -162,34 +162,36 @@ Public Class frmPDFViewer
         objReturnValue.PostCode = ""
         objReturnValue.Telephone = ""
         objReader = objCustomer.GetRecord(ClientID)
+        Try
+            While objReader.Read
+                ' Two address lines joined by a space. For example, "12 Main St" and "Unit 4" give "12
+                ' Main St Unit 4", and an empty Address2 leaves a trailing space.
+                objReturnValue.Address = objReader.Item("Address1") & " " & objReader.Item("Address2")
+                objReturnValue.City = objReader.Item("City")
+                ' The country and province IDs are looked up as quoted text to get their
+                ' abbreviations.
+                objReturnValue.Country = Culture.GetTextField("COUNTRY", "Abbreviation", "ID = " & Chr(34) & objReader.Item("CountryID") & Chr(34), frmMain.objCulture.DatabaseConnString, "", "")
+                objReturnValue.ProvinceState = Culture.GetTextField("PROVINCE", "Abbreviation", "ID = " & Chr(34) & objReader.Item("ProvStateID") & Chr(34), frmMain.objCulture.DatabaseConnString, "", "")
+                objReturnValue.Email = objReader.Item("EmailAddress")
+                objReturnValue.Fax = objReader.Item("FaxNumber")
+                objReturnValue.FirstName = objReader.Item("FirstName")
+                objReturnValue.LastName = objReader.Item("LastName")
+                objReturnValue.PostCode = objReader.Item("PostCode")
+                objReturnValue.Telephone = objReader.Item("Telephone")
 
-        While objReader.Read
-            ' Two address lines joined by a space. For example, "12 Main St" and "Unit 4" give "12
-            ' Main St Unit 4", and an empty Address2 leaves a trailing space.
-            objReturnValue.Address = objReader.Item("Address1") & " " & objReader.Item("Address2")
-            objReturnValue.City = objReader.Item("City")
-            ' The country and province IDs are looked up as quoted text to get their
-            ' abbreviations.
-            objReturnValue.Country = Culture.GetTextField("COUNTRY", "Abbreviation", "ID = " & Chr(34) & objReader.Item("CountryID") & Chr(34), frmMain.objCulture.DatabaseConnString, "", "")
-            objReturnValue.ProvinceState = Culture.GetTextField("PROVINCE", "Abbreviation", "ID = " & Chr(34) & objReader.Item("ProvStateID") & Chr(34), frmMain.objCulture.DatabaseConnString, "", "")
-            objReturnValue.Email = objReader.Item("EmailAddress")
-            objReturnValue.Fax = objReader.Item("FaxNumber")
-            objReturnValue.FirstName = objReader.Item("FirstName")
-            objReturnValue.LastName = objReader.Item("LastName")
-            objReturnValue.PostCode = objReader.Item("PostCode")
-            objReturnValue.Telephone = objReader.Item("Telephone")
-
-        End While
-        If objReader IsNot Nothing Then
-            objReader.Close()
-            objReader = Nothing
-        End If
-        ' Closes the connection held by the business object once the reader has been closed.
-        If objCustomer.DataAccObject IsNot Nothing Then
-            objCustomer.DataAccObject.Close()
-            objCustomer.DataAccObject = Nothing
-        End If
-        objCustomer = Nothing
+            End While
+        Finally
+            If objReader IsNot Nothing Then
+                objReader.Close()
+                objReader = Nothing
+            End If
+            ' Closes the connection held by the business object once the reader has been closed.
+            If objCustomer.DataAccObject IsNot Nothing Then
+                objCustomer.DataAccObject.Close()
+                objCustomer.DataAccObject = Nothing
+            End If
+            objCustomer = Nothing
+        End Try
         Return objReturnValue
     End Function
 
@@ -212,29 +214,31 @@ Public Class frmPDFViewer
         objReturnValue.PostCode = ""
         objReturnValue.Telephone = ""
         objReader = objCustomer.GetRecord(ClientID)
+        Try
+            While objReader.Read
+                objReturnValue.Address = objReader.Item("Address1") & " " & objReader.Item("Address2")
+                objReturnValue.City = objReader.Item("City")
+                objReturnValue.Country = Culture.GetTextField("COUNTRY", "Abbreviation", "ID = " & Chr(34) & objReader.Item("CountryID") & Chr(34), frmMain.objCulture.DatabaseConnString, "", "")
+                objReturnValue.ProvinceState = Culture.GetTextField("PROVINCE", "Abbreviation", "ID = " & Chr(34) & objReader.Item("ProvStateID") & Chr(34), frmMain.objCulture.DatabaseConnString, "", "")
+                objReturnValue.Email = objReader.Item("EmailAddress")
+                objReturnValue.Fax = objReader.Item("FaxNumber")
+                objReturnValue.FirstName = objReader.Item("FirstName")
+                objReturnValue.LastName = objReader.Item("LastName")
+                objReturnValue.PostCode = objReader.Item("PostCode")
+                objReturnValue.Telephone = objReader.Item("Telephone")
 
-        While objReader.Read
-            objReturnValue.Address = objReader.Item("Address1") & " " & objReader.Item("Address2")
-            objReturnValue.City = objReader.Item("City")
-            objReturnValue.Country = Culture.GetTextField("COUNTRY", "Abbreviation", "ID = " & Chr(34) & objReader.Item("CountryID") & Chr(34), frmMain.objCulture.DatabaseConnString, "", "")
-            objReturnValue.ProvinceState = Culture.GetTextField("PROVINCE", "Abbreviation", "ID = " & Chr(34) & objReader.Item("ProvStateID") & Chr(34), frmMain.objCulture.DatabaseConnString, "", "")
-            objReturnValue.Email = objReader.Item("EmailAddress")
-            objReturnValue.Fax = objReader.Item("FaxNumber")
-            objReturnValue.FirstName = objReader.Item("FirstName")
-            objReturnValue.LastName = objReader.Item("LastName")
-            objReturnValue.PostCode = objReader.Item("PostCode")
-            objReturnValue.Telephone = objReader.Item("Telephone")
-
-        End While
-        If objReader IsNot Nothing Then
-            objReader.Close()
-            objReader = Nothing
-        End If
-        If objCustomer.DataAccObject IsNot Nothing Then
-            objCustomer.DataAccObject.Close()
-            objCustomer.DataAccObject = Nothing
-        End If
-        objCustomer = Nothing
+            End While
+        Finally
+            If objReader IsNot Nothing Then
+                objReader.Close()
+                objReader = Nothing
+            End If
+            If objCustomer.DataAccObject IsNot Nothing Then
+                objCustomer.DataAccObject.Close()
+                objCustomer.DataAccObject = Nothing
+            End If
+            objCustomer = Nothing
+        End Try
         Return objReturnValue
     End Function
 
@@ -452,6 +456,8 @@ Public Class frmPDFViewer
             m_dataAdapter.Fill(m_dataSet)
         Catch exDatabase As OleDb.OleDbException
             MessageBox.Show("A database error occurred during grid refresh: " & exDatabase.Message, "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.ResumeLayout()
+            Cursor = Cursors.Default
             Return
         End Try
 
@@ -548,6 +554,8 @@ Public Class frmPDFViewer
             m_dataAdapter.Fill(m_dataSet)
         Catch exDatabase As OleDb.OleDbException
             MessageBox.Show("A database error occurred during grid refresh: " & exDatabase.Message, "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.ResumeLayout()
+            Cursor = Cursors.Default
             Return
         End Try
 
