@@ -66,9 +66,13 @@ Public Class frmPriority
         If (mblnDirty And (Not frmMain.objCulture.SuppressSaveWarnings)) Then
             Select Case MessageBox.Show("Changes to this Priority record have not been saved.  Do you wish to save your changes?", "Save Priority", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 Case DialogResult.Yes
-                    Save()
-                    ' Choosing Yes saves and reports OK to the caller.
-                    Me.DialogResult = DialogResult.OK
+                    ' Choosing Yes saves and reports OK to the caller, or keeps the dialog open when
+                    ' the save fails.
+                    If Save() Then
+                        Me.DialogResult = DialogResult.OK
+                    Else
+                        e.Cancel = True
+                    End If
                 Case DialogResult.No
                 Case DialogResult.Cancel
                     ' Choosing Cancel keeps the dialog open with its edits.
@@ -145,10 +149,11 @@ Public Class frmPriority
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
-        Save()
+        If Not Save() Then Exit Sub
 
         ' Cleared before Close so the Closing handler does not ask again about changes just saved.
         mblnDirty = False
+        Me.DialogResult = DialogResult.OK
 
         Me.Close()
 
@@ -161,5 +166,6 @@ Public Class frmPriority
             Case Enumerations.DialogMode.EditRecord
                 ReSavePriority()
         End Select
+        Return txtCode.Text.Length > 0
     End Function
 End Class
