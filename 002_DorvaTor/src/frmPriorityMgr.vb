@@ -332,6 +332,8 @@ Public Class frmPriorityMgr
         Catch exDb As OleDb.OleDbException
             MessageBox.Show("A database error occurred during grid refresh: " & exDb.Message, "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' Leaving here skips ClearStructure, so the grid keeps showing the previous data.
+            Me.ResumeLayout()
+            Cursor.Current = Cursors.Default
             Exit Sub
         End Try
 
@@ -413,6 +415,7 @@ Public Class frmPriorityMgr
         If Not dtChanges Is Nothing Then
             If dtChanges.Rows.Count > 0 Then
                 Save()
+                If m_dataSet.HasChanges() Then Exit Sub
                 Me.DirtyState = Enumerations.DirtyState.NotDirty
                 If CloseFormAfterSave = True Then Me.Close()
             End If
