@@ -22,6 +22,8 @@ Public Class frmProvince
                 ReSave()
         End Select
 
+        Return txtName.Text.Length > 0 AndAlso txtAbbrev.Text.Length > 0
+
     End Function
 
     Public Sub New(ByVal argMode As DorvaTor.Enumerations.DialogMode, Optional ByVal ObjectId As String = Nothing)
@@ -82,13 +84,16 @@ Public Class frmProvince
     End Sub
 
     Private Sub Form_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        ' Yes saves and reports OK to the caller, No closes without saving, and Cancel keeps the
-        ' dialog open.
+        ' Yes saves and reports OK to the caller (or keeps the dialog open when the save fails), No
+        ' closes without saving, and Cancel keeps the dialog open.
         If mblnDirty And Not frmMain.objCulture.SuppressSaveWarnings Then
             Select Case MessageBox.Show("Changes to this Province record have not been saved.  Do you wish to save your changes?", "Save Province", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 Case Windows.Forms.DialogResult.Yes
-                    Save()
-                    Me.DialogResult = Windows.Forms.DialogResult.OK
+                    If Save() Then
+                        Me.DialogResult = Windows.Forms.DialogResult.OK
+                    Else
+                        e.Cancel = True
+                    End If
                 Case Windows.Forms.DialogResult.No
                 Case Windows.Forms.DialogResult.Cancel
                     e.Cancel = True
@@ -163,9 +168,10 @@ Public Class frmProvince
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Me.Save()
+        If Not Me.Save() Then Exit Sub
         ' Cleared before Close so the Closing handler does not prompt again.
         mblnDirty = False
+        Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
