@@ -339,6 +339,10 @@ Public Class frmProvinceMgr
         ' ---------------------------------------------------
         For i = 0 To Me.gridManage.SelectedItems.Count - 1
 
+            If Me.gridManage.SelectedItems(i).RowType <> Janus.Windows.GridEX.RowType.Record Then
+                Continue For
+            End If
+
             ' ---------------------------------------------------
             ' Make sure the item is deletable, and if so, delete
             ' ---------------------------------------------------
@@ -466,6 +470,8 @@ Public Class frmProvinceMgr
                             "Database Error", _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Error)
+            Me.ResumeLayout()
+            Cursor.Current = Cursors.Default
             Exit Sub
         End Try
 
