@@ -185,10 +185,11 @@ Partial Public Class frmSettings
         Dim objBO As New BusinessObject(frmMain.objCulture, "CUSTOMER", frmMain.objCulture.DatabaseConnString)
 
         objBO.InitListUI("SELECT ID, NAME FROM COUNTRY ORDER BY COUNTRY.NAME;", "NAME", cboCountryUser, mobjUserCountryIDs, frmMain.objCulture.DatabaseConnString, True)
-        ' The SelectedIndex setter throws for an index outside -1 to Count-1. When that
-        ' happens the first country is used, or none if the list is empty.
+        ' An index outside 0 to Count-1 falls back to the first entry (the blank row), or to none
+        ' if the list is empty.
         Try
             cboCountryUser.SelectedIndex = mobjCulture.UserCountry
+            If cboCountryUser.SelectedIndex < 0 Then cboCountryUser.SelectedIndex = 0
         Catch ex As Exception
             If cboCountryUser.Items.Count > 0 Then
                 cboCountryUser.SelectedIndex = 0
@@ -295,6 +296,7 @@ Partial Public Class frmSettings
         ' out-of-range position falls back to the first entry or to none.
         Try
             cboCountry.SelectedIndex = mobjCulture.DefaultCountry
+            If cboCountry.SelectedIndex < 0 Then cboCountry.SelectedIndex = 0
         Catch ex As Exception
             If cboCountry.Items.Count > 0 Then
                 cboCountry.SelectedIndex = 0
