@@ -59,8 +59,11 @@ Public Class frmSeverity
                                         MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
 
             If msgResult = Windows.Forms.DialogResult.Yes Then
-                Me.Save()
-                Me.DialogResult = System.Windows.Forms.DialogResult.OK
+                If Me.Save() Then
+                    Me.DialogResult = System.Windows.Forms.DialogResult.OK
+                Else
+                    e.Cancel = True
+                End If
 
             ElseIf msgResult = Windows.Forms.DialogResult.No Then
                 'We have been told we can close this record without saving changes.  'Fall through
@@ -131,8 +134,9 @@ Public Class frmSeverity
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Me.Save()
+        If Not Me.Save() Then Exit Sub
         mblnDirty = False
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
@@ -145,6 +149,7 @@ Public Class frmSeverity
             Me.ReSaveSeverity()
         End If
 
+        Return Me.txtCode.Text.Length > 0
     End Function
 
 
