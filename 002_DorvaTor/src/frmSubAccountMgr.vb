@@ -188,6 +188,7 @@ Partial Public Class frmSubAccountMgr
         ' exists yet.
         Dim frm As New frmSubAccount(Enumerations.DialogMode.NewRecord, m_strLevel1AccountID, Nothing)
         Dim dr As DialogResult = frm.ShowDialog(Me)
+        frm.Dispose()
 
         ' The list is reloaded only when the dialog was confirmed.
         If dr = Windows.Forms.DialogResult.OK Then
@@ -213,6 +214,7 @@ Partial Public Class frmSubAccountMgr
         ' order in that query breaks Edit, Copy and Delete.
         Dim frm As New frmSubAccount(Enumerations.DialogMode.EditRecord, gridManage.SelectedItems(0).GetRow.Cells(1).Text, gridManage.SelectedItems(0).GetRow.Cells(0).Text)
         Dim dr As DialogResult = frm.ShowDialog(Me)
+        frm.Dispose()
 
         If dr = Windows.Forms.DialogResult.OK Then
 
@@ -334,6 +336,8 @@ Partial Public Class frmSubAccountMgr
         Catch ex As OleDb.OleDbException
             MessageBox.Show("A database error occurred during grid refresh: " & ex.Message, _
                                 "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.ResumeLayout()
+            System.Windows.Forms.Cursor.Current = Cursors.Default
             Exit Sub
         End Try
 
