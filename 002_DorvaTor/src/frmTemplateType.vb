@@ -77,8 +77,11 @@ Public Class frmTemplateType
 
                 Case Windows.Forms.DialogResult.Yes
                     'Save changes and exit?
-                    Call Save()
-                    DialogResult = System.Windows.Forms.DialogResult.OK
+                    If Save() Then
+                        DialogResult = System.Windows.Forms.DialogResult.OK
+                    Else
+                        e.Cancel = True
+                    End If
                 Case Windows.Forms.DialogResult.No
                     'Exit without saving
                 Case Windows.Forms.DialogResult.Cancel
