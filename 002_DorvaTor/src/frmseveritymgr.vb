@@ -234,7 +234,7 @@ Public Class frmSeverityMgr
         m_dataAdapter = New OleDbDataAdapter
         ' Each refresh builds a new DataSet and adapter, so any grid edits that were not saved are
         ' discarded.
-        m_dataSet = New DataSet
+        Dim dsRefreshed As New DataSet
 
         Dim strSql As New StringBuilder
         strSql.Append("SELECT ID as [ID], ")
@@ -247,10 +247,13 @@ Public Class frmSeverityMgr
         m_dataAdapter.SelectCommand = New OleDbCommand(strSql.ToString, conMisc)
 
         Try
-            m_dataAdapter.Fill(m_dataSet)
+            m_dataAdapter.Fill(dsRefreshed)
+            m_dataSet = dsRefreshed
         Catch ex As OleDbException
             MessageBox.Show("A database error occurred during grid refresh: " & ex.Message, _
             "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.ResumeLayout()
+            System.Windows.Forms.Cursor.Current = Cursors.Default
             Exit Sub
         End Try
 
@@ -313,6 +316,7 @@ Public Class frmSeverityMgr
         ' CloseFormAfterSave is True.
         If dtChanges IsNot Nothing AndAlso dtChanges.Rows.Count > 0 Then
             Save()
+            If m_dataSet.HasChanges() Then Exit Sub
             DirtyState = Enumerations.DirtyState.NotDirty
             If CloseFormAfterSave = True Then Me.Close()
         End If
