@@ -116,7 +116,8 @@ Public Class rptAccountingEntriesExpenseByAccount
 
         ' The period and account groups break whenever their field changes between consecutive
         ' rows, so this row order decides where headers and subtotals fall.
-        strSQL.Append(" ORDER BY ACCOUNTINGENTRY_EXPENSE.EntryDate")
+        strSQL.Append(" ORDER BY ACCOUNTINGPERIOD.StartDate, ACCOUNTINGPERIOD.PeriodName, ACCOUNTINGPERIOD.ID, " & _
+                      "ACCOUNTLEVEL1.AccountName, ACCOUNTLEVEL1.GLCode, ACCOUNTLEVEL1.ID, ACCOUNTINGENTRY_EXPENSE.EntryDate")
 
         ' The query is built from the current filter fields. Callers must set those fields and
         ' then call RefreshDataReader, because the constructor's call sees only the defaults.
