@@ -61,10 +61,10 @@ Public Class rptAccountingEntriesExpenseByEntryDate
     'This call is required by the Active Reports Designer
     InitializeComponent()
 
+    mstrDataConnString = argDataConnString
     ' Runs before any filter property is set, so this first query has only the active-period
     ' filter. Callers set the client and dates, then call RefreshDataReader to rebuild it.
     ConnectRunTimeDataSource()
-    mstrDataConnString = argDataConnString
     ' The logo is optional; without the file the footer picture stays empty.
     If System.IO.File.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _
                                         "\DorvaTor\CompanyLogo") = True Then
@@ -104,7 +104,11 @@ Public Class rptAccountingEntriesExpenseByEntryDate
     l_strSQL.Append(" ORDER BY ACCOUNTINGENTRY_EXPENSE.EntryDate")
 
     ' The third argument is the command timeout in seconds.
-    Me.DataSource = New DataDynamics.ActiveReports.DataSources.OleDBDataSource(frmMain.objCulture.DatabaseConnString, l_strSQL.ToString, 30)
+    Dim l_strConn As String = mstrDataConnString
+    If l_strConn = "" Then
+      l_strConn = frmMain.objCulture.DatabaseConnString
+    End If
+    Me.DataSource = New DataDynamics.ActiveReports.DataSources.OleDBDataSource(l_strConn, l_strSQL.ToString, 30)
 
   End Sub
 
