@@ -77,7 +77,6 @@ Public Class rptAccountingTaxReport
     ''' </summary>
     Private Sub RefreshDataReader() Implements IDynamicReport.RefreshDataReader
         Dim objSB As System.Text.StringBuilder
-        Dim objDA As DataAccess
         ' Doubling embedded double quotes keeps the client ID inside the double-quoted literal in
         ' the WHERE clauses below.
         Dim strClientID As String = Replace(mstrSelectedClientID, """", """""")
@@ -129,9 +128,10 @@ Public Class rptAccountingTaxReport
             End If
         End If
         objSB.Append("GROUP BY ACCOUNTINGPERIOD.PeriodName, ACCOUNTINGPERIOD.StartDate, ACCOUNTINGPERIOD.EndDate,DatePart('m',[EntryDate]) & ' ' & DatePart('yyyy',[EntryDate]) ")
-        objDA = New DataAccess(mstrDataConnString)
+        objSB.Append("ORDER BY StartDate, PeriodName ")
+        mobjDA = New DataAccess(mstrDataConnString)
 
-        mobjDR = objDA.blnExecuteSQL(objSB.ToString, False)
+        mobjDR = mobjDA.blnExecuteSQL(objSB.ToString, False)
 
         ' Period totals and grand totals use separate fields. FetchData feeds each one the same
         ' row value, and the footer text boxes accumulate them through their summary settings.
@@ -212,6 +212,8 @@ Public Class rptAccountingTaxReport
     End Sub
     Private Sub rptClientListByLastName_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
 
+        If mobjDR IsNot Nothing Then mobjDR.Close()
+        mobjDR = Nothing
         If mobjDA IsNot Nothing Then mobjDA.Close()
         mobjDA = Nothing
 
