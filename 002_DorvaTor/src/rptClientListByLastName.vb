@@ -34,6 +34,7 @@ Public Class rptClientListByLastName
         ' order.
         strSQL.Append("ORDER BY CUSTOMER.LastName;")
         objDA = New DataAccess(mstrDataConnString)
+        mobjDA = objDA
         mobjDR = objDA.blnExecuteSQL(strSQL.ToString(), False)
     End Sub
 
@@ -65,7 +66,11 @@ Public Class rptClientListByLastName
 
     Private Sub rptClientListByLastName_ReportEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportEnd
 
-        ' Close the data access object
+        ' Close the data reader and the data access object
+        If mobjDR IsNot Nothing Then
+            mobjDR.Close()
+        End If
+        mobjDR = Nothing
         If mobjDA IsNot Nothing Then
             mobjDA.Close()
         End If
