@@ -22,7 +22,6 @@ Public Class rptSoldPropertyDistribution
 
     Private Sub rptClientListByLastName_DataInitialize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.DataInitialize
         Dim sb As StringBuilder
-        Dim objDA As DataAccess
 
         sb = New StringBuilder
         sb.Append("SELECT CUSTOMER.ID As ID, CUSTOMER.ActiveFlag AS [Active Flag], CUSTOMER.LastName & ', ' & CUSTOMER.FirstName as [ClientName], ")
@@ -39,9 +38,8 @@ Public Class rptSoldPropertyDistribution
         sb.Append("WHERE CUSTOMER_HOME.CurrentlySold  = True ")
         sb.Append("ORDER BY CUSTOMER_HOME.HomeSaleDate;")
 
-        objDA = New DataAccess(Me.mstrDataConnString)
-        mobjDR = objDA.blnExecuteSQL(sb.ToString, False)
-        objDA = Nothing
+        mobjDA = New DataAccess(Me.mstrDataConnString)
+        mobjDR = mobjDA.blnExecuteSQL(sb.ToString, False)
         ' A field for each column: FetchData fills them, and the detail's text boxes show them by DataField.
         For intColumn As Integer = 0 To mobjDR.FieldCount - 1
             Me.Fields.Add(mobjDR.GetName(intColumn))
@@ -63,6 +61,10 @@ Public Class rptSoldPropertyDistribution
     End Sub
 
     Private Sub rptClientListByLastName_ReportEnd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.ReportEnd
+        If mobjDR IsNot Nothing Then
+            mobjDR.Close()
+        End If
+
         If mobjDA IsNot Nothing Then
             mobjDA.Close()
         End If
