@@ -124,8 +124,11 @@ Public Class tabEmail
         End Try
         ' Looks the root up by the ROOTGUID key given to it in InitializeOutlookFolders, then
         ' expands the first store under it before expanding the root itself.
-        treeFolders.Nodes(ROOTGUID).FirstNode.ExpandAll()
-        treeFolders.Nodes(ROOTGUID).ExpandAll()
+        Dim rootNode As TreeNode = treeFolders.Nodes(ROOTGUID)
+        If rootNode IsNot Nothing Then
+            If rootNode.FirstNode IsNot Nothing Then rootNode.FirstNode.ExpandAll()
+            rootNode.ExpandAll()
+        End If
 
 
     End Sub
