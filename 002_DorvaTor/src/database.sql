@@ -305,7 +305,7 @@ INSERT INTO CULTURE (KeyName, KeyValue) VALUES ('Date3', '');
 INSERT INTO SCHEDULESETTINGS (KeyName, KeyValue) VALUES ('ScheduleWorkDayStartTime','08:00:00'), ('ScheduleWorkDayEndTime','17:00:00'), ('ScheduleDefaultView','0'); -- view = CInt of Janus ScheduleView, value 0 assumed
 INSERT INTO ACCOUNTINGSETTINGS (KeyName, KeyValue) VALUES ('IncomeGSTRate','0'), ('IncomeProvStateTaxRate','0'), ('ExpenseGSTRate','0'), ('ExpenseProvStateTaxRate','0');
 INSERT INTO COMMISSION_CONFIG VALUES ('d59bc5fd-34fb-4678-a346-75893835181d', 1, 0, 0, 0, 0, 0, 0, 0, '0', '0'); -- exactly one row, no NULLs (Culture.vb:1263-1272 has no null checks; CurrencyFlat/Tiered are combo indexes, CommissionRates.vb:84-85)
-INSERT INTO PROJECT (ID, ProjectName, ProjectDescr, ProjectNotes, IsDefault) VALUES ('dd5ba2fc-f794-4913-b5fb-4718388f6d59', '', '', '', 1); -- tabNotes.vb:117-130 assigns the three texts without null checks
+INSERT INTO PROJECT (ID, ProjectName, ProjectDescr, ProjectNotes, IsDefault) VALUES ('dd5ba2fc-f794-4913-b5fb-4718388f6d59', '', '', '', 1);
 -- names matched literally by RealRemind.vb:63-99, 362-371
 INSERT INTO REALREMINDTYPE (ID, Name) VALUES ('a6394ca3-f89a-4de9-82dd-dcdf8e0d8926', 'Listing Date');
 INSERT INTO REALREMINDTYPE (ID, Name) VALUES ('506c8287-813f-4eea-b3bd-d425dccb1d6c', 'Possession Date');

@@ -122,18 +122,20 @@ Public Class tabNotes
             Exit Sub
         End If
 
-        While drNotes.Read()
-            lblTitle.Text = "Notes - " & drNotes("ProjectName")
-            txtProjectName.Text = drNotes("ProjectName")
-            txtGeneral.Text = drNotes("ProjectDescr")
-            txtDetails.Text = drNotes("ProjectNotes")
-        End While
+        Try
+            While drNotes.Read()
+                lblTitle.Text = "Notes - " & drNotes("ProjectName").ToString()
+                txtProjectName.Text = drNotes("ProjectName").ToString()
+                txtGeneral.Text = drNotes("ProjectDescr").ToString()
+                txtDetails.Text = drNotes("ProjectNotes").ToString()
+            End While
+        Finally
+            drNotes.Close()
+            drNotes = Nothing
 
-        drNotes.Close()
-        drNotes = Nothing
-
-        daAccess.Close()
-        daAccess = Nothing
+            daAccess.Close()
+            daAccess = Nothing
+        End Try
     End Sub
 
     Private Sub txtDetails_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDetails.Leave
