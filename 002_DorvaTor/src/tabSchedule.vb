@@ -11,6 +11,7 @@ Public Class tabSchedule
     Private mintDefaultIndex As Integer = -1
     Public mobjDict As Dictionary(Of String, SharedCalendar)
     Public mblnCalendarIsShared As Boolean = False
+    Private mblnLoadFailed As Boolean = False
 
     Public Overrides ReadOnly Property TabPage() As Janus.Windows.UI.Tab.UITabPage
         Get
@@ -153,6 +154,7 @@ Public Class tabSchedule
 
     Private Sub Save()
 
+        If mblnLoadFailed Then Exit Sub
         Dim objData As New DataAccess(mstrConnString)
         Dim strSQL As String
 
@@ -198,6 +200,7 @@ Public Class tabSchedule
     Private Sub ShowAppointments()
 
         statusText.Text = ""
+        mblnLoadFailed = False
         ' This lets the cleared status label repaint before the load blocks the UI thread.
         Application.DoEvents()
 
@@ -207,14 +210,22 @@ Public Class tabSchedule
         Try
             objReader = objData.blnExecuteSQL("SELECT ScheduleDataXML FROM SCHEDULE;", False)
             ' Exit Sub inside Try still runs Finally, so the connection is closed.
-            If objReader Is Nothing Then Exit Sub
-            ' Every SCHEDULE row is passed to LoadAppointments in turn.
+            If objReader Is Nothing Then
+                mblnLoadFailed = True
+                Exit Sub
+            End If
+            ' Every SCHEDULE row is passed to LoadAppointments in turn. A schedule added in Manage
+            ' Schedules holds no XML until the calendar is next saved.
             While objReader.Read
                 Me.Cursor = Cursors.WaitCursor
-                Me.Schedule.LoadAppointments(ScheduleHelper.GetXMLStream(ScheduleHelper.AddDblQuotes(DataAccess.DBNz(objReader("ScheduleDataXML")))))
+                If DataAccess.DBNz(objReader("ScheduleDataXML")) <> "" Then Me.Schedule.LoadAppointments(ScheduleHelper.GetXMLStream(ScheduleHelper.AddDblQuotes(DataAccess.DBNz(objReader("ScheduleDataXML")))))
                 Me.Cursor = Cursors.Default
             End While
         Catch ex As Exception
+            mblnLoadFailed = True
+            Me.Cursor = Cursors.Default
+            statusText.Visible = True
+            statusText.Text = "Error: Could not load Calendar data"
         Finally
             objData.Close()
             objData = Nothing
@@ -272,15 +283,17 @@ Public Class tabSchedule
     End Sub
 
     ''' <summary>
-    ''' Date and Today share this handler, so they also clear every interval check mark.
+    ''' Date and Today share this handler but leave the interval check marks as they are.
     ''' </summary>
     Private Sub ContextMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles fiveminutes.Click, fifteenminutes.Click, tenminutes.Click, sixminutes.Click, thirtyminutes.Click, sixtyminutes.Click, ctmDate.Click, ctmToday.Click
-        sixtyminutes.Checked = False
-        thirtyminutes.Checked = False
-        fifteenminutes.Checked = False
-        tenminutes.Checked = False
-        sixminutes.Checked = False
-        fiveminutes.Checked = False
+        If sender IsNot ctmDate AndAlso sender IsNot ctmToday Then
+            sixtyminutes.Checked = False
+            thirtyminutes.Checked = False
+            fifteenminutes.Checked = False
+            tenminutes.Checked = False
+            sixminutes.Checked = False
+            fiveminutes.Checked = False
+        End If
 
         If sender Is sixtyminutes Then
             Me.Schedule.Interval = Janus.Windows.Schedule.Interval.SixtyMinutes
