@@ -465,10 +465,11 @@ Public Class tabTabBase
 
       'Concatenate the value of the col name in the results grid with the untranslated sort order separated by the | character
       If argGrid.RootTable.SortKeys.Count > 0 Then
-        ' Only the first sort key is saved. With no sort keys the setting keeps whatever value it
-        ' had before this call. Example: sorting on "Name" saves "Name|" followed by the integer
-        ' of its sort order.
+        ' Only the first sort key is saved. With no sort keys the setting is cleared. Example:
+        ' sorting on "Name" saves "Name|" followed by the integer of its sort order.
         TabSortColumnSetting = argGrid.RootTable.SortKeys.Item(0).Column.Key & "|" & CInt(argGrid.RootTable.SortKeys.Item(0).SortOrder).ToString
+      Else
+        TabSortColumnSetting = ""
       End If
 
     Catch X
@@ -523,11 +524,10 @@ Public Class tabTabBase
 
     Dim objFilter As ListTabFilterCondition
     Dim columnFilter As GridEXFilterCondition
-        ' The clear sits inside this check, so when the grid has no filter the previously
-        ' remembered conditions are kept rather than emptied.
+        ' The remembered conditions are cleared first, so when the grid has no filter none are
+        ' kept.
+        m_colFilterConditions.Clear()
         If argGrid.RootTable.FilterCondition IsNot Nothing Then
-            m_colFilterConditions.Clear()
-
             For Each columnFilter In argGrid.RootTable.FilterCondition.FilterCondition.Conditions
                 objFilter = New ListTabFilterCondition
                 objFilter.ColumnKey = columnFilter.Column.Key
@@ -729,11 +729,13 @@ Public Class tabTabBase
     'back to normal
     Dim objSaveBackColor As New Drawing.Color
     Dim objSaveBackColorGradient As Drawing.Color
+    Dim objSaveRowBackColor As Drawing.Color
     Dim objSaveRowGradientMode As Janus.Windows.GridEX.BackgroundGradientMode
     ' These saved values are put back in Finally.
     objSaveBackColor = grid.BackColor
     objSaveRowGradientMode = grid.RowFormatStyle.BackgroundGradientMode
     objSaveBackColorGradient = grid.RowFormatStyle.BackColorGradient
+    objSaveRowBackColor = grid.RowFormatStyle.BackColor
 
     ' The grid is switched to plain white so the preview prints without the on-screen gradient.
     grid.BackColor = Drawing.Color.White
@@ -774,6 +776,7 @@ Public Class tabTabBase
       grid.BackColor = objSaveBackColor
       grid.RowFormatStyle.BackgroundGradientMode = objSaveRowGradientMode
       grid.RowFormatStyle.BackColorGradient = objSaveBackColorGradient
+      grid.RowFormatStyle.BackColor = objSaveRowBackColor
 
     End Try
   End Sub
