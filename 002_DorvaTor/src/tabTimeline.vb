@@ -7,6 +7,7 @@ Public Class tabTimeline
     Private m_blnDoneLoading As Boolean = False
     Private mobjTimeLineIDs As New ArrayList
     Private mintDefaultIndex As Integer = -1
+    Private mblnLoadFailed As Boolean = False
 
     '*******************************************************************************
     'Tab: Timeline
@@ -98,6 +99,8 @@ Public Class tabTimeline
 
     Private Sub Save()
 
+        'a timeline that failed to load must not overwrite the stored one
+        If mblnLoadFailed Then Exit Sub
         'this is our data access object
         Dim conTimeline As New DataAccess(mstrConnString)
         Dim strSaveString As String
@@ -211,6 +214,7 @@ Public Class tabTimeline
         Dim conTimeline As New DataAccess(mstrConnString)
         Dim readTimeline As Data.OleDb.OleDbDataReader
         Dim arrAdded As New ArrayList
+        mblnLoadFailed = False
 
         Try
             'get records from the TIMELINE entries table
@@ -218,6 +222,7 @@ Public Class tabTimeline
 
             'make sure we have something before we proceed
             If readTimeline Is Nothing Then
+                mblnLoadFailed = True
                 Exit Sub
             End If
 
@@ -233,7 +238,11 @@ Public Class tabTimeline
 
         Catch ex As Exception
 
+            mblnLoadFailed = True
             'probably revoked row(s)
+            Me.Cursor = Cursors.Default
+            Me.statusText.Visible = True
+            Me.statusText.Text = TABERRORMESSAGE & ex.Message
 
         Finally
             conTimeline.Close()
@@ -245,7 +254,7 @@ Public Class tabTimeline
     Private Function GetXMLStream(ByVal xmlData As String) As System.IO.Stream
 
         ' Create a byte array of the XML data.
-        Dim encoding As New System.Text.ASCIIEncoding
+        Dim encoding As New System.Text.UTF8Encoding
         Dim data() As Byte = encoding.GetBytes(xmlData)
         ' Use a MemoryStream to read the data.
         Dim memStream As New System.IO.MemoryStream(data)
