@@ -7,8 +7,8 @@ Public Class toolTipParentMessages : Inherits NativeWindow
 	' associated messages can be parsed out for TTN_SHOW and TTN_POP events.
 
 	Public Structure NMHDR
-		Public hwndFrom As Integer
-		Public idfrom As Integer
+		Public hwndFrom As IntPtr
+		Public idfrom As IntPtr
 		Public code As Integer
 	End Structure
 
