@@ -6,8 +6,7 @@ Public Class toolbarSchedule
 
 #Region "Variables & Constants"
     ''' <summary>
-    ''' This is set only in HandleCreated. Until then the new appointment, previous and next
-    ''' handlers return without acting.
+    ''' This is set only in HandleCreated. Until then the button handlers return without acting.
     ''' </summary>
     Private mobjfrmMain As frmMain
 	Private mintView As Janus.Windows.Schedule.ScheduleView
@@ -62,6 +61,7 @@ Public Class toolbarSchedule
     ''' This keeps exactly one view button checked and records the view so it can be saved on hide.
     ''' </summary>
     Private Sub toolWorkWeekView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolWorkWeekView.Click
+        If mobjfrmMain Is Nothing Then Return
 		If mobjfrmMain.CurrentTab.TabPage.Key = "Calendar" Then
 			Dim objSchedule As tabSchedule
 			objSchedule = CType(frmMain.CurrentTab, tabSchedule)
@@ -76,6 +76,7 @@ Public Class toolbarSchedule
     End Sub
 
     Private Sub toolDayView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolDayView.Click
+        If mobjfrmMain Is Nothing Then Return
 		If mobjfrmMain.CurrentTab.TabPage.Key = "Calendar" Then
 			Dim objSchedule As tabSchedule
 			objSchedule = CType(frmMain.CurrentTab, tabSchedule)
@@ -90,6 +91,7 @@ Public Class toolbarSchedule
     End Sub
 
     Private Sub toolWeekView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolWeekView.Click
+        If mobjfrmMain Is Nothing Then Return
 		If mobjfrmMain.CurrentTab.TabPage.Key = "Calendar" Then
 			Dim objSchedule As tabSchedule
 			objSchedule = CType(frmMain.CurrentTab, tabSchedule)
@@ -104,6 +106,7 @@ Public Class toolbarSchedule
     End Sub
 
     Private Sub toolMonthView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolMonthView.Click
+        If mobjfrmMain Is Nothing Then Return
 		If mobjfrmMain.CurrentTab.TabPage.Key = "Calendar" Then
 			Dim objSchedule As tabSchedule
 			objSchedule = CType(frmMain.CurrentTab, tabSchedule)
@@ -121,6 +124,7 @@ Public Class toolbarSchedule
     ''' is still applied, but the button states are left unchanged.
     ''' </summary>
     Private Sub SetupToolbar(ByRef argCulture As Culture)
+        mintView = argCulture.ScheduleToolbarSettings.DefaultView
 		If mobjfrmMain.CurrentTab.TabPage.Key = "Calendar" Then
 			Dim objSchedule As tabSchedule
 			objSchedule = CType(frmMain.CurrentTab, tabSchedule)
@@ -158,7 +162,7 @@ Public Class toolbarSchedule
 
 	Private Sub toolbarObject_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles toolbarObject.VisibleChanged
 		' The view is written back only when the toolbar is hidden, and only once the host form is
-		' known. mintView holds the last view chosen through the view buttons.
+		' known. mintView holds the saved default view or the last view chosen through the view buttons.
 		If Not toolbarObject.Visible AndAlso mobjfrmMain IsNot Nothing Then
 			' bug#1550 - Only reset the settings if we can correctly detect the visibility of the whole toolbar
 			' If the user drag and drop a toolbar as a floating window there will be no way to dock back the toolbar
