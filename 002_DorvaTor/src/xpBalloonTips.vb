@@ -549,7 +549,7 @@ Public Class xpBalloonTip
 
         'convert tool info into pointer to pass the pointer
         pIntPtr = System.Runtime.InteropServices.Marshal.AllocHGlobal(System.Runtime.InteropServices.Marshal.SizeOf(Me.cTIoInfo))
-        System.Runtime.InteropServices.Marshal.StructureToPtr(Me.cTIoInfo, pIntPtr, True)
+        System.Runtime.InteropServices.Marshal.StructureToPtr(Me.cTIoInfo, pIntPtr, False)
 
         xpBalloonTip.SendMessage(Me.cNWwTipMessages.Handle, Me.TTM_ADDTOOL, 0, pIntPtr)
 
@@ -566,6 +566,7 @@ Public Class xpBalloonTip
 
         ' SendMessage returns only after the message is handled, so both unmanaged buffers can
         ' be freed here.
+        System.Runtime.InteropServices.Marshal.DestroyStructure(pIntPtr, GetType(TOOLINFO))
         System.Runtime.InteropServices.Marshal.FreeHGlobal(pIntPtr)
         System.Runtime.InteropServices.Marshal.FreeHGlobal(pStrText)
 
@@ -667,12 +668,13 @@ Public Class xpBalloonTip
 
         Dim pIntPtr As IntPtr
         pIntPtr = System.Runtime.InteropServices.Marshal.AllocHGlobal(System.Runtime.InteropServices.Marshal.SizeOf(Me.cTIoInfo))
-        System.Runtime.InteropServices.Marshal.StructureToPtr(Me.cTIoInfo, pIntPtr, True)
+        System.Runtime.InteropServices.Marshal.StructureToPtr(Me.cTIoInfo, pIntPtr, False)
         ' Colours are sent again on each activation because the window created in Show does
         ' not keep values sent to an earlier window.
         Me.setToolTipBackColor()
         Me.setToolTipTextColor()
         xpBalloonTip.SendMessage(Me.cNWwTipMessages.Handle, Me.TTM_TRACKACTIVATE, iShow, pIntPtr)
+        System.Runtime.InteropServices.Marshal.DestroyStructure(pIntPtr, GetType(TOOLINFO))
         System.Runtime.InteropServices.Marshal.FreeHGlobal(pIntPtr)
 
     End Sub
@@ -684,7 +686,7 @@ Public Class xpBalloonTip
     Private Function makeLong(ByVal iLow As Integer, ByVal iHigh As Integer) As Long
 
 
-        makeLong = Me.loWord(iLow) Or (65536 * loWord(iHigh))
+        makeLong = (Me.loWord(iLow) And 65535) Or (65536 * loWord(iHigh))
 
 
     End Function
