@@ -7,6 +7,11 @@ Public Enum CursorTypeEnum
     adOpenStatic
 End Enum
 
+Public Enum ObjectStateEnum
+    adStateClosed
+    adStateOpen
+End Enum
+
 Public Enum LockTypeEnum
     adLockReadOnly
 End Enum
@@ -36,6 +41,17 @@ Public Class Connection
         Jet = New JetSqlite.JetConnection(ConnectionString)
         Jet.Open()
     End Sub
+
+    Public ReadOnly Property State As ObjectStateEnum
+        Get
+            Return If(Jet Is Nothing, ObjectStateEnum.adStateClosed, ObjectStateEnum.adStateOpen)
+        End Get
+    End Property
+
+    Public Sub Close()
+        Jet.Close()
+        Jet = Nothing
+    End Sub
 End Class
 
 Public Class Recordset
@@ -46,6 +62,16 @@ Public Class Recordset
     Public Sub Open(ByVal Source As String, ByVal ActiveConnection As Connection, ByVal CursorType As CursorTypeEnum, ByVal LockType As LockTypeEnum)
         mobjResult = ActiveConnection.Jet.Execute(Source)
         mintPosition = 0
+    End Sub
+
+    Public ReadOnly Property State As ObjectStateEnum
+        Get
+            Return If(mobjResult Is Nothing, ObjectStateEnum.adStateClosed, ObjectStateEnum.adStateOpen)
+        End Get
+    End Property
+
+    Public Sub Close()
+        mobjResult = Nothing
     End Sub
 
     Public ReadOnly Property EOF As Boolean

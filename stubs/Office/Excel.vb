@@ -50,6 +50,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property Calculation As XlCalculation
         Public Property AutoFormatAsYouTypeReplaceHyperlinks As Boolean
         Public Property AlertBeforeOverwriting As Boolean
+        Public Property DisplayAlerts As Boolean = True
 
         ''' <summary>Showing the application writes the active sheet to the stand-in folder.</summary>
         Public Property Visible As Boolean
@@ -80,11 +81,23 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
+        ''' <summary>The block from Cell1 to Cell2, addressed "A2:C9".</summary>
+        Public ReadOnly Property Range(ByVal Cell1 As Range, ByVal Cell2 As Range) As Range
+            Get
+                Return New Range(ActiveSheet, Cell1.mstrAddress & ":" & Cell2.mstrAddress)
+            End Get
+        End Property
+
         Public ReadOnly Property Selection As Range
             Get
                 Return ActiveSheet.Selection
             End Get
         End Property
+
+        ''' <summary>Closes the workbook unsaved; nothing is written.</summary>
+        Public Sub Quit()
+            ActiveSheet = Nothing
+        End Sub
     End Class
 
     Public Class Workbooks
@@ -174,7 +187,7 @@ Namespace Microsoft.Office.Interop.Excel
     ''' </summary>
     Public Class Range
         Private ReadOnly mobjSheet As Worksheet
-        Private ReadOnly mstrAddress As String
+        Friend ReadOnly mstrAddress As String
 
         Friend Sub New(ByVal sheet As Worksheet, ByVal address As String)
             mobjSheet = sheet
