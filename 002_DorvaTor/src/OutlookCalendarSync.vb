@@ -6,12 +6,13 @@ Public Class OutlookCalendarSync
     Private m_NS As Microsoft.Office.Interop.Outlook.NameSpace
     Private maryOutlookCalendarItems As New ArrayList
     Private mobjSchedule As New Janus.Windows.Schedule.Schedule
+    Private mblnScheduleLoaded As Boolean
 
     Public Sub New()
         Try
             m_OutlookApp = My.Application.mobjOutlookApp
             m_NS = m_OutlookApp.GetNamespace("MAPI")
-            ScheduleHelper.GetAppointments(mobjSchedule)
+            mblnScheduleLoaded = ScheduleHelper.GetAppointments(mobjSchedule)
             Call ScheduleHelper.RefreshCustomFields(mobjSchedule)
         Catch ex As System.Exception
 
@@ -229,7 +230,8 @@ Public Class OutlookCalendarSync
             End If
         Next
 
-        ScheduleHelper.SaveSchedule(mobjSchedule)
+        ' A calendar that could not be read is not written back with only the imported items.
+        If mblnScheduleLoaded Then ScheduleHelper.SaveSchedule(mobjSchedule)
 
     End Sub
 

@@ -591,7 +591,7 @@ Partial Public Class frmListing
     ''' </summary>
     Private Function ScheduleIt(ByVal argTitle As String, ByVal argHeader As String, ByVal argTaskID As String) As String
         Dim objSchedule As New Janus.Windows.Schedule.Schedule
-        If ScheduleHelper.ScheduleExists() Then ScheduleHelper.GetAppointments(objSchedule)
+        If ScheduleHelper.ScheduleExists() AndAlso Not ScheduleHelper.GetAppointments(objSchedule) Then Return argTaskID
         Dim datStart As Date = Now.Date.AddHours(Now.Hour + 1)
         Dim objAppointment As New Janus.Windows.Schedule.ScheduleAppointment(datStart, datStart.AddMinutes(30))
         objAppointment.Text = argTitle

@@ -84,6 +84,7 @@ Public Class tabTasks
     Public Overrides Sub NewRecord()
         If mblnCompleted Then Exit Sub
         Dim objSchedule As Janus.Windows.Schedule.Schedule = LoadSchedule()
+        If objSchedule Is Nothing Then Exit Sub
         Dim datStart As Date = Now.Date.AddHours(Now.Hour + 1)
         Dim objAppointment As New ScheduleAppointment(datStart, datStart.AddMinutes(30))
         objAppointment.SetValue("Category", CategoryOfGroup())
@@ -105,6 +106,7 @@ Public Class tabTasks
         Dim strID As String = colIDs(0)
 
         Dim objSchedule As Janus.Windows.Schedule.Schedule = LoadSchedule()
+        If objSchedule Is Nothing Then Exit Sub
         Dim objAppointment As ScheduleAppointment
         If objSchedule.Appointments.Contains(strID) Then
             objAppointment = objSchedule.Appointments(strID)
@@ -155,9 +157,9 @@ Public Class tabTasks
             objTask.ObjectID = strID
             objTask.Delete()
             ExecuteCommand("DELETE FROM REMINDER WHERE TaskID = ?", strID)
-            ScheduleHelper.DeleteAppointmentByID(objSchedule, strID)
+            If objSchedule IsNot Nothing Then ScheduleHelper.DeleteAppointmentByID(objSchedule, strID)
         Next
-        If ScheduleHelper.ScheduleExists() Then ScheduleHelper.SaveSchedule(objSchedule)
+        If objSchedule IsNot Nothing AndAlso ScheduleHelper.ScheduleExists() Then ScheduleHelper.SaveSchedule(objSchedule)
         RefreshTaskLists()
         ScheduleHelper.RefreshRemindersTabs()
     End Sub
@@ -176,7 +178,8 @@ Public Class tabTasks
 
     Private Shared Function LoadSchedule() As Janus.Windows.Schedule.Schedule
         Dim objSchedule As New Janus.Windows.Schedule.Schedule
-        If ScheduleHelper.ScheduleExists() Then ScheduleHelper.GetAppointments(objSchedule)
+        ' Nothing when the stored calendar could not be read, so it is not written back emptied.
+        If ScheduleHelper.ScheduleExists() AndAlso Not ScheduleHelper.GetAppointments(objSchedule) Then Return Nothing
         Return objSchedule
     End Function
 
