@@ -240,7 +240,7 @@ Public Class frmClientGroupMgr
         ' the previous data set are discarded, and Save works against the adapter from the latest
         ' refresh.
         m_dataAdapter = New OleDb.OleDbDataAdapter
-        m_dataSet = New DataSet()
+        Dim dsRefreshed As New DataSet
 
         Dim sqlSelect As New System.Text.StringBuilder
         ' ID is selected but hidden below; it is the column that Cells(0) reads for copy, edit and
@@ -252,7 +252,8 @@ Public Class frmClientGroupMgr
         objConnection.ConnectionString = frmMain.objCulture.DatabaseConnString
         m_dataAdapter.SelectCommand = New OleDb.OleDbCommand(sqlSelect.ToString, objConnection)
         Try
-            m_dataAdapter.Fill(m_dataSet)
+            m_dataAdapter.Fill(dsRefreshed)
+            m_dataSet = dsRefreshed
         Catch excDB As OleDb.OleDbException
             MessageBox.Show("A database error occurred during grid refresh: " & excDB.Message, _
                     "Database Error", _

@@ -91,6 +91,8 @@ Partial Public Class frmClientsV2
             objDataAdapter.Fill(objDataSet)
         Catch oleEx As System.Data.OleDb.OleDbException
             MessageBox.Show("A database error occurred during grid refresh: " + oleEx.Message, "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.ResumeLayout()
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             Exit Sub '<-- Major error on Load, cant continue
         End Try
 

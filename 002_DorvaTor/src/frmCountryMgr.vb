@@ -283,6 +283,8 @@ Public Class frmCountryMgr
         Catch ex As OleDb.OleDbException
             MessageBox.Show("A database error occurred during grid refresh: " & ex.Message, "Database Error", _
                             MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.ResumeLayout()
+            Cursor.Current = Cursors.Default
             Exit Sub
         End Try
 

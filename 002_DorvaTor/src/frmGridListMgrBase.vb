@@ -187,9 +187,10 @@ Public Class frmGridListMgrBase
         Dim intRow As Integer = gridManage.Row
         m_dataAdapter = New OleDbDataAdapter
         m_dataAdapter.SelectCommand = New OleDbCommand(mstrGridSQL, New OleDbConnection(frmMain.objCulture.DatabaseConnString))
-        m_dataSet = New DataSet
+        Dim dsRefreshed As New DataSet
         Try
-            m_dataAdapter.Fill(m_dataSet)
+            m_dataAdapter.Fill(dsRefreshed)
+            m_dataSet = dsRefreshed
         Catch ex As OleDbException
             MessageBox.Show("A database error occurred during grid refresh: " & ex.Message, "Database Error", _
                             MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -312,7 +312,7 @@ Public Class frmPriorityMgr
 
         Dim cn As New OleDb.OleDbConnection
         m_dataAdapter = New OleDb.OleDbDataAdapter
-        m_dataSet = New DataSet
+        Dim dsRefreshed As New DataSet
 
         Dim sbSQL As New System.Text.StringBuilder
 
@@ -328,7 +328,8 @@ Public Class frmPriorityMgr
         m_dataAdapter.SelectCommand = New OleDb.OleDbCommand(sbSQL.ToString(), cn)
 
         Try
-            m_dataAdapter.Fill(m_dataSet)
+            m_dataAdapter.Fill(dsRefreshed)
+            m_dataSet = dsRefreshed
         Catch exDb As OleDb.OleDbException
             MessageBox.Show("A database error occurred during grid refresh: " & exDb.Message, "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' Leaving here skips ClearStructure, so the grid keeps showing the previous data.

@@ -318,7 +318,7 @@ Partial Public Class frmSubAccountMgr
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         Dim conn As New OleDbConnection
         m_dataAdapter = New OleDbDataAdapter
-        m_dataSet = New DataSet
+        Dim dsRefreshed As New DataSet
 
         Dim sbSQL As New StringBuilder
 
@@ -332,7 +332,8 @@ Partial Public Class frmSubAccountMgr
         m_dataAdapter.SelectCommand = New OleDb.OleDbCommand(sbSQL.ToString, conn)
 
         Try
-            m_dataAdapter.Fill(m_dataSet)
+            m_dataAdapter.Fill(dsRefreshed)
+            m_dataSet = dsRefreshed
         Catch ex As OleDb.OleDbException
             MessageBox.Show("A database error occurred during grid refresh: " & ex.Message, _
                                 "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

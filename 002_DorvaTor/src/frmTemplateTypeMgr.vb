@@ -285,7 +285,7 @@ Public Class frmTemplateTypeMgr
         'Populate grid with the records.
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         m_dataAdapter = New OleDbDataAdapter
-        m_dataSet = New DataSet()
+        Dim dsRefreshed As New DataSet
 
         'Fill In The DataGrid
         Dim strSQL As StringBuilder = New StringBuilder()
@@ -300,9 +300,12 @@ Public Class frmTemplateTypeMgr
 
         'Querying and Filling the DataGrid.
         Try
-            m_dataAdapter.Fill(m_dataSet)
+            m_dataAdapter.Fill(dsRefreshed)
+            m_dataSet = dsRefreshed
         Catch OleDbExceptionErr As System.Data.OleDb.OleDbException
             MessageBox.Show("A database error occurred during grid refresh: " & OleDbExceptionErr.Message, "Database Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.ResumeLayout()
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             Exit Sub
         End Try
 
@@ -356,6 +359,7 @@ Public Class frmTemplateTypeMgr
         If Not pdtUpdatedRecords Is Nothing AndAlso pdtUpdatedRecords.Rows.Count > 0 Then
 
             Save()
+            If m_dataSet.HasChanges() Then Exit Sub
             Me.DirtyState = Enumerations.DirtyState.NotDirty
             If CloseFormAfterSave Then Me.Close()
 
