@@ -307,7 +307,7 @@ Partial Public Class frmClientsV2
         """" & QuoteLiteral(txtAddress1.Text) & """, """ & QuoteLiteral(txtAddress2.Text) & """, """ & QuoteLiteral(txtCity.Text) & _
         """, """ & QuoteLiteral(strCountryValue) & """, """ & QuoteLiteral(strValue) & """, """ & _
         QuoteLiteral(txtPostCode.Text) & """, """ & QuoteLiteral(txtTelephone.Text) & """, CDATE(""" & cboDateOfBirth.Value.ToShortDateString & """), """ & QuoteLiteral(txtEmailAddress.Text) & """, """ & QuoteLiteral(txtClientNum.Text) & """, """ & _
-       QuoteLiteral(mobjPayFreqs(cboPayFreq.SelectedIndex).ToString) & """, " & txtSalary.Text & ", """ & QuoteLiteral(txtCell.Text) & """, CDATE(""" & Now.ToString & """), """ & strImportFalg & """, CDATE(""" & Now.ToString & """), """ & strImportFalg & """, """ & QuoteLiteral(txtTelephone.Mask.ToString) & """, """ & QuoteLiteral(txtCell.Mask) & """, """ & QuoteLiteral(txtPostCode.Mask) & """, " & CType(chkOverridePurchase.Checked, String) & ", " & CType(chkHotProspect.Checked, String) & ", " & CType(chkActiveStatus.Checked, String) & ", """ & QuoteLiteral(txtFax.Text) & """, """ & QuoteLiteral(txtFax.Mask) & """, """ & QuoteLiteral(txtEmployerOrCompany.Text) & """, " & CType(0, String)) = False Then
+       QuoteLiteral(mobjPayFreqs(cboPayFreq.SelectedIndex).ToString) & """, " & SqlNumber(txtSalary.Text) & ", """ & QuoteLiteral(txtCell.Text) & """, CDATE(""" & Now.ToString & """), """ & strImportFalg & """, CDATE(""" & Now.ToString & """), """ & strImportFalg & """, """ & QuoteLiteral(txtTelephone.Mask.ToString) & """, """ & QuoteLiteral(txtCell.Mask) & """, """ & QuoteLiteral(txtPostCode.Mask) & """, " & CType(chkOverridePurchase.Checked, String) & ", " & CType(chkHotProspect.Checked, String) & ", " & CType(chkActiveStatus.Checked, String) & ", """ & QuoteLiteral(txtFax.Text) & """, """ & QuoteLiteral(txtFax.Mask) & """, """ & QuoteLiteral(txtEmployerOrCompany.Text) & """, " & CType(0, String)) = False Then
             objClient = Nothing
             Exit Function
         End If
@@ -335,11 +335,11 @@ Partial Public Class frmClientsV2
          QuoteLiteral(txtPrimaryCity.Text) & """, """ & QuoteLiteral(mobjProvincePrimaryIDs(cboProvStatePrimary.SelectedIndex).ToString) & """, """ & _
          QuoteLiteral(txtSecondaryCity.Text) & """, """ & QuoteLiteral(mobjProvinceSecondaryIDs(cboProvStateSecondary.SelectedIndex).ToString) & """, """ & _
          QuoteLiteral(txtNeighbourhoodBuyer.Text) & """, """ & QuoteLiteral(txtMLSAreas.Text) & """, """ & QuoteLiteral(txtSchoolDistrict.Text) & """, " & _
-         txtMinPrice.Text & ", " & txtMaxPrice.Text & ", """ & QuoteLiteral(mobjPropertyTypeBuyerIDs(cboPropTypeBuyer.SelectedIndex).ToString) & """, """ & _
-         QuoteLiteral(txtLotSizeBuyer.Text) & """, """ & QuoteLiteral(txtBuyerNotes.Text) & """, " & txtSquareFootageBuyer.Text & ", " & _
-         txtNumBedroomsBuyer.Text & ", " & txtNumFullBathBuyer.Text & ", " & txtNumHalfBathBuyer.Text & ", """ & _
+         SqlNumber(txtMinPrice.Text) & ", " & SqlNumber(txtMaxPrice.Text) & ", """ & QuoteLiteral(mobjPropertyTypeBuyerIDs(cboPropTypeBuyer.SelectedIndex).ToString) & """, """ & _
+         QuoteLiteral(txtLotSizeBuyer.Text) & """, """ & QuoteLiteral(txtBuyerNotes.Text) & """, " & SqlNumber(txtSquareFootageBuyer.Text) & ", " & _
+         SqlNumber(txtNumBedroomsBuyer.Text) & ", " & SqlNumber(txtNumFullBathBuyer.Text) & ", " & SqlNumber(txtNumHalfBathBuyer.Text) & ", """ & _
          QuoteLiteral(mobjParkingTypeBuyerIDs(cboParkingBuyer.SelectedIndex).ToString) & """, """ & QuoteLiteral(cboRentOrOwnBuyer.SelectedItem.ToString) & """, """ & _
-         QuoteLiteral(cboPlanningToBuy.SelectedItem.ToString) & """, CDATE(""" & cboPurchaseDate.Value.ToShortDateString & """), " & txtPurchasePrice.Text & ", " & _
+         QuoteLiteral(cboPlanningToBuy.SelectedItem.ToString) & """, CDATE(""" & cboPurchaseDate.Value.ToShortDateString & """), " & SqlNumber(txtPurchasePrice.Text) & ", " & _
          blnPrequalified & ", """ & QuoteLiteral(txtLoanOfficer.Text) & """, """ & QuoteLiteral(txtLoanCompanyName.Text) & """, """ & _
          QuoteLiteral(txtLoanCompanyAddress.Text) & """, """ & QuoteLiteral(txtLoanCompanyTelephone.Text) & """, """ & QuoteLiteral(txtLoanCompanyFax.Text) & """, """ & QuoteLiteral(txtLoanCompanyEmail.Text) & """, """ & _
          QuoteLiteral(txtHomePurchaseNotes.Text) & """, " & chkIsPurchased.Checked & ", """ & _
