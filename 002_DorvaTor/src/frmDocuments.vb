@@ -247,6 +247,7 @@ Public Class frmDocuments
       ' The list and its ID list are reloaded together so the new client can be picked.
       PopulateClientComboBox()
     End If
+    myFrm.Dispose()
   End Sub
 
   Private Sub btnEditClient_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditClient.Click

@@ -667,11 +667,12 @@ Partial Public Class frmListing
     ''' A new client made from "..." is added to the client list and chosen.
     ''' </summary>
     Private Sub btnNewClient_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNewClient.Click
-        Dim frmClient As New frmClientsV2(Nothing, DialogMode.NewRecord, frmMain.tabBaseCollection, Nothing, False)
-        If frmClient.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Dim objBO As New BusinessObject(frmMain.objCulture, "CUSTOMER_HOME", frmMain.objCulture.DatabaseConnString)
-        objBO.InitListUI("SELECT ID, LastName & ', ' & FirstName As ClientName FROM CUSTOMER ORDER BY LastName, FirstName;", "ClientName", cboClient, mobjClientIDs, frmMain.objCulture.DatabaseConnString, False)
-        cboClient.SelectedIndex = mobjClientIDs.IndexOf(frmClient.ObjectID)
+        Using frmClient As New frmClientsV2(Nothing, DialogMode.NewRecord, frmMain.tabBaseCollection, Nothing, False)
+            If frmClient.ShowDialog() <> DialogResult.OK Then Exit Sub
+            Dim objBO As New BusinessObject(frmMain.objCulture, "CUSTOMER_HOME", frmMain.objCulture.DatabaseConnString)
+            objBO.InitListUI("SELECT ID, LastName & ', ' & FirstName As ClientName FROM CUSTOMER ORDER BY LastName, FirstName;", "ClientName", cboClient, mobjClientIDs, frmMain.objCulture.DatabaseConnString, False)
+            cboClient.SelectedIndex = mobjClientIDs.IndexOf(frmClient.ObjectID)
+        End Using
     End Sub
 
     ''' <summary>
