@@ -112,6 +112,7 @@ Partial Public Class frmClientsV2
         ' the first item, or to no selection when the list is empty.
         Try
             cboCountry.SelectedIndex = My.Forms.frmMain.objCulture.DefaultCountry
+            If cboCountry.SelectedIndex < 0 Then cboCountry.SelectedIndex = 0
         Catch ex As System.Exception
             If cboCountry.Items.Count > 0 Then
                 cboCountry.SelectedIndex = 0

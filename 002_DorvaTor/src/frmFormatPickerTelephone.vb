@@ -14,6 +14,7 @@ Public Class frmFormatPickerTelephone
                 optTelephoneStyleNorthAm.Checked = False
                 optTelephoneStyleOther.Checked = True
                 txtCustomTelMask.Enabled = True
+                txtCustomTelMask.Text = currentFormat
         End Select
     End Sub
 
