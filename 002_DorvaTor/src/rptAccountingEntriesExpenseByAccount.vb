@@ -65,10 +65,10 @@ Public Class rptAccountingEntriesExpenseByAccount
         'Required for Visual Studio
         InitializeComponent()
 
+        mstrDataConnString = argDataConnString
         'Point report to run time database file.
         ConnectRunTimeDataSource()
 
-        mstrDataConnString = argDataConnString
 
         'Get company logo from file if it exists
         If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo") Then
@@ -121,7 +121,7 @@ Public Class rptAccountingEntriesExpenseByAccount
 
         ' The query is built from the current filter fields. Callers must set those fields and
         ' then call RefreshDataReader, because the constructor's call sees only the defaults.
-        Me.DataSource = New OleDBDataSource(frmMain.objCulture.DatabaseConnString, strSQL.ToString, 30)
+        Me.DataSource = New OleDBDataSource(If(mstrDataConnString = "", frmMain.objCulture.DatabaseConnString, mstrDataConnString), strSQL.ToString, 30)
 
 
     End Sub

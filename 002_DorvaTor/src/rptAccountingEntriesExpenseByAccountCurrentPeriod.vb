@@ -88,7 +88,7 @@ Public Class rptAccountingEntriesExpenseByAccountCurrentPeriod
             colValues.Add(mdtmSelectedFromDate.Date)
             colValues.Add(mdtmSelectedToDate.Date)
         End If
-        strSQLSelect.Append(" ORDER BY ACCOUNTINGENTRY_EXPENSE.EntryDate")
+        strSQLSelect.Append(" ORDER BY ACCOUNTLEVEL1.AccountName, ACCOUNTLEVEL1.GLCode, ACCOUNTLEVEL1.ID, ACCOUNTINGENTRY_EXPENSE.EntryDate")
 
         Dim objSource As New DataDynamics.ActiveReports.DataSources.OleDBDataSource(mstrDataConnString, strSQLSelect.ToString, 30)
         objSource.Parameters.AddRange(colValues)

@@ -31,11 +31,11 @@ Public Class rptAccountingEntriesIncomeByAccount
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        'Connect the runtime data source to the selected database
-        ConnectRunTimeDataSource()
-
         'Save DB Connection String
         mstrDataConnString = argDataConnString
+
+        'Connect the runtime data source to the selected database
+        ConnectRunTimeDataSource()
 
         ' The logo is loaded only when the file exists; otherwise picCompanyLogo stays empty.
         If File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo") = True Then
@@ -1109,11 +1109,12 @@ Public Class rptAccountingEntriesIncomeByAccount
         End If
         ' Group headers break whenever PeriodName or ACCOUNTLEVEL1.AccountName differs from the
         ' previous row, so this row order decides how entries fall into period and account groups.
-        strSQL.Append(" ORDER BY ACCOUNTINGENTRY_INCOME.EntryDate")
+        strSQL.Append(" ORDER BY ACCOUNTINGPERIOD.StartDate, ACCOUNTINGPERIOD.PeriodName, ACCOUNTINGPERIOD.ID, " & _
+                      "ACCOUNTLEVEL1.AccountName, ACCOUNTLEVEL1.GLCode, ACCOUNTLEVEL1.ID, ACCOUNTINGENTRY_INCOME.EntryDate")
 
-        ' This replaces the design-time data source. The connection string comes from
-        ' frmMain.objCulture, not from argDataConnString.
-        Me.DataSource = New DataDynamics.ActiveReports.DataSources.OleDBDataSource(My.Forms.frmMain.objCulture.DatabaseConnString, strSQL.ToString, 30)
+        ' This replaces the design-time data source, on the connection string passed to the
+        ' report, or frmMain.objCulture's when none was.
+        Me.DataSource = New DataDynamics.ActiveReports.DataSources.OleDBDataSource(If(mstrDataConnString = "", frmMain.objCulture.DatabaseConnString, mstrDataConnString), strSQL.ToString, 30)
     End Sub
 
     ''' <summary>

@@ -64,8 +64,8 @@ Public Class rptAccountingEntriesIncomeByAccountCurrentPeriod
         'This call is required by the Active Report designer.
         InitializeComponent()
         'Add any initialization after the InitializeComponent() call.
-        Me.ConnectRunTimeDataSource()
         mstrDataConnString = argDataConnString
+        Me.ConnectRunTimeDataSource()
 
         ' The logo is shown only when this file exists; otherwise the footer picture stays empty.
         If System.IO.File.Exists(System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) _
@@ -113,12 +113,12 @@ Public Class rptAccountingEntriesIncomeByAccountCurrentPeriod
             strSQLSelect.Append(" WHERE ACCOUNTINGPERIOD.IsActive = True ")
         End If
 
-        strSQLSelect.Append(" ORDER BY ACCOUNTINGENTRY_INCOME.EntryDate")
+        strSQLSelect.Append(" ORDER BY ACCOUNTLEVEL1.AccountName, ACCOUNTLEVEL1.GLCode, ACCOUNTLEVEL1.ID, ACCOUNTINGENTRY_INCOME.EntryDate")
 
-        ' The connection comes from frmMain.objCulture.DatabaseConnString, not from the string
-        ' passed to the constructor.
+        ' The connection is the string passed to the constructor, or
+        ' frmMain.objCulture.DatabaseConnString when none was.
         Me.DataSource = New DataDynamics.ActiveReports.DataSources.OleDBDataSource _
-             (frmMain.objCulture.DatabaseConnString, strSQLSelect.ToString, 30)
+             (If(mstrDataConnString = "", frmMain.objCulture.DatabaseConnString, mstrDataConnString), strSQLSelect.ToString, 30)
     End Sub
 
     ''' <summary>

@@ -64,10 +64,10 @@ Public Class rptAccountingEntriesIncomeByEntryDate
         'This call is required by the ActiveReports Designer.
         InitializeComponent()
 
+        mstrDataConnString = argDataConnString
         'Configure Datasource
         Call ConnectRunTimeDataSource()
 
-        mstrDataConnString = argDataConnString
 
         'Set Company Logo
         If IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\DorvaTor\CompanyLogo") = True Then
@@ -105,9 +105,9 @@ Public Class rptAccountingEntriesIncomeByEntryDate
         'Order By
         objSQLBuilder.Append(" ORDER BY ACCOUNTINGENTRY_INCOME.EntryDate")
 
-        ' Replaces the designer's data source; the connection string comes from frmMain, not from
-        ' the constructor argument.
-        Me.DataSource = New DataDynamics.ActiveReports.DataSources.OleDBDataSource(frmMain.objCulture.DatabaseConnString, objSQLBuilder.ToString, 30)
+        ' Replaces the designer's data source; the connection string is the constructor argument,
+        ' or frmMain's when none was given.
+        Me.DataSource = New DataDynamics.ActiveReports.DataSources.OleDBDataSource(If(mstrDataConnString = "", frmMain.objCulture.DatabaseConnString, mstrDataConnString), objSQLBuilder.ToString, 30)
 
     End Sub
 
