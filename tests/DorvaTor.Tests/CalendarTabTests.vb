@@ -46,6 +46,27 @@ Public Class CalendarTabTests
     End Sub
 
     <Fact>
+    Public Sub UnreadableCalendarIsNotOverwrittenAndAScheduleWithNoCalendarDoesNotBlockTheSavedOne()
+        SaveTwoAppointments()
+        Dim strXML As String = DorvaTor.Culture.GetTextField("SCHEDULE", "ScheduleDataXML", "ID IS NOT NULL", mstrConn)
+        Dim strCut As String = strXML.Remove(strXML.Length \ 2)
+        Dim objData As New DorvaTor.DataAccess(mstrConn)
+        objData.blnExecuteSQL("UPDATE SCHEDULE SET ScheduleDataXML = """ & strCut & """")
+        Using objTab As New DorvaTor.tabSchedule(mobjCulture)
+            objTab.SaveTab()
+        End Using
+        Assert.Equal(strCut, DorvaTor.Culture.GetTextField("SCHEDULE", "ScheduleDataXML", "ID IS NOT NULL", mstrConn))
+
+        'A schedule added in Manage Schedules holds no XML, and is read before the saved one.
+        objData.blnExecuteSQL("INSERT INTO SCHEDULE (ID, ScheduleDataXML) VALUES (""s2"", """ & strXML & """)")
+        objData.blnExecuteSQL("UPDATE SCHEDULE SET ScheduleDataXML = NULL WHERE ID <> ""s2""")
+        objData.Close()
+        Using objTab As New DorvaTor.tabSchedule(mobjCulture)
+            Assert.Equal({"Viewing at Elm St", "Call the bank"}, Part(Of Janus.Windows.Schedule.Schedule)(objTab, "Schedule").Appointments.Cast(Of ScheduleAppointment)().Select(Function(a) a.Text).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ExportWritesBothAppointmentsAsVCalendarEvents()
         SaveTwoAppointments()
         Dim strFile As String = Path.Combine(Path.GetTempPath(), "calendar-" & Guid.NewGuid.ToString("N") & ".vcs")

@@ -227,4 +227,14 @@ Public Class ClientTabsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SplitModeShowsTheNotesOfAListingWithNoExpiryDate()
+        Run(TwoClients(), "INSERT INTO CUSTOMER_HOME (ID, CustomerID, Address, CurrentlyListed, HomeSaleNotes) VALUES (""h1"", ""c1"", ""1 Open Rd"", True, ""Corner lot"")")
+        Using listed As New DorvaTor.tabListed(True, "", "", False), form As Form = Host(listed)
+            Grid(listed).Row = 0
+            Application.DoEvents()
+            Assert.Equal("Notes: Corner lot", CType(Part(listed, "txtPreview"), TextBox).Text)
+        End Using
+    End Sub
+
 End Class

@@ -18,6 +18,8 @@ Public Class CultureStartTests
 
             Assert.Equal("(999) 000-0000", objCulture.TelephoneMask)
             Assert.Equal(25, objCulture.SMTPPort)
+            Assert.Equal("Your Real Estate Property", objCulture.EmailSubjectDefault)
+            Assert.Equal("typeyour@addresshere.com", New System.Net.Mail.MailAddress(objCulture.EmailFromAddressDefault).Address)
             Assert.True(New DorvaTor.DataAccess(objCulture.DatabaseConnString).RecordExists("TASKTYPE", "ID", "WHERE TypeName = 'Open House'"))
         Finally
             Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strOldConfig)

@@ -111,6 +111,30 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub EmailTemplatesOfAUserMadeGroupComeBackWithTheirGroup()
+        Dim strConnection As String = FreshDatabase()
+        Dim objData As New DorvaTor.DataAccess(strConnection)
+        ' A group made by the user has no TypeCode; the shipped User Defined group has one.
+        objData.blnExecuteSQL("INSERT INTO EMAILTEMPLATE_TYPE (ID, TemplateType) VALUES (""g1"", ""Open house letters"")")
+        objData.blnExecuteSQL("INSERT INTO EMAILTEMPLATES (ID, TemplateName, TemplateDescr, TemplateTypeID, DocumentHTML, UseHTML, StyleID, Subject) VALUES (""t1"", ""Invite"", ""Saturday"", ""g1"", ""<p>Come</p>"", False, """", ""Open house""), (""t2"", ""Welcome"", ""First letter"", ""e7ca084c-39fb-4a58-9c1d-28a0a4c546ff"", ""<p>Hi</p>"", True, """", ""Hello"")")
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".rat")
+        Dim objExporter As New DorvaTor.ArtVandelayImporterExporter(strConnection, strFile)
+        objExporter.Export("SELECT EMAILTEMPLATE_TYPE.*, EMAILTEMPLATES.* FROM EMAILTEMPLATE_TYPE INNER JOIN EMAILTEMPLATES ON EMAILTEMPLATE_TYPE.ID = EMAILTEMPLATES.TemplateTypeID;", "EMAILTEMPLATES")
+        objData.blnExecuteSQL("DELETE FROM EMAILTEMPLATES")
+        objData.blnExecuteSQL("DELETE FROM EMAILTEMPLATE_TYPE WHERE ID = ""g1""")
+
+        Dim objImporter As New DorvaTor.ArtVandelayImporterExporter(strConnection, strFile)
+        Assert.Equal(0, AnsweringMessageBoxes(Sub()
+                                                  objImporter.Import()
+                                                  objImporter.UpdateEmailTemplatesData()
+                                              End Sub))
+
+        Assert.Equal(1L, DorvaTor.Culture.GetRecordCount("EMAILTEMPLATE_TYPE", "ID = ""g1"" AND TypeCode IS NULL AND TemplateType = ""Open house letters""", strConnection))
+        Assert.Equal("Invite", DorvaTor.Culture.GetTextField("EMAILTEMPLATES", "TemplateName", "TemplateTypeID = ""g1""", strConnection, "", ""))
+        Assert.Equal(2L, DorvaTor.Culture.GetRecordCount("EMAILTEMPLATES", "1=1", strConnection))
+    End Sub
+
+    <Fact>
     Public Sub AMissingDatabaseFileIsADatabaseError()
         Dim objData As New DorvaTor.DataAccess("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".mdb") & ";")
         Assert.Null(objData.GetDataSet("SELECT * FROM COUNTRY", "COUNTRY"))
@@ -161,6 +185,18 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub UpdatingTheDatabaseAgainKeepsTheCustomersSharingStatus()
+        Dim strConnection As String = ProgramDatabase()
+        Dim objData As New DorvaTor.DataAccess(strConnection)
+        objData.blnExecuteSQL("INSERT INTO CUSTOMER (ID, FirstName, LastName, SharingStatus) VALUES (""shared-1"", ""Ann"", ""Lee"", 1)")
+        objData.Close()
+
+        Assert.Equal(0, AnsweringMessageBoxes(Sub() DorvaTor.DatabaseUpdate.UpdateOutOfDateDatabase()))
+
+        Assert.Equal("1", DorvaTor.Culture.GetTextField("CUSTOMER", "SharingStatus", "ID = ""shared-1""", strConnection, "", ""))
+    End Sub
+
+    <Fact>
     Public Sub RegionFileWritesItsRegionsAndTheirNeighbourhoods()
         Dim strConnection As String = ProgramDatabase()
         Dim strFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".csv")
@@ -192,6 +228,25 @@ Public Class DatabaseTests
         Assert.Equal(1, intBoxes)
         Assert.True(form.IsDisposed)
         Assert.Equal("Normal's Urgent", DorvaTor.Priority.GetPriority(strConnection, "a386c408-f5b7-4614-98d9-e4c6608102bb"))
+    End Sub
+
+    <Fact>
+    Public Sub PriorityListStaysOpenWhenItsSaveOnClosingFails()
+        Dim objData As New DorvaTor.DataAccess(ProgramDatabase())
+        objData.blnExecuteSQL("INSERT INTO PRIORITY (ID, Priority, SortOrdinal) VALUES (""p-gone"", ""Someday"", 9)")
+        Dim form As New DorvaTor.frmPriorityMgr(New DorvaTor.Culture())
+        form.Show()
+        System.Windows.Forms.Application.DoEvents()
+        Dim grid = form.Controls.Find("gridManage", True)(0).Controls.OfType(Of System.Windows.Forms.DataGridView)().First(Function(g) g.Columns.Contains("Priority Code"))
+        grid.Rows.Cast(Of System.Windows.Forms.DataGridViewRow)().First(Function(r) CStr(r.Cells("Priority Code").Value) = "Someday").Cells("Priority Code").Value = "Soon"
+        grid.EndEdit()
+        objData.blnExecuteSQL("DELETE FROM PRIORITY WHERE ID = ""p-gone""")
+        objData.Close()
+
+        Assert.Equal(2, AnsweringMessageBoxes(Sub() form.Close(), "Yes"))
+        Assert.False(form.IsDisposed)
+        Assert.Equal(1, AnsweringMessageBoxes(Sub() form.Close(), "No"))
+        Assert.True(form.IsDisposed)
     End Sub
 
     <Fact>

@@ -80,6 +80,16 @@ Public Class ExcelExportTests
     End Sub
 
     <Fact>
+    Public Sub ANullYesNoValueIsWrittenAsNo()
+        Seed("INSERT INTO CUSTOMER (ID, LastName) VALUES (?, ?)", {"c1", "Lee"})
+
+        ' A client with no listing: its Listed flag is Null.
+        Dim lines As String() = Nothing
+        Assert.Equal(0, DatabaseTests.AnsweringMessageBoxes(Sub() lines = Export("SELECT CUSTOMER.LastName AS [Last Name], CUSTOMER_HOME.CurrentlyListed AS [Listed] FROM CUSTOMER LEFT JOIN CUSTOMER_HOME ON CUSTOMER.ID = CUSTOMER_HOME.CustomerID;", "Clients")))
+        Assert.Contains("Lee	No", lines)
+    End Sub
+
+    <Fact>
     Public Sub NumbersAreWrittenAsTheirText()
         Seed("INSERT INTO PRIORITY (ID, Priority, SortOrdinal) VALUES (?, ?, ?)", {"p1", "High", 12})
 

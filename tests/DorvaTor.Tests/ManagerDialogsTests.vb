@@ -30,6 +30,28 @@ Public Class ManagerDialogsTests
     End Sub
 
     <Fact>
+    Public Sub OkInTheCountryDialogWithNoAbbreviationWarnsOnceAndKeepsTheDialogOpen()
+        Dim culture = AccountingDialogsTests.CultureOnFreshDatabase()
+        Using frm As New DorvaTor.frmCountryMgr(culture)
+            frm.Show()
+            Application.DoEvents()
+            Dim intBoxes As Integer = -1
+            Dim blnStillOpen As Boolean
+            EmailJobsTests.Answering(Of DorvaTor.frmCountry)(
+                Sub(dlg)
+                    dlg.Controls.Find("txtName", True)(0).Text = "Mexico"
+                    intBoxes = DatabaseTests.AnsweringMessageBoxes(Sub() CType(dlg.Controls.Find("OK_Button", True)(0), Button).PerformClick())
+                    blnStillOpen = dlg.Visible
+                    DatabaseTests.AnsweringMessageBoxes(Sub() CType(dlg.Controls.Find("Cancel_Button", True)(0), Button).PerformClick(), "No")
+                End Sub,
+                Sub() ListManagerGridTests.CallFriend(frm, "NewRecord"))
+            Assert.Equal(1, intBoxes)
+            Assert.True(blnStillOpen)
+        End Using
+        Assert.Equal(0L, DorvaTor.Culture.GetRecordCount("COUNTRY", "Name = ""Mexico""", culture.DatabaseConnString))
+    End Sub
+
+    <Fact>
     Public Sub TemplateGroupNameTypedThenCancelAsksOnceAndCancelOnTheQuestionKeepsTheDialog()
         Using frm As New DorvaTor.frmTemplateTypeMgr(AccountingDialogsTests.CultureOnFreshDatabase())
             frm.Show()
