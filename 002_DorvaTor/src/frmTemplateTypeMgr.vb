@@ -280,7 +280,7 @@ Public Class frmTemplateTypeMgr
         End If
 
         'Intialize temporary connection.
-        Dim picConnection As New OleDbConnection
+        Dim objConnection As New OleDbConnection
 
         'Populate grid with the records.
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
@@ -295,8 +295,8 @@ Public Class frmTemplateTypeMgr
         strSQL.Append("TemplateType as [Group Name] ")
         strSQL.Append("FROM EMAILTEMPLATE_TYPE")
 
-        picConnection.ConnectionString = frmMain.objCulture.DatabaseConnString
-        m_dataAdapter.SelectCommand = New System.Data.OleDb.OleDbCommand(strSQL.ToString(), picConnection)
+        objConnection.ConnectionString = frmMain.objCulture.DatabaseConnString
+        m_dataAdapter.SelectCommand = New System.Data.OleDb.OleDbCommand(strSQL.ToString(), objConnection)
 
         'Querying and Filling the DataGrid.
         Try
@@ -344,8 +344,8 @@ Public Class frmTemplateTypeMgr
 
         'Close the temporary connection.
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
-        picConnection.Close()
-        picConnection = Nothing
+        objConnection.Close()
+        objConnection = Nothing
 
     End Sub
 
