@@ -302,12 +302,12 @@ Partial Public Class frmClientsV2
 
         'Create a new instance of the client object
         Dim objClient As New Client(frmMain.objCulture)
-        Dim strImportFalg As String = "IMPORT"
+        Dim strImportFlag As String = "IMPORT"
         If objClient.Save("""" & QuoteLiteral(txtFirstName.Text) & """,""" & QuoteLiteral(txtLastName.Text) & """,""" & QuoteLiteral(mobjClientTypes(cboType.SelectedIndex).ToString) & """, " & _
         """" & QuoteLiteral(txtAddress1.Text) & """, """ & QuoteLiteral(txtAddress2.Text) & """, """ & QuoteLiteral(txtCity.Text) & _
         """, """ & QuoteLiteral(strCountryValue) & """, """ & QuoteLiteral(strValue) & """, """ & _
         QuoteLiteral(txtPostCode.Text) & """, """ & QuoteLiteral(txtTelephone.Text) & """, CDATE(""" & cboDateOfBirth.Value.ToShortDateString & """), """ & QuoteLiteral(txtEmailAddress.Text) & """, """ & QuoteLiteral(txtClientNum.Text) & """, """ & _
-       QuoteLiteral(mobjPayFreqs(cboPayFreq.SelectedIndex).ToString) & """, " & SqlNumber(txtSalary.Text) & ", """ & QuoteLiteral(txtCell.Text) & """, CDATE(""" & Now.ToString & """), """ & strImportFalg & """, CDATE(""" & Now.ToString & """), """ & strImportFalg & """, """ & QuoteLiteral(txtTelephone.Mask.ToString) & """, """ & QuoteLiteral(txtCell.Mask) & """, """ & QuoteLiteral(txtPostCode.Mask) & """, " & CType(chkOverridePurchase.Checked, String) & ", " & CType(chkHotProspect.Checked, String) & ", " & CType(chkActiveStatus.Checked, String) & ", """ & QuoteLiteral(txtFax.Text) & """, """ & QuoteLiteral(txtFax.Mask) & """, """ & QuoteLiteral(txtEmployerOrCompany.Text) & """, " & CType(0, String)) = False Then
+       QuoteLiteral(mobjPayFreqs(cboPayFreq.SelectedIndex).ToString) & """, " & SqlNumber(txtSalary.Text) & ", """ & QuoteLiteral(txtCell.Text) & """, CDATE(""" & Now.ToString & """), """ & strImportFlag & """, CDATE(""" & Now.ToString & """), """ & strImportFlag & """, """ & QuoteLiteral(txtTelephone.Mask.ToString) & """, """ & QuoteLiteral(txtCell.Mask) & """, """ & QuoteLiteral(txtPostCode.Mask) & """, " & CType(chkOverridePurchase.Checked, String) & ", " & CType(chkHotProspect.Checked, String) & ", " & CType(chkActiveStatus.Checked, String) & ", """ & QuoteLiteral(txtFax.Text) & """, """ & QuoteLiteral(txtFax.Mask) & """, """ & QuoteLiteral(txtEmployerOrCompany.Text) & """, " & CType(0, String)) = False Then
             objClient = Nothing
             Exit Function
         End If
