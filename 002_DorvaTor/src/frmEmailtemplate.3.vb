@@ -14,7 +14,6 @@ Partial Public Class frmEmailTemplate
     ''' </summary>
     Dim mblnDoneLoading As Boolean = False
     Dim Dirty As Boolean = False
-    Dim m_strNewsletterFilename As String = ""
 
     ''' <summary>
     ''' Both flags stay False until the end of each constructor. Until then txtName_TextChanged
@@ -139,8 +138,8 @@ End Sub
             "Group", cboGroup, mobjTemplateGroups, My.Forms.frmMain.objCulture.DatabaseConnString, True)
         '  set the default to index 0
         Try
-            ' Index 0 is preselected only when there are two or more groups. With exactly one
-            ' group, nothing is selected unless the fallback below runs.
+            ' The list starts with a blank row, so index 0, preselected once there is a group, leaves
+            ' a new template with no group.
             If cboGroup.Items.Count > 1 Then cboGroup.SelectedIndex = 0
         Catch ex As Exception
             ' Fallback: select the first group if there is one, otherwise clear the selection.
