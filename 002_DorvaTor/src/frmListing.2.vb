@@ -186,6 +186,11 @@ Partial Public Class frmListing
         End If
     End Sub
 
+    ''' <summary>A number the numeric check accepted, such as "250,000", as an invariant SQL literal.</summary>
+    Private Shared Function SqlNumber(ByVal value As String) As String
+        Return CDec(value).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Private Function ValidateNumericFields() As Boolean
 
         For Each txbTextBox As TextBox In New TextBox() {txtSquareFootage, txtNumBedrooms, txtNumFullBathrooms, _
@@ -427,10 +432,10 @@ Partial Public Class frmListing
             "HomeStyleID = """ & mobjHomeStyleTypeIDs.Item(cboHomeStyle.SelectedIndex).ToString & """, " & _
             "RegionID = """ & strRegionID & """, " & _
             "YearBuilt = """ & Replace(txtYearBuilt.Text, """", """""") & """, " & _
-            "SquareFootage = " & CDec(txtSquareFootage.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
-            "NumBedrooms = " & CDec(txtNumBedrooms.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
-            "NumFullBath = " & CDec(txtNumFullBathrooms.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
-            "NumHalfBath = " & CDec(txtNumHalfBathrooms.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
+            "SquareFootage = " & SqlNumber(txtSquareFootage.Text) & ", " & _
+            "NumBedrooms = " & SqlNumber(txtNumBedrooms.Text) & ", " & _
+            "NumFullBath = " & SqlNumber(txtNumFullBathrooms.Text) & ", " & _
+            "NumHalfBath = " & SqlNumber(txtNumHalfBathrooms.Text) & ", " & _
             "HeatTypeID = """ & mobjHeatTypeIDs.Item(cboHeatType.SelectedIndex).ToString & """, " & _
             "ACTypeID = """ & mobjAirCondTypeIDs.Item(cboACType.SelectedIndex).ToString & """, " & _
             "BasementTypeID = """ & mobjBasementTypeIDs.Item(cboBasementType.SelectedIndex).ToString & """, " & _
@@ -444,7 +449,7 @@ Partial Public Class frmListing
             "HomeListingDate = CDATE(""" & cboListingDate.Value.ToShortDateString & """), " & _
             "ListingExpiryDate = CDATE(""" & cboListingExpiryDate.Value.ToShortDateString & """), " & _
             "HomeSaleDate = CDATE(""" & cboSaleDate.Value.ToShortDateString & """), " & _
-            "HomeSalePrice = " & CDec(txtSalePrice.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
+            "HomeSalePrice = " & SqlNumber(txtSalePrice.Text) & ", " & _
             "LotSize = """ & Replace(txtLotSize.Text, """", """""") & """, " & _
             "PropertyTypeID = """ & mobjPropertyTypeIDs.Item(cboPropertyType.SelectedIndex).ToString & """, " & _
             "MLSNumbers = """ & Replace(txtMLSNumHome.Text, """", """""") & """, " & _
@@ -452,7 +457,7 @@ Partial Public Class frmListing
             "CurrentlySold = " & chkCurrentlySold.Checked & ", " & _
             "IsDoubleEnded = " & chkDoubleEnded.Checked & ", " & _
             "DoubleEndedClientID = """ & strDoubleEndedClientID & """, " & _
-            "ListingPrice = " & CDec(txtListingPrice.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
+            "ListingPrice = " & SqlNumber(txtListingPrice.Text) & ", " & _
             "RealRemindListingDate = " & chkRealRemindListingDate.Checked & ", " & _
             "RealRemindSaleDate = " & chkRealRemindDateofSale.Checked & ", " & _
             "RealRemindPossessionDate = " & chkRealRemindPossessionDate.Checked & ", " & _

@@ -97,8 +97,8 @@ Partial Public Class frmListing
         ' have a selection by this point.
         sbSQL.Append("""" & mobjHomeStyleTypeIDs.Item(cboHomeStyle.SelectedIndex).ToString & """, ")
 
-        sbSQL.Append("""" & EscapeSqlText(txtYearBuilt.Text) & """, " & CDec(txtSquareFootage.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", ")
-        sbSQL.Append(CDec(txtNumBedrooms.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(txtNumFullBathrooms.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CDec(txtNumHalfBathrooms.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", ")
+        sbSQL.Append("""" & EscapeSqlText(txtYearBuilt.Text) & """, " & SqlNumber(txtSquareFootage.Text) & ", ")
+        sbSQL.Append(SqlNumber(txtNumBedrooms.Text) & ", " & SqlNumber(txtNumFullBathrooms.Text) & ", " & SqlNumber(txtNumHalfBathrooms.Text) & ", ")
 
         sbSQL.Append("""" & mobjHeatTypeIDs.Item(cboHeatType.SelectedIndex).ToString & """, ")
         sbSQL.Append("""" & mobjAirCondTypeIDs.Item(cboACType.SelectedIndex).ToString & """, ")
@@ -111,12 +111,12 @@ Partial Public Class frmListing
         sbSQL.Append(chkCurrentlyListed.Checked.ToString & ", CDATE(""" & cboListingDate.Value.ToShortDateString & """), ")
         sbSQL.Append("CDATE(""" & cboSaleDate.Value.ToShortDateString & """), ")
 
-        sbSQL.Append(CDec(txtSalePrice.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", """ & EscapeSqlText(txtLotSize.Text) & """, ")
+        sbSQL.Append(SqlNumber(txtSalePrice.Text) & ", """ & EscapeSqlText(txtLotSize.Text) & """, ")
         sbSQL.Append("""" & mobjPropertyTypeIDs.Item(cboPropertyType.SelectedIndex).ToString & """, ")
         sbSQL.Append("""" & EscapeSqlText(txtMLSNumHome.Text) & """, """ & EscapeSqlText(txtHomeSaleNotes.Text) & """, ")
         sbSQL.Append(chkCurrentlySold.Checked & ", ")
         sbSQL.Append(chkDoubleEnded.Checked & ", """ & lId & """, ")
-        sbSQL.Append(CDec(txtListingPrice.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", ")
+        sbSQL.Append(SqlNumber(txtListingPrice.Text) & ", ")
         sbSQL.Append(chkRealRemindListingDate.Checked & ", ")
         sbSQL.Append(chkRealRemindDateofSale.Checked & ", ")
         sbSQL.Append(chkRealRemindPossessionDate.Checked & ", CDATE(""" & cboPossessionDate.Value.ToShortDateString & """), ")
