@@ -107,9 +107,11 @@ Public Class RecordsetToExcel
             
                 '========== Set the font of the data rows.===========
                 If i > 1 Then
-                    .Range(.Cells(2, 1), .Cells(i, Rs.Fields.Count)).Font.Color = DataRowColor
-                    .Range(.Cells(2, 1), .Cells(i, Rs.Fields.Count)).Font.Name = DataRowFont
-                    .Range(.Cells(2, 1), .Cells(i, Rs.Fields.Count)).Font.Size = DataRowSize
+                    With .Range(.Cells(2, 1), .Cells(i, Rs.Fields.Count)).Font
+                        .Color = DataRowColor
+                        .Name = DataRowFont
+                        .Size = DataRowSize
+                    End With
                 End If
             
             End With
