@@ -648,7 +648,7 @@ Public Class AppointmentForm
             Dim objOutlookCalendarSync As New OutlookCalendarSync
             ' The reminder lead time goes to Outlook in whole minutes; for example, "1 day" gives
             ' 1440. The returned ID is stored on the appointment below.
-            mstrOutlookID = objOutlookCalendarSync.SaveAppointmentToCalendar(mAppointment, "sssssss", chkReminder.Checked, CInt(CType(cboReminderOptions.SelectedItem.value, TimeSpan).TotalMinutes))
+            mstrOutlookID = objOutlookCalendarSync.SaveAppointmentToCalendar(mAppointment, cboClient.SelectedItem.ToString(), chkReminder.Checked, CInt(CType(cboReminderOptions.SelectedItem.value, TimeSpan).TotalMinutes))
         End If
         ' Written after the task, reminder and Outlook saves so that the IDs they produced are
         ' stored.

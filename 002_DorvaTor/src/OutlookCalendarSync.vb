@@ -95,6 +95,9 @@ Public Class OutlookCalendarSync
                     objRecurrencePattern.DayOfWeek = ScheduleDayOfWeek.Tuesday
                 Case Outlook.OlDaysOfWeek.olWednesday
                     objRecurrencePattern.DayOfWeek = ScheduleDayOfWeek.Wednesday
+                Case Else
+                    'Several days (or none): both enumerations give each day the same bit.
+                    objRecurrencePattern.DayOfWeek = CType(OutlookRecurrencePattern.DayOfWeekMask, ScheduleDayOfWeek)
             End Select
 
             Select Case OutlookRecurrencePattern.RecurrenceType
@@ -128,7 +131,7 @@ Public Class OutlookCalendarSync
     Public Function SaveAppointmentToCalendar(ByVal argJanusAppt As Janus.Windows.Schedule.ScheduleAppointment, ByVal ClientName As String, ByVal ReminderSet As Boolean, ByVal ReminderMinutes As Integer) As String
 
         Try
-            My.Application.mSecurityManager.DisableOOMWarnings = False
+            My.Application.mSecurityManager.DisableOOMWarnings = True
         Catch ex As System.Exception
             MessageBox.Show("An Outlook error occurred: " & ex.Message, "Outlook Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return ""
@@ -171,7 +174,7 @@ Public Class OutlookCalendarSync
 
         'Using these !@#$%^&* methods prevents very very annoying Object Model Guard popups
         Try
-            My.Application.mSecurityManager.DisableOOMWarnings = True
+            My.Application.mSecurityManager.DisableOOMWarnings = False
         Catch ex As System.Exception
             MessageBox.Show("An Outlook error occurred: " & ex.Message, "Outlook Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return ""
@@ -200,7 +203,8 @@ Public Class OutlookCalendarSync
         If (StartDate = Nothing And EndDate = Nothing) Then
             larySourceItems = objContactFolder.Items
         Else
-            strFilter = "[Start] >= '" & StartDate.ToString("MMMM d, yyyy h:mm tt") & "' AND [End] <= '" & EndDate.ToString("MMMM d, yyyy h:mm tt") & "'"
+            ' From the start of the first day to the end of the last: the pickers keep the time of day.
+            strFilter = "[Start] >= '" & StartDate.Date.ToString("MMMM d, yyyy h:mm tt") & "' AND [End] <= '" & EndDate.Date.AddDays(1).ToString("MMMM d, yyyy h:mm tt") & "'"
             larySourceItems = objContactFolder.Items.Restrict(strFilter)
         End If
 

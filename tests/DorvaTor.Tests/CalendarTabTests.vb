@@ -109,6 +109,33 @@ Public Class CalendarTabTests
         End Using
     End Sub
 
+    'Add to Outlook puts the appointment into Outlook's calendar under its client's name, and turns
+    'Outlook's guard prompts back on afterwards.
+    <Fact>
+    Public Sub AppointmentAddedToOutlookCarriesItsClientsName()
+        Dim strFolder As String = Path.Combine(Path.GetTempPath(), "calendar-outlook-" & Guid.NewGuid.ToString("N"))
+        Environment.SetEnvironmentVariable("OFFICE_STANDIN_DIR", strFolder)
+        Try
+            Dim objData As New DorvaTor.DataAccess(mstrConn)
+            objData.blnExecuteSQL("INSERT INTO CUSTOMER (ID, FirstName, LastName, ActiveFlag) VALUES (""c9"", ""Ann"", ""Lee"", True)")
+            objData.Close()
+            Using objTab As New DorvaTor.tabSchedule(mobjCulture)
+                EnterNewAppointment(objTab, Sub(objForm)
+                                                Part(Of TextBox)(objForm, "txtSubject").Text = "Viewing"
+                                                Part(Of ComboBox)(objForm, "cboClient").SelectedItem = "Lee, Ann"
+                                                Part(Of CheckBox)(objForm, "chkAddToOutlook").Checked = True
+                                            End Sub)
+            End Using
+
+            Assert.Contains("<Subject>(Lee, Ann) Viewing</Subject>", File.ReadAllText(Directory.GetFiles(Path.Combine(strFolder, "Outlook", "Personal Folders", "Calendar")).Single()))
+            Dim objApplication As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Application", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+            Assert.False(objApplication.mSecurityManager.DisableOOMWarnings)
+        Finally
+            Environment.SetEnvironmentVariable("OFFICE_STANDIN_DIR", Nothing)
+            If Directory.Exists(strFolder) Then Directory.Delete(strFolder, True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub NewAllDayAppointmentHidesTheTimesAndIsSavedAtMidnightOfItsDay()
         Dim blnTimesShown As Boolean = True

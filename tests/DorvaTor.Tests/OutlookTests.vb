@@ -49,8 +49,11 @@ Public Class OutlookTests
         Dim objForms As Object = GetType(DorvaTor.frmMain).Assembly.GetType("DorvaTor.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
         Dim objMain As Object = BaseDialogTests.WithUserFolder(Function() objForms.GetType().GetProperty("frmMain").GetValue(objForms))
         CType(GetType(DorvaTor.frmMain).GetField("objCulture", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objMain), DorvaTor.Culture).DatabaseConnString = DatabaseTests.FreshDatabase()
-        Feed("Calendar", "a1", "<AppointmentItem><Subject>Showing</Subject><Start>2026-12-20T10:00:00</Start><End>2026-12-20T11:00:00</End></AppointmentItem>")
+        ' Showing recurs each Monday and Wednesday; Year end falls on the range's last day.
+        Feed("Calendar", "a1", "<AppointmentItem><Subject>Showing</Subject><Start>2026-12-20T10:00:00</Start><End>2026-12-20T11:00:00</End><RecurrencePattern><RecurrenceType>olRecursWeekly</RecurrenceType>" &
+             "<DayOfWeekMask>olMonday olWednesday</DayOfWeekMask><PatternStartDate>2026-12-20T00:00:00</PatternStartDate><PatternEndDate>2027-01-31T00:00:00</PatternEndDate><Duration>60</Duration></RecurrencePattern></AppointmentItem>")
         Feed("Calendar", "a2", "<AppointmentItem><Subject>Closing</Subject><Start>2027-01-04T09:00:00</Start><End>2027-01-04T09:30:00</End></AppointmentItem>")
+        Feed("Calendar", "a3", "<AppointmentItem><Subject>Year end</Subject><Start>2026-12-31T09:00:00</Start><End>2026-12-31T10:00:00</End></AppointmentItem>")
 
         ' The user picks the date range in the import window and presses Import.
         Using frm As New DorvaTor.frmImportOutlookCalendar
@@ -64,7 +67,9 @@ Public Class OutlookTests
 
         Dim objSchedule As New Janus.Windows.Schedule.Schedule
         DorvaTor.ScheduleHelper.GetAppointments(objSchedule)
-        Assert.Equal("Showing", Assert.Single(objSchedule.Appointments.Cast(Of Janus.Windows.Schedule.ScheduleAppointment)()).Text)
+        Dim lstAppointments As List(Of Janus.Windows.Schedule.ScheduleAppointment) = objSchedule.Appointments.Cast(Of Janus.Windows.Schedule.ScheduleAppointment)().ToList()
+        Assert.Equal({"Showing", "Year end"}, lstAppointments.Select(Function(a) a.Text).OrderBy(Function(t) t))
+        Assert.Equal(Janus.Windows.Schedule.ScheduleDayOfWeek.Monday Or Janus.Windows.Schedule.ScheduleDayOfWeek.Wednesday, lstAppointments.First(Function(a) a.Text = "Showing").RecurrencePattern.DayOfWeek)
     End Sub
 
     <Fact>
