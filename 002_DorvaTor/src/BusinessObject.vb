@@ -115,7 +115,8 @@ Public Class BusinessObject
         m_strSQL = "INSERT INTO " & DatabaseTable & "(ID," & ColumnList & ") VALUES (" & SqlString(ObjectID) & "," & ValueList & ");"
 
         Try
-            m_objDA.blnExecuteSQL(m_strSQL, False)
+            'blnExecuteSQL gives Nothing when the insert failed.
+            If m_objDA.blnExecuteSQL(m_strSQL, False) Is Nothing Then blnSuccessful = False
         Catch dbofe As DatabaseOperationFailedException
             blnSuccessful = False
         Finally

@@ -125,12 +125,6 @@ Public Class frmCustomFields
         'actually saves the information in the table
 
         Dim dacSave As DataAccess = New DataAccess(frmMain.objCulture.DatabaseConnString)
-        ' Every existing row for this client is deleted first, so the save below replaces the
-        ' client's custom fields rather than adding to them. Doubling quotes keeps the ID inside
-        ' the quoted literal.
-        dacSave.blnExecuteSQL("DELETE FROM CUSTOMFIELDS WHERE CLIENTID = """ & Replace(mstrClientID, """", """""") & """", False)
-        dacSave.Close()
-        dacSave = Nothing
 
         Dim Date1 As Date
         Dim Date2 As Date
@@ -169,6 +163,12 @@ Public Class frmCustomFields
             objCustomFields = Nothing
             Return False
         End If
+        ' Every other row for this client is deleted once the new row is in, so the save replaces
+        ' the client's custom fields rather than adding to them, and a failed save keeps them.
+        ' Doubling quotes keeps the ID inside the quoted literal.
+        dacSave.blnExecuteSQL("DELETE FROM CUSTOMFIELDS WHERE CLIENTID = """ & Replace(mstrClientID, """", """""") & """ AND ID <> """ & objCustomFields.ObjectID & """", False)
+        dacSave.Close()
+        dacSave = Nothing
         objCustomFields = Nothing
         Return True
 
