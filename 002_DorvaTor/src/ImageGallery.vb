@@ -118,6 +118,8 @@ Public Class ImageGallery : Inherits System.Windows.Forms.UserControl
 
 	'Load the images into the window
 	Public Sub LoadImages()
+		' The old boxes and their thumbnails are released before the new ones are made.
+		Me.ReleaseResources()
 		Me.panelGallery.Controls.Clear()
 
 		Dim i As Long
@@ -130,13 +132,13 @@ Public Class ImageGallery : Inherits System.Windows.Forms.UserControl
 
 	Public Sub ReleaseResources()
 		Dim objctlControl As Control
-		' Created only for the type test; GetType Is matches PictureBox exactly, not derived
-		' types.
-		Dim objPictureBox As New PictureBox
+		Dim objPictureBox As PictureBox
 
 		'Find all PictureBox controls Dispose of their resource (Image object).
-		For Each objctlControl In Me.panelGallery.Controls
-			If objctlControl.GetType Is objPictureBox.GetType() Then
+		' Over a copy: disposing a box takes it out of the panel's collection. GetType Is matches
+		' PictureBox exactly, not derived types.
+		For Each objctlControl In New ArrayList(Me.panelGallery.Controls)
+			If objctlControl.GetType Is GetType(PictureBox) Then
 				objPictureBox = CType(objctlControl, PictureBox)
 				If objPictureBox.Image IsNot Nothing Then
 					objPictureBox.Image.Dispose()

@@ -151,7 +151,11 @@ Public Class ListingDocumentJobsTests
             objPhotos.AddImage(strPhoto)
             ' The photo added last is the one selected.
             objPhotos.AddImage("/gone/front.jpg")
+            Dim lstOldBoxes As List(Of PictureBox) = objPhotos.Controls.Find("panelGallery", True)(0).Controls.OfType(Of PictureBox)().ToList()
             Find(Of Button)(frm, "btnDeleteImage").PerformClick()
+            ' The gallery shows the photos left in new boxes, and releases the old ones.
+            Assert.Equal(2, lstOldBoxes.Count)
+            Assert.True(lstOldBoxes.All(Function(b) b.IsDisposed))
             Find(Of Button)(frm, "btnOK").PerformClick()
         End Using
 
