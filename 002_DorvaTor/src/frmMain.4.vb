@@ -132,13 +132,14 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' When no page is left, e.Page is Nothing, so CurrentTab is cleared. A page whose key is not
-    ''' in the dictionary leaves CurrentTab as it was. Keys are unique in the dictionary, so at most
-    ''' one entry matches.
+    ''' When no page is left, e.Page is Nothing, so CurrentTab is cleared and Card View disabled. A
+    ''' page whose key is not in the dictionary leaves CurrentTab as it was. Keys are unique in the
+    ''' dictionary, so at most one entry matches.
     ''' </summary>
     Private Sub tabMain_SelectedTabChanged(ByVal sender As System.Object, ByVal e As Janus.Windows.UI.Tab.TabEventArgs) Handles tabMain.SelectedTabChanged
         If e.Page Is Nothing Then
             Me.CurrentTab = Nothing
+            CardViewToolStripMenuItem.Enabled = False
             Exit Sub
         End If
         Dim tabPg As tabTabBase
@@ -316,7 +317,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Card view is entered only for tabs that implement it. Leaving it calls DefaultView on any
     ''' tab. CurrentTab is assumed set, since the item is enabled only from ShowTab when a current
-    ''' tab exists.
+    ''' tab exists, and disabled when the last tab closes.
     ''' </summary>
     Private Sub CardViewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CardViewToolStripMenuItem.Click
         If CardViewToolStripMenuItem.Checked = True Then
@@ -486,10 +487,12 @@ Partial Public Class frmMain
                     '--------------------------------------------------------------------------------
                     objCulture = Nothing
                     objCulture = New Culture()
-                    ' The schema update and version stamp run here too, but not the conversions
-                    ' done at startup.
+                    ' The schema update, the conversions and the version stamp run here too, as at
+                    ' startup.
                     If DatabaseUpdate.DatabaseVersionIsOld Then
                         DatabaseUpdate.UpdateOutOfDateDatabase()
+                        DatabaseUpdate.ConvertClientHomePhotosToListingPhotos()
+                        DatabaseUpdate.ConvertClientCommissionToListingCommission()
                         DatabaseUpdate.UpdateDatabaseVersion(My.Application.Info.Version.ToString)
                     End If
                     MessageBox.Show("Existing data has been replaced with data in the selected database.  You may need to refresh open tabs or screens to view the new data.", "Open Existing Data", MessageBoxButtons.OK, MessageBoxIcon.Information)

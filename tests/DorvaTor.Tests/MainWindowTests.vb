@@ -74,4 +74,22 @@ Public Class MainWindowTests
                      WindowsOpenedBy(frm, lstClicks))
     End Sub
 
+    'Card View, enabled for the e-mail tab, is disabled when the last tab closes: no click reaches a missing tab.
+    <Fact>
+    Public Sub CardViewIsDisabledWhenTheLastTabCloses()
+        Dim frm As DorvaTor.frmMain = MainWindow()
+        Dim bar As Janus.Windows.ButtonBar.ButtonBar = CType(frm.Controls.Find("buttonbarMain", True)(0), Janus.Windows.ButtonBar.ButtonBar)
+        Dim tabs As Janus.Windows.UI.Tab.UITab = CType(frm.Controls.Find("tabMain", True)(0), Janus.Windows.UI.Tab.UITab)
+        GetType(DorvaTor.frmMain).GetMethod("buttonbarMain_ItemClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {bar, New Janus.Windows.ButtonBar.ItemEventArgs(bar.Groups("Marketing").Items("Email"))})
+        Dim objCardView As ToolStripItem = CType(frm.MainMenuStrip.Items("mnuView"), ToolStripMenuItem).DropDownItems("CardViewToolStripMenuItem")
+        Assert.True(objCardView.Enabled)
+
+        For Each objPage As Janus.Windows.UI.Tab.UITabPage In tabs.TabPages.Cast(Of Janus.Windows.UI.Tab.UITabPage)().ToList()
+            GetType(DorvaTor.frmMain).GetMethod("tabMain_TabClosed", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {tabs, New Janus.Windows.UI.Tab.TabEventArgs(objPage)})
+        Next
+
+        Assert.False(objCardView.Enabled)
+        objCardView.PerformClick()
+    End Sub
+
 End Class
