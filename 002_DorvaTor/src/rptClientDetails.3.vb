@@ -83,6 +83,9 @@ Partial Public Class rptClientDetails
         ElseIf CBool(Field("CurrentlySold")) Then
             chkCurrentlySold.Checked = True
             chkCurrentlyListed.Checked = False
+        Else
+            chkCurrentlyListed.Checked = False
+            chkCurrentlySold.Checked = False
         End If
 
         txtLenderEmail.Text = mobjDR("CUSTOMER_BUYER.EmailAddress").ToString
@@ -195,40 +198,57 @@ Partial Public Class rptClientDetails
         lblCustomText4.Text = frmMain.objCulture.CustomFields.Text4
         lblCustomText5.Text = frmMain.objCulture.CustomFields.Text5
 
-        ' Each custom date and text box is assigned only when its column is not null.
+        ' Each custom date and text box is assigned when its column is not null, and cleared when
+        ' it is, so a previous record's value never carries over.
         If Not IsDBNull(mobjDR("Date1")) Then
             ' A stored date equal to Culture.MAGICNULLDATE counts as "no date" and prints blank,
             ' the same as a database null. The comparison and IIf work on Object values, which
             ' relies on Option Strict Off.
-            txtCustomDate1.Text = IIf(mobjDR("Date1") = Culture.MAGICNULLDATE, "", Format(CDate(mobjDR("Date1")).ToShortDateString, "mmm-dd-yyyy"))
+            txtCustomDate1.Text = IIf(mobjDR("Date1") = Culture.MAGICNULLDATE, "", Format(CDate(mobjDR("Date1")), "MMM-dd-yyyy"))
+        Else
+            txtCustomDate1.Text = ""
         End If
 
         If Not IsDBNull(mobjDR("Date2")) Then
-            txtCustomDate2.Text = IIf(mobjDR("Date2") = Culture.MAGICNULLDATE, "", Format(CDate(mobjDR("Date2")).ToShortDateString, "mmm-dd-yyyy"))
+            txtCustomDate2.Text = IIf(mobjDR("Date2") = Culture.MAGICNULLDATE, "", Format(CDate(mobjDR("Date2")), "MMM-dd-yyyy"))
+        Else
+            txtCustomDate2.Text = ""
         End If
 
         If Not IsDBNull(mobjDR("Date3")) Then
-            txtCustomDate3.Text = IIf(mobjDR("Date3") = Culture.MAGICNULLDATE, "", Format(CDate(mobjDR("Date3")).ToShortDateString, "mmm-dd-yyyy"))
+            txtCustomDate3.Text = IIf(mobjDR("Date3") = Culture.MAGICNULLDATE, "", Format(CDate(mobjDR("Date3")), "MMM-dd-yyyy"))
+        Else
+            txtCustomDate3.Text = ""
         End If
 
         If Not IsDBNull(mobjDR("Text1")) Then
             txtCustomText1.Text = mobjDR("Text1").ToString
+        Else
+            txtCustomText1.Text = ""
         End If
 
         If Not IsDBNull(mobjDR("Text2")) Then
             txtCustomText2.Text = mobjDR("Text2").ToString
+        Else
+            txtCustomText2.Text = ""
         End If
 
         If Not IsDBNull(mobjDR("Text3")) Then
             txtCustomText3.Text = mobjDR("Text3").ToString
+        Else
+            txtCustomText3.Text = ""
         End If
 
         If Not IsDBNull(mobjDR("Text4")) Then
             txtCustomText4.Text = mobjDR("Text4").ToString
+        Else
+            txtCustomText4.Text = ""
         End If
 
         If Not IsDBNull(mobjDR("Text5")) Then
             txtCustomText5.Text = mobjDR("Text5").ToString
+        Else
+            txtCustomText5.Text = ""
         End If
 
         ' Setting EOF to False tells the engine this row is filled and it should call FetchData

@@ -257,6 +257,38 @@ Public Class ShellJobsTests
         End Using
     End Sub
 
+    'Each page shows its own row's custom fields and listing state, not those of the row or client before it.
+    <Fact>
+    Public Sub ClientDetailsReportShowsEachRowsOwnCustomFieldsAndListingState()
+        Dim frm As DorvaTor.frmMain = MainWindowTests.MainWindow()
+        Dim objData As New DorvaTor.DataAccess(Connection(frm))
+        For Each strSQL As String In {
+            "INSERT INTO CUSTOMER (ID, FirstName, LastName, ActiveFlag) VALUES (""c1"", ""Ann"", ""Lee"", True)",
+            "INSERT INTO CUSTOMER (ID, FirstName, LastName, ActiveFlag) VALUES (""c2"", ""Bob"", ""Ray"", True)",
+            "INSERT INTO CUSTOMFIELDS (ID, ClientID, Text1, Date1) VALUES (""f1"", ""c1"", ""Blue door"", ""2026-03-05"")",
+            "INSERT INTO CUSTOMER_HOME (ID, CustomerID, CurrentlyListed) VALUES (""h1"", ""c1"", True)",
+            "INSERT INTO CUSTOMER_HOME (ID, CustomerID, CurrentlyListed) VALUES (""h2"", ""c1"", False)"}
+            objData.blnExecuteSQL(strSQL)
+        Next
+        objData.Close()
+
+        Menu(frm, "mnuReports", "ClientDetailReportToolStripMenuItem").PerformClick()
+        Using objViewer As DorvaTor.frmReportViewer = Application.OpenForms.OfType(Of DorvaTor.frmReportViewer)().Single()
+            Dim cboClient As ComboBox = Find(Of ComboBox)(objViewer, "cboClient")
+            Dim run As Func(Of String, String()) = Function(strClient)
+                                                       cboClient.SelectedIndex = cboClient.FindStringExact(strClient)
+                                                       Find(Of Button)(objViewer, "btnRunReport").PerformClick()
+                                                       Return Find(Of DataDynamics.ActiveReports.Viewer)(objViewer, "viewerReport").Document.Pages.Select(Function(p) p.GetText()).ToArray()
+                                                   End Function
+            Dim strLee As String() = run("Lee, Ann")
+            Assert.Equal(1, strLee.Count(Function(t) t.Contains("[X] Currently Listed")))
+            Assert.Contains("Mar-05-2026", strLee(0))
+            Dim strRay As String = String.Join(vbLf, run("Ray, Bob"))
+            Assert.DoesNotContain("Blue door", strRay)
+            Assert.DoesNotContain("Mar-05-2026", strRay)
+        End Using
+    End Sub
+
     'The Reports bar's "Expenses by Account, Current Period" opens that report, as its menu item does.
     <Fact>
     Public Sub ReportsBarOpensTheCurrentPeriodExpenseReport()
