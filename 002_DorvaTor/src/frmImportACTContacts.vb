@@ -733,6 +733,13 @@ Public Class frmImportACTContacts
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        ' An error thrown in the worker stopped the conversion: the user is told, and the window stays.
+        If e.Error IsNot Nothing Then
+            MessageBox.Show("An error occurred while converting the contacts: " & e.Error.Message, "Import Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            btnCancel.Enabled = True
+            btnOK.Enabled = True
+            Exit Sub
+        End If
         lblProgress.Text = "Starting Import..."
         If m_Type = ContactMapperType.Client Then
             Dim frmMapped As New frmImportingContactsDialog(m_objMappedClients, m_Type, _

@@ -307,6 +307,14 @@ Public Class frmImportMailingList
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
 
+        ' An error thrown in the worker stopped the import: the user is told, and the window stays.
+        If e.Error IsNot Nothing Then
+            MessageBox.Show("An error occurred while importing the email addresses: " & e.Error.Message, "Import Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.btnCancel.Enabled = True
+            Me.btnOK.Enabled = True
+            Exit Sub
+        End If
+
         lblProgress.Text = "Import Complete."
         Me.btnCancel.Enabled = True
 
