@@ -130,6 +130,7 @@ Public Class OutlookCalendarSync
 #Region "OutlookCalendarSync.SaveAppointmentToCalendar"
     Public Function SaveAppointmentToCalendar(ByVal argJanusAppt As Janus.Windows.Schedule.ScheduleAppointment, ByVal ClientName As String, ByVal ReminderSet As Boolean, ByVal ReminderMinutes As Integer) As String
 
+        'Using these !@#$%^&* methods prevents very very annoying Object Model Guard popups
         Try
             My.Application.mSecurityManager.DisableOOMWarnings = True
         Catch ex As System.Exception
@@ -172,7 +173,6 @@ Public Class OutlookCalendarSync
         'Save it!!!
         objOutlookAppointment.Save()
 
-        'Using these !@#$%^&* methods prevents very very annoying Object Model Guard popups
         Try
             My.Application.mSecurityManager.DisableOOMWarnings = False
         Catch ex As System.Exception
